@@ -1,0 +1,492 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmChartAccount
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.txtDisplay = New System.Windows.Forms.TextBox()
+        Me.cboClass = New System.Windows.Forms.ComboBox()
+        Me.cboType = New System.Windows.Forms.ComboBox()
+        Me.checkActive = New System.Windows.Forms.CheckBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.lblArchive = New System.Windows.Forms.Label()
+        Me.txtSort = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtDescription = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtno = New System.Windows.Forms.TextBox()
+        Me.txtName = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox()
+        Me.txtUpdateuserID = New System.Windows.Forms.TextBox()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.txtUpdateDate = New System.Windows.Forms.TextBox()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.txtCreateUserID = New System.Windows.Forms.TextBox()
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.txtCreateDate = New System.Windows.Forms.TextBox()
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.Panel3.SuspendLayout()
+        Me.TabControl1.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.TabPage2.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.TabControl1)
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel3.Location = New System.Drawing.Point(3, 3)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(512, 324)
+        Me.Panel3.TabIndex = 14
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Controls.Add(Me.TabPage1)
+        Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl1.Location = New System.Drawing.Point(0, 0)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.SelectedIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(512, 324)
+        Me.TabControl1.TabIndex = 0
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Controls.Add(Me.txtDisplay)
+        Me.TabPage1.Controls.Add(Me.cboClass)
+        Me.TabPage1.Controls.Add(Me.cboType)
+        Me.TabPage1.Controls.Add(Me.checkActive)
+        Me.TabPage1.Controls.Add(Me.Label7)
+        Me.TabPage1.Controls.Add(Me.Label6)
+        Me.TabPage1.Controls.Add(Me.Label5)
+        Me.TabPage1.Controls.Add(Me.lblArchive)
+        Me.TabPage1.Controls.Add(Me.txtSort)
+        Me.TabPage1.Controls.Add(Me.Label4)
+        Me.TabPage1.Controls.Add(Me.txtDescription)
+        Me.TabPage1.Controls.Add(Me.Label3)
+        Me.TabPage1.Controls.Add(Me.Label1)
+        Me.TabPage1.Controls.Add(Me.txtno)
+        Me.TabPage1.Controls.Add(Me.txtName)
+        Me.TabPage1.Controls.Add(Me.Label2)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(504, 298)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "General"
+        Me.TabPage1.UseVisualStyleBackColor = True
+        '
+        'txtDisplay
+        '
+        Me.txtDisplay.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtDisplay.Location = New System.Drawing.Point(111, 133)
+        Me.txtDisplay.Name = "txtDisplay"
+        Me.txtDisplay.Size = New System.Drawing.Size(290, 20)
+        Me.txtDisplay.TabIndex = 34
+        '
+        'cboClass
+        '
+        Me.cboClass.FormattingEnabled = True
+        Me.cboClass.Location = New System.Drawing.Point(111, 85)
+        Me.cboClass.Name = "cboClass"
+        Me.cboClass.Size = New System.Drawing.Size(290, 21)
+        Me.cboClass.TabIndex = 33
+        '
+        'cboType
+        '
+        Me.cboType.FormattingEnabled = True
+        Me.cboType.Location = New System.Drawing.Point(111, 61)
+        Me.cboType.Name = "cboType"
+        Me.cboType.Size = New System.Drawing.Size(290, 21)
+        Me.cboType.TabIndex = 32
+        '
+        'checkActive
+        '
+        Me.checkActive.AutoSize = True
+        Me.checkActive.Location = New System.Drawing.Point(111, 182)
+        Me.checkActive.Name = "checkActive"
+        Me.checkActive.Size = New System.Drawing.Size(56, 17)
+        Me.checkActive.TabIndex = 31
+        Me.checkActive.Text = "Active"
+        Me.checkActive.UseVisualStyleBackColor = True
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(14, 137)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(65, 13)
+        Me.Label7.TabIndex = 30
+        Me.Label7.Text = "Print Display"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(14, 91)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(32, 13)
+        Me.Label6.TabIndex = 29
+        Me.Label6.Text = "Class"
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(13, 69)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(31, 13)
+        Me.Label5.TabIndex = 28
+        Me.Label5.Text = "Type"
+        '
+        'lblArchive
+        '
+        Me.lblArchive.AutoSize = True
+        Me.lblArchive.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblArchive.ForeColor = System.Drawing.Color.Red
+        Me.lblArchive.Location = New System.Drawing.Point(252, 17)
+        Me.lblArchive.Name = "lblArchive"
+        Me.lblArchive.Size = New System.Drawing.Size(69, 16)
+        Me.lblArchive.TabIndex = 27
+        Me.lblArchive.Text = "Archived"
+        '
+        'txtSort
+        '
+        Me.txtSort.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtSort.Location = New System.Drawing.Point(111, 156)
+        Me.txtSort.MaxLength = 4
+        Me.txtSort.Name = "txtSort"
+        Me.txtSort.Size = New System.Drawing.Size(210, 20)
+        Me.txtSort.TabIndex = 26
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(14, 161)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(55, 13)
+        Me.Label4.TabIndex = 25
+        Me.Label4.Text = "Sort Index"
+        '
+        'txtDescription
+        '
+        Me.txtDescription.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtDescription.Location = New System.Drawing.Point(111, 110)
+        Me.txtDescription.Name = "txtDescription"
+        Me.txtDescription.Size = New System.Drawing.Size(290, 20)
+        Me.txtDescription.TabIndex = 24
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(14, 115)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(60, 13)
+        Me.Label3.TabIndex = 23
+        Me.Label3.Text = "Description"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(14, 19)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(18, 13)
+        Me.Label1.TabIndex = 19
+        Me.Label1.Text = "ID"
+        '
+        'txtno
+        '
+        Me.txtno.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtno.Location = New System.Drawing.Point(111, 15)
+        Me.txtno.Name = "txtno"
+        Me.txtno.Size = New System.Drawing.Size(129, 20)
+        Me.txtno.TabIndex = 20
+        '
+        'txtName
+        '
+        Me.txtName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtName.Location = New System.Drawing.Point(111, 38)
+        Me.txtName.Name = "txtName"
+        Me.txtName.Size = New System.Drawing.Size(290, 20)
+        Me.txtName.TabIndex = 22
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(14, 43)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(35, 13)
+        Me.Label2.TabIndex = 21
+        Me.Label2.Text = "Name"
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Controls.Add(Me.GroupBox5)
+        Me.TabPage2.Controls.Add(Me.GroupBox4)
+        Me.TabPage2.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage2.Size = New System.Drawing.Size(510, 304)
+        Me.TabPage2.TabIndex = 1
+        Me.TabPage2.Text = "Control"
+        Me.TabPage2.UseVisualStyleBackColor = True
+        '
+        'GroupBox5
+        '
+        Me.GroupBox5.Controls.Add(Me.txtUpdateuserID)
+        Me.GroupBox5.Controls.Add(Me.Label23)
+        Me.GroupBox5.Controls.Add(Me.txtUpdateDate)
+        Me.GroupBox5.Controls.Add(Me.Label25)
+        Me.GroupBox5.Location = New System.Drawing.Point(14, 95)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Size = New System.Drawing.Size(319, 75)
+        Me.GroupBox5.TabIndex = 15
+        Me.GroupBox5.TabStop = False
+        Me.GroupBox5.Text = "Update Info"
+        '
+        'txtUpdateuserID
+        '
+        Me.txtUpdateuserID.BackColor = System.Drawing.Color.White
+        Me.txtUpdateuserID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtUpdateuserID.Enabled = False
+        Me.txtUpdateuserID.Location = New System.Drawing.Point(95, 20)
+        Me.txtUpdateuserID.Name = "txtUpdateuserID"
+        Me.txtUpdateuserID.Size = New System.Drawing.Size(216, 20)
+        Me.txtUpdateuserID.TabIndex = 1
+        '
+        'Label23
+        '
+        Me.Label23.AutoSize = True
+        Me.Label23.Location = New System.Drawing.Point(25, 24)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(62, 13)
+        Me.Label23.TabIndex = 0
+        Me.Label23.Text = "Modified By"
+        '
+        'txtUpdateDate
+        '
+        Me.txtUpdateDate.BackColor = System.Drawing.Color.White
+        Me.txtUpdateDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtUpdateDate.Enabled = False
+        Me.txtUpdateDate.Location = New System.Drawing.Point(95, 45)
+        Me.txtUpdateDate.Name = "txtUpdateDate"
+        Me.txtUpdateDate.Size = New System.Drawing.Size(216, 20)
+        Me.txtUpdateDate.TabIndex = 5
+        '
+        'Label25
+        '
+        Me.Label25.AutoSize = True
+        Me.Label25.Location = New System.Drawing.Point(25, 47)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(30, 13)
+        Me.Label25.TabIndex = 4
+        Me.Label25.Text = "Date"
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Controls.Add(Me.txtCreateUserID)
+        Me.GroupBox4.Controls.Add(Me.Label28)
+        Me.GroupBox4.Controls.Add(Me.txtCreateDate)
+        Me.GroupBox4.Controls.Add(Me.Label26)
+        Me.GroupBox4.Location = New System.Drawing.Point(14, 11)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(319, 69)
+        Me.GroupBox4.TabIndex = 14
+        Me.GroupBox4.TabStop = False
+        Me.GroupBox4.Text = "Create Info"
+        '
+        'txtCreateUserID
+        '
+        Me.txtCreateUserID.BackColor = System.Drawing.Color.White
+        Me.txtCreateUserID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtCreateUserID.Enabled = False
+        Me.txtCreateUserID.Location = New System.Drawing.Point(95, 17)
+        Me.txtCreateUserID.Name = "txtCreateUserID"
+        Me.txtCreateUserID.Size = New System.Drawing.Size(216, 20)
+        Me.txtCreateUserID.TabIndex = 7
+        '
+        'Label28
+        '
+        Me.Label28.AutoSize = True
+        Me.Label28.Location = New System.Drawing.Point(26, 22)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(59, 13)
+        Me.Label28.TabIndex = 6
+        Me.Label28.Text = "Created By"
+        '
+        'txtCreateDate
+        '
+        Me.txtCreateDate.BackColor = System.Drawing.Color.White
+        Me.txtCreateDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtCreateDate.Enabled = False
+        Me.txtCreateDate.Location = New System.Drawing.Point(95, 41)
+        Me.txtCreateDate.Name = "txtCreateDate"
+        Me.txtCreateDate.Size = New System.Drawing.Size(216, 20)
+        Me.txtCreateDate.TabIndex = 11
+        '
+        'Label26
+        '
+        Me.Label26.AutoSize = True
+        Me.Label26.Location = New System.Drawing.Point(26, 44)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(30, 13)
+        Me.Label26.TabIndex = 10
+        Me.Label26.Text = "Date"
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Button3)
+        Me.Panel2.Controls.Add(Me.Button4)
+        Me.Panel2.Controls.Add(Me.Button2)
+        Me.Panel2.Controls.Add(Me.Button1)
+        Me.Panel2.Controls.Add(Me.Button5)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Panel2.Location = New System.Drawing.Point(3, 327)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Padding = New System.Windows.Forms.Padding(0, 3, 0, 0)
+        Me.Panel2.Size = New System.Drawing.Size(512, 32)
+        Me.Panel2.TabIndex = 13
+        '
+        'Button3
+        '
+        Me.Button3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Button3.Location = New System.Drawing.Point(74, 3)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(74, 29)
+        Me.Button3.TabIndex = 2
+        Me.Button3.Text = "&New"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'Button4
+        '
+        Me.Button4.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Button4.Location = New System.Drawing.Point(0, 3)
+        Me.Button4.Name = "Button4"
+        Me.Button4.Size = New System.Drawing.Size(74, 29)
+        Me.Button4.TabIndex = 3
+        Me.Button4.Text = "&List"
+        Me.Button4.UseVisualStyleBackColor = True
+        '
+        'Button2
+        '
+        Me.Button2.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Button2.Location = New System.Drawing.Point(227, 3)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(95, 29)
+        Me.Button2.TabIndex = 1
+        Me.Button2.Text = "&Archive"
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'Button1
+        '
+        Me.Button1.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Button1.Location = New System.Drawing.Point(322, 3)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(95, 29)
+        Me.Button1.TabIndex = 0
+        Me.Button1.Text = "&Save"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'Button5
+        '
+        Me.Button5.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Button5.Location = New System.Drawing.Point(417, 3)
+        Me.Button5.Name = "Button5"
+        Me.Button5.Size = New System.Drawing.Size(95, 29)
+        Me.Button5.TabIndex = 4
+        Me.Button5.Text = "E&xit"
+        Me.Button5.UseVisualStyleBackColor = True
+        '
+        'frmChartAccount
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(518, 362)
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.Panel2)
+        Me.Name = "frmChartAccount"
+        Me.Padding = New System.Windows.Forms.Padding(3)
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Chart of Account"
+        Me.Panel3.ResumeLayout(False)
+        Me.TabControl1.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        Me.TabPage2.ResumeLayout(False)
+        Me.GroupBox5.ResumeLayout(False)
+        Me.GroupBox5.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents txtUpdateuserID As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents txtUpdateDate As TextBox
+    Friend WithEvents Label25 As Label
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents txtCreateUserID As TextBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents txtCreateDate As TextBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Button5 As Button
+    Friend WithEvents txtDisplay As TextBox
+    Friend WithEvents cboClass As ComboBox
+    Friend WithEvents cboType As ComboBox
+    Friend WithEvents checkActive As CheckBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents lblArchive As Label
+    Friend WithEvents txtSort As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtDescription As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtno As TextBox
+    Friend WithEvents txtName As TextBox
+    Friend WithEvents Label2 As Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmProduct
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Control As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtSPname As System.Windows.Forms.TextBox
+    Friend WithEvents txtSPCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
+    Friend WithEvents txtPCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtBcode As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtCCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtMFL As System.Windows.Forms.TextBox
+    Friend WithEvents txtCostuse As System.Windows.Forms.TextBox
+    Friend WithEvents txtUnitUse As System.Windows.Forms.TextBox
+    Friend WithEvents txtCostLoose As System.Windows.Forms.TextBox
+    Friend WithEvents txtQTYLoose As System.Windows.Forms.TextBox
+    Friend WithEvents txtMLS As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtCostFL As System.Windows.Forms.TextBox
+    Friend WithEvents txtQTTCase As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtLSCH4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtScheme4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSM4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLSCH3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtScheme3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSM3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtLSCH2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtScheme2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSM2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtLSCH1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtScheme1 As System.Windows.Forms.TextBox
+End Class
