@@ -102,4 +102,76 @@ Partial Public Class frmMain
         ' This runs in both cases, so the base form always releases its own resources.
         MyBase.Dispose(disposing)
     End Sub
+
+    ''' <summary>
+    ''' Takes the connection and the user from the settings, fills the status strip and shows the
+    ''' buttons of the menus the user's group allows. Without a server the window still opens.
+    ''' </summary>
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim settings = System.Configuration.ConfigurationManager.AppSettings
+        connection.server = settings("Server")
+        connection.db = settings("Database")
+        connection.user = settings("User")
+        connection.pass = settings("Password")
+        connection.LogInType = Val(settings("LogInType"))
+        Globals.UserId = settings("UserId")
+        Globals.UserName = settings("UserName")
+        Globals.localDS = IO.Path.GetFullPath(IO.Path.Combine(Application.StartupPath, settings("LocalDataFolder")))
+        txtServer.Text = connection.server
+        txtDB.Text = connection.db
+        txtuserid.Text = Globals.UserId
+        txtName.Text = Globals.UserName
+        txtVersion.Text = Application.ProductVersion
+        HideAll()
+        Try
+            Dim companies As DataTable = New CompanyDao().getAllCompanyUser(Globals.UserId)
+            If companies.Rows.Count > 0 Then lblCom.Text = companies.Rows(0).Item("NAME").ToString
+            For Each row As DataRow In userDao.getUserMenus(Globals.UserId).Rows
+                Dim found() As Control = Panel1.Controls.Find(row.Item("MENU_NAME").ToString, False)
+                If found.Length > 0 Then found(0).Visible = True
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub frmMain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Application.Exit()
+    End Sub
+
+    Public Sub HideAll()
+        For Each tree As TreeView In {tree1, Tree2, Tree3, Tree4, tree5, tree6, tree7, Tree8}
+            tree.Visible = False
+        Next
+    End Sub
+
+    Private Sub showTree(ByVal tree As TreeView)
+        HideAll()
+        tree.Visible = True
+        tree.Dock = DockStyle.Fill
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        showTree(Tree4)
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        showTree(Tree2)
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        showTree(tree1)
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        showTree(Tree3)
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        showTree(tree5)
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        showTree(tree6)
+    End Sub
 End Class

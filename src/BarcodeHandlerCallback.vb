@@ -1,0 +1,4 @@
+Public Interface BarcodeHandlerCallback
+    Sub barcodeHandlerCallBackFound(ByVal barcode As String)
+    Function barcodeHandlerCallBackCanStartScanning() As Boolean
+End Interface
