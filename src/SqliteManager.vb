@@ -13,7 +13,12 @@ Public Class SqliteManager
     End Sub
     Public Sub openConnection()
         Try
+            ' The local file and its tables are made on first use: ReferenceUtil's REFERENCE cache
+            ' and LocalSetupDao's SETUP.
+            IO.Directory.CreateDirectory(localDS)
             mConn.Open()
+            executeNonQuery("CREATE TABLE IF NOT EXISTS REFERENCE (ID INTEGER PRIMARY KEY, NAME TEXT, REFERENCE TEXT); " &
+                            "CREATE TABLE IF NOT EXISTS SETUP (NAME TEXT PRIMARY KEY, LABEL TEXT, DESCRIPTION TEXT, TEXT_VALUE TEXT, GROUP_NAME TEXT)")
         Catch ex As Exception
             Throw ex
         End Try
