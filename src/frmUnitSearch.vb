@@ -1,0 +1,98 @@
+Imports System.Data.SqlClient
+Public Class frmUnitSearch
+    Dim table As DataTable
+
+    ''' <summary>
+    ''' Each opening reads the units again and clears the search.
+    ''' </summary>
+    Private Sub frmUnitSearch_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then
+            LoadItem()
+            txtFind.Text = ""
+            txtFind.Focus()
+        End If
+    End Sub
+
+    Sub LoadItem()
+        Try
+            OpenConn()
+            Dim DA As New SqlDataAdapter(New SqlCommand("select UCODE, DESCRIPTION from UNIT order by UCODE", conn))
+            table = New DataTable
+            DA.Fill(table)
+            Data.DataSource = table
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        Finally
+            conn.Close()
+        End Try
+    End Sub
+
+    Sub Filter()
+        Try
+            Dim find As String = txtFind.Text.Replace("'", "''")
+            Dim dv As New DataView(table)
+            dv.RowFilter = "UCODE like '*" & find & "*' or DESCRIPTION like '*" & find & "*'"
+            Data.DataSource = dv
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub txtFind_TextChanged(sender As Object, e As EventArgs) Handles txtFind.TextChanged
+        Filter()
+    End Sub
+
+    Private Sub txtFind_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFind.KeyDown
+        If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
+            Data.Focus()
+        ElseIf e.KeyCode = Keys.Escape Then
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub Data_KeyDown(sender As Object, e As KeyEventArgs) Handles Data.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            LoadSelected()
+        ElseIf e.KeyCode = Keys.Escape Then
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub Data_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Data.CellDoubleClick
+        LoadSelected()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        LoadSelected()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Hands the chosen unit code to the screen named by txtmode, into the box named by txtField,
+    ''' and closes. With no row chosen nothing is handed back.
+    ''' </summary>
+    Sub LoadSelected()
+        If Data.CurrentRow Is Nothing Then Exit Sub
+        Dim code As String = Data("UCODE", Data.CurrentRow.Index).Value.ToString.ToUpper.Trim
+        Select Case txtmode.Text
+            Case "PRODUCT"
+                ' The focus moves on as a valid code typed into that box moves it.
+                Select Case txtField.Text
+                    Case "UNITUSE"
+                        frmProduct.txtUnitUse.Text = code
+                        frmProduct.txtCostuse.Focus()
+                    Case "MFL"
+                        frmProduct.txtMFL.Text = code
+                        frmProduct.txtQTTCase.Focus()
+                    Case "MLS"
+                        frmProduct.txtMLS.Text = code
+                        frmProduct.txtQTYLoose.Focus()
+                End Select
+        End Select
+        Me.Close()
+    End Sub
+
+End Class
