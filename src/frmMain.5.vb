@@ -373,14 +373,23 @@ Partial Public Class frmMain
 
         End Select
     End Sub
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         ' As with Button7, the other trees are hidden first so Tree8 alone fills the panel.
         HideAll()
         Tree8.Visible = True
         Tree8.Dock = DockStyle.Fill
     End Sub
-    Private Sub Tree8_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
-
+    Private Sub Tree8_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles Tree8.AfterSelect
+        ' A Cashier node does what the node of the same text does in Accounting (tree7) for the
+        ' bank deposit nodes, or in Credit and Collection (tree1) for the others. Texts with a Case
+        ' in neither tree ("Checks On Hand", "Deposited Checks") do nothing.
+        Dim args As New TreeNodeMouseClickEventArgs(e.Node, MouseButtons.Left, 1, 0, 0)
+        Select Case e.Node.Text
+            Case "Deposit", "Checks", "Bank", "Deposit Summary", "Daily Deposit Summary"
+                tree7_NodeMouseClick(sender, args)
+            Case Else
+                tree1_NodeMouseClick(sender, args)
+        End Select
     End Sub
 
 
