@@ -5,9 +5,17 @@
 Public Class DepositListAction
     Implements IViewAction
 
-    Public Sub actionNew() Implements IViewAction.actionNew
+    ''' <summary>
+    ''' Shows frmDeposit parented to frmMain before it loads, as ViewFactory does with its lists.
+    ''' </summary>
+    Private Sub showDeposit()
+        frmDeposit.MdiParent = frmMain
         frmDeposit.Visible = True
         frmDeposit.BringToFront()
+    End Sub
+
+    Public Sub actionNew() Implements IViewAction.actionNew
+        showDeposit()
         frmDeposit.newEntry()
     End Sub
 
@@ -16,8 +24,7 @@ Public Class DepositListAction
             MsgBox("Unable to find record for deposit reference " & key, MsgBoxStyle.Exclamation)
         Else
             Try
-                frmDeposit.Visible = True
-                frmDeposit.BringToFront()
+                showDeposit()
                 frmDeposit.viewFromList(key)
             Catch ex As Exception
                 MsgBox("Problem loading deposit with reference number " & key)

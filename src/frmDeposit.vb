@@ -11,7 +11,11 @@ Public Class frmDeposit
 
     Public Sub loadItems()
         itemTable = depositDao.getDepositItems(txtRef.Text.Trim())
+        ' Sizing stays off while the columns are bound: Mono's grid sizes each new column over the
+        ' new-row line before that line has the column's cell, and throws.
+        data.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         data.DataSource = itemTable
+        data.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         With data
             ' BANK_CODE and AMOUNT come from the check lookup, so the user cannot edit them.
             .Columns("NUM").Visible = False
@@ -197,8 +201,11 @@ Public Class frmDeposit
                 itemTable.AcceptChanges()
                 data.CurrentCell = data.Rows(rowIndex).Cells("CHECK_NUMBER")
 
-                data.BeginEdit(True)
+                ' The value goes in before BeginEdit, so the editor starts with it: Mono's grid does
+                ' not pass a value set during the edit on to the editor, and EndEdit keeps the
+                ' editor's text.
                 data.CurrentCell.Value = item
+                data.BeginEdit(True)
                 data.EndEdit()
 
                 rowIndex += 1
