@@ -64,6 +64,7 @@ Partial Class frmAdjType
         DataGridViewCellStyle1.ForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.CornflowerBlue
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
+        Me.datatype.AllowUserToAddRows = False
         Me.datatype.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         Me.datatype.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.datatype.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -44,14 +44,19 @@ Public Class CollectionTests
                                         "VALUES ('{0}', DATEADD(day, {1}, GETDATE()), 'T5A', 1, 'T5-I9', 100, '{2}')", no, days, posted))
     End Sub
 
-    ''' <summary>Adds a row to a grid's table: column, value, column, value...</summary>
+    ''' <summary>
+    ''' Adds a row to a grid's table: column, value, column, value... Mono's grid loses track of
+    ''' rows added to a bound table, so the table is bound again around the addition.
+    ''' </summary>
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
         Dim t As DataTable = grid.DataSource
         Dim r As DataRow = t.NewRow
         For i As Integer = 0 To values.Length - 1 Step 2
             r(values(i)) = values(i + 1)
         Next
+        grid.DataSource = Nothing
         t.Rows.Add(r)
+        grid.DataSource = t
     End Sub
 
     ''' <summary>Picks an adjustment code in frmAdjSearch opened in the given mode.</summary>
