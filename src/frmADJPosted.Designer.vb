@@ -144,7 +144,7 @@ Partial Class frmADJPosted
         Me.datainvadj.AllowUserToDeleteRows = False
         Me.datainvadj.Location = New System.Drawing.Point(12, 72)
         Me.datainvadj.Name = "datainvadj"
-        Me.datainvadj.Size = New System.Drawing.Size(736, 303)
+        Me.datainvadj.Size = New System.Drawing.Size(696, 303)
         Me.datainvadj.TabIndex = 12
         '
         'Button1
@@ -181,7 +181,7 @@ Partial Class frmADJPosted
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(760, 420)
+        Me.ClientSize = New System.Drawing.Size(720, 420)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)

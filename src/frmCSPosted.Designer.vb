@@ -90,7 +90,7 @@ Partial Class frmCSPosted
         Me.dataCS.AllowUserToDeleteRows = False
         Me.dataCS.Location = New System.Drawing.Point(12, 45)
         Me.dataCS.Name = "dataCS"
-        Me.dataCS.Size = New System.Drawing.Size(736, 330)
+        Me.dataCS.Size = New System.Drawing.Size(696, 330)
         Me.dataCS.TabIndex = 6
         '
         'Button1
@@ -127,7 +127,7 @@ Partial Class frmCSPosted
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(760, 420)
+        Me.ClientSize = New System.Drawing.Size(720, 420)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)

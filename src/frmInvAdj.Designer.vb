@@ -142,7 +142,7 @@ Partial Class frmInvAdj
         Me.datainvadj.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.datainvadj.Location = New System.Drawing.Point(12, 72)
         Me.datainvadj.Name = "datainvadj"
-        Me.datainvadj.Size = New System.Drawing.Size(736, 303)
+        Me.datainvadj.Size = New System.Drawing.Size(696, 303)
         Me.datainvadj.TabIndex = 12
         '
         'Button1
@@ -199,7 +199,7 @@ Partial Class frmInvAdj
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(760, 420)
+        Me.ClientSize = New System.Drawing.Size(720, 420)
         Me.Controls.Add(Me.Button5)
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button3)

@@ -90,7 +90,7 @@ Partial Class frmRR
         Me.data.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.data.Location = New System.Drawing.Point(12, 45)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(836, 330)
+        Me.data.Size = New System.Drawing.Size(696, 330)
         Me.data.TabIndex = 6
         '
         'Button1
@@ -157,7 +157,7 @@ Partial Class frmRR
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(860, 420)
+        Me.ClientSize = New System.Drawing.Size(720, 420)
         Me.Controls.Add(Me.Button6)
         Me.Controls.Add(Me.Button5)
         Me.Controls.Add(Me.Button4)

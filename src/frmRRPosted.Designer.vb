@@ -91,7 +91,7 @@ Partial Class frmRRPosted
         Me.data.AllowUserToDeleteRows = False
         Me.data.Location = New System.Drawing.Point(12, 45)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(836, 330)
+        Me.data.Size = New System.Drawing.Size(696, 330)
         Me.data.TabIndex = 6
         '
         'Button1
@@ -117,7 +117,7 @@ Partial Class frmRRPosted
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(620, 391)
+        Me.Label4.Location = New System.Drawing.Point(520, 391)
         Me.Label4.Name = "Label4"
         Me.Label4.TabIndex = 9
         Me.Label4.Text = "Total"
@@ -125,7 +125,7 @@ Partial Class frmRRPosted
         'txtTotal
         '
         Me.txtTotal.ReadOnly = True
-        Me.txtTotal.Location = New System.Drawing.Point(680, 388)
+        Me.txtTotal.Location = New System.Drawing.Point(576, 388)
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(120, 20)
         Me.txtTotal.TabIndex = 10
@@ -134,7 +134,7 @@ Partial Class frmRRPosted
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(860, 420)
+        Me.ClientSize = New System.Drawing.Size(720, 420)
         Me.Controls.Add(Me.txtTotal)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Button2)
