@@ -1,6 +1,6 @@
 ''' <summary>
 ''' One mode of payment, new (txtNO enabled) or edited (txtNO locked); frmMPview fills it and
-''' reloads its list when it is active again.
+''' reloads its list when it is active again. Once saved, the code stays locked.
 ''' </summary>
 Public Class frmMP
 
@@ -23,7 +23,7 @@ Public Class frmMP
                 dao.executeSP(If(txtNO.Enabled, "MPADD", "MPUPDATE"), New Dictionary(Of String, Object) From {
                     {"@MPNO", txtNO.Text.ToUpper.Trim}, {"@DESCRIPT", txtDescript.Text.ToUpper.Trim}, {"@USERID", UserId}, {"@USERNAME", UserName}})
                 MsgBox("Mode of payment saved", MsgBoxStyle.Information)
-                Me.Close()
+                txtNO.Enabled = False
             Catch ex As Exception
                 MsgBox(ex.Message.ToString)
             End Try

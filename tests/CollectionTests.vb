@@ -368,7 +368,6 @@ Public Class CollectionTests
         MyProject.Forms.frmMP.txtDescript.Text = "again"
         MyProject.Forms.frmMP.Button1.PerformClick()
         Assert.Contains("Mode of payment code already is used", TestDb.Messages)
-        MyProject.Forms.frmMP.Close()
 
         TestDb.SignIn("CLERK", "CLERK")
         view.LoadMP()
