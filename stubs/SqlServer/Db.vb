@@ -13,12 +13,13 @@ Public Class Db
     Public Shared File As String
     Shared ReadOnly Procs As New ConcurrentDictionary(Of String, Proc)(StringComparer.OrdinalIgnoreCase)
     Shared ReadOnly Fallback As String() = {"INTEGER", "REAL", "TEXT", "BLOB"}
-    Public C As SqliteConnection
+    Public C As SqliteConnection, FmtOnly As Boolean, BulkTable As String
 
     Sub New()
         C = New SqliteConnection("Data Source=" & File & ";Pooling=False;Default Timeout=5")
         C.Open()
         Register(C)
+        C.CreateFunction("__trancount", Function() If(InTran, 1L, 0L), False)
         Exec("PRAGMA busy_timeout=5000")
         Exec("PRAGMA synchronous=NORMAL")
         Exec("CREATE TABLE IF NOT EXISTS __procs (name TEXT PRIMARY KEY COLLATE NOCASE, src TEXT)")
@@ -108,7 +109,10 @@ Public Class Db
     Sub RunStmt(t As List(Of Tok), pars As Dictionary(Of String, Object), w As TdsW, inProc As Boolean)
         Dim f = t(0).U, f2 = If(t.Count > 1, t(1).U, ""), dn As Byte = If(inProc, &HFF, &HFD)
         Select Case f
-            Case "SET", "USE", "PRINT", "RETURN", "GO", "DECLARE", "END" : Return
+            Case "SET"
+                If f2 = "FMTONLY" Then FmtOnly = t(2).W("ON")
+                Return
+            Case "USE", "PRINT", "RETURN", "GO", "DECLARE", "END" : Return
             Case "CREATE"
                 If f2 = "TABLE" Then
                     For Each s In CreateTable(t) : Exec(s) : Next
@@ -121,11 +125,21 @@ Public Class Db
                 End If
                 If IsProcDef(t) Then RunBatch(String.Join(" ", t.Select(Function(x) If(x.K = TK.Ident, "[" & x.T & "]", x.T))), pars, w, inProc) : Return
             Case "BEGIN" : Exec("BEGIN IMMEDIATE") : Return
+            Case "INSERT"
+                If f2 = "BULK" Then
+                    Dim i = 2
+                    BulkTable = LastName(t, i) : w.Done(dn, 0, 0, 0) : Return
+                End If
             Case "COMMIT", "ROLLBACK"
                 If InTran Then Exec(f)
                 Return
             Case "EXEC", "EXECUTE"
                 Dim i = 1, nm = LastName(t, i), args As New List(Of RpcParam)
+                If nm.Equals("sp_tablecollations_100", StringComparison.OrdinalIgnoreCase) Then
+                    Dim tn = Lex(Unq(t(i).T)), j = 0
+                    Query("SELECT cid + 1 AS colid, name, NULL AS collation1, NULL AS collation2 FROM pragma_table_info(@t)", New Dictionary(Of String, Object) From {{"@t", LastName(tn, j)}}, Nothing, w, &HFF, False) : w.ReturnStatus() : w.Done(&HFE, 1, 0, 0)
+                    Return
+                End If
                 While i < t.Count
                     Dim a As New RpcParam With {.Name = ""}
                     If t(i).K = TK.Param Then a.Name = t(i).T : i += 2
@@ -186,7 +200,7 @@ Public Class Db
             cols(i) = c
         Next
         Dim rows As New List(Of Object())
-        While r.Read()
+        While Not FmtOnly AndAlso r.Read()
             Dim v(n - 1) As Object
             r.GetValues(v)
             rows.Add(v)

@@ -122,6 +122,7 @@ Public Module Sql
                     Select Case k.T.ToUpperInvariant()
                         Case "@@IDENTITY" : o.Add("last_insert_rowid()")
                         Case "@@ROWCOUNT" : o.Add("changes()")
+                        Case "@@TRANCOUNT" : o.Add("__trancount()")
                         Case Else : o.Add(k.T.ToLowerInvariant())
                     End Select
                 Case TK.Ident

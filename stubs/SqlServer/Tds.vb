@@ -178,7 +178,8 @@ Public Class Session
                 Dim m = ReadMsg(typ, reset)
                 If m Is Nothing Then Exit Do
                 Dim w As New TdsW
-                If reset AndAlso db IsNot Nothing Then db.RollbackIfOpen() : w.Env(18, {}, {})
+                If reset AndAlso db IsNot Nothing Then db.RollbackIfOpen() : db.BulkTable = Nothing : w.Env(18, {}, {})
+                If db IsNot Nothing Then db.FmtOnly = False
                 Select Case typ
                     Case &H12 : Prelogin(w)
                     Case &H10
@@ -191,6 +192,12 @@ Public Class Session
                             w.Err(ex) : w.Done(&HFD, 2, 0, 0)
                         End Try
                     Case 3 : Rpc(m, w)
+                    Case 7
+                        Try
+                            w.Done(&HFD, &H10, 0, Bulk(m))
+                        Catch ex As Exception
+                            w.Err(ex) : w.Done(&HFD, 2, 0, 0)
+                        End Try
                     Case 14 : Tm(m, w)
                     Case 6 : w.Done(&HFD, &H20, 0, 0)
                     Case Else : Exit Do
@@ -286,6 +293,11 @@ Public Class Session
 
     ' A parameter's TYPE_INFO and value, as a .NET value.
     Shared Function ReadValue(m As Byte(), ByRef p As Integer) As Object
+        Return ReadData(m, p, ReadType(m, p))
+    End Function
+
+    ' A TYPE_INFO: the type byte, the scale, and whether the length is PLP or 2 bytes (else 1 byte).
+    Shared Function ReadType(m As Byte(), ByRef p As Integer) As (T As Byte, Sc As Integer, Plp As Boolean, U16 As Boolean)
         Dim t = m(p), sc = 0, plp = False, u16len = False
         p += 1
         Select Case t
@@ -295,6 +307,11 @@ Public Class Session
             Case &HA5, &HAD : plp = U16(m, p) = &HFFFF : p += 2 : u16len = True
             Case Else : Throw New SqlErr(50000, "Unsupported parameter type 0x" & t.ToString("X2") & ".")
         End Select
+        Return (t, sc, plp, u16len)
+    End Function
+
+    Shared Function ReadData(m As Byte(), ByRef p As Integer, ti As (T As Byte, Sc As Integer, Plp As Boolean, U16 As Boolean)) As Object
+        Dim t = ti.T, sc = ti.Sc, plp = ti.Plp, u16len = ti.U16
         Dim l As Integer
         If plp Then
             If BitConverter.ToInt64(m, p) = -1 Then p += 8 : Return DBNull.Value
@@ -345,6 +362,36 @@ Public Class Session
             Case &H24 : Return New Guid(b).ToString()
         End Select
         Return b
+    End Function
+
+    ' A bulk load after "insert bulk": COLMETADATA, ROW tokens and DONE; returns the rows inserted.
+    Function Bulk(m As Byte()) As Long
+        If db.BulkTable Is Nothing OrElse m.Length < 3 OrElse m(0) <> &H81 Then Throw New SqlErr(4804, "The bulk load has no insert bulk before it.")
+        Dim n = U16(m, 1), p = 3, tis(n - 1) As (T As Byte, Sc As Integer, Plp As Boolean, U16 As Boolean), names(n - 1) As String, rows = 0L
+        For i = 0 To n - 1
+            p += 6 : tis(i) = ReadType(m, p)
+            names(i) = Encoding.Unicode.GetString(m, p + 1, m(p) * 2) : p += 1 + m(p) * 2
+        Next
+        Dim tbl = db.BulkTable
+        db.BulkTable = Nothing
+        db.Exec("SAVEPOINT bulk")
+        Try
+            Using cmd = db.C.CreateCommand()
+                cmd.CommandText = "INSERT INTO " & Q(tbl) & " (" & String.Join(", ", names.Select(Function(x) Q(x))) & ") VALUES (" & String.Join(", ", names.Select(Function(x, i) "$" & i)) & ")"
+                For i = 0 To n - 1 : cmd.Parameters.Add(New SqliteParameter("$" & i, Nothing)) : Next
+                While p < m.Length AndAlso m(p) = &HD1
+                    p += 1
+                    For i = 0 To n - 1 : cmd.Parameters(i).Value = BindVal(ReadData(m, p, tis(i))) : Next
+                    rows += cmd.ExecuteNonQuery()
+                End While
+                If p < m.Length AndAlso m(p) <> &HFD Then Throw New SqlErr(4804, "Unsupported token 0x" & m(p).ToString("X2") & " in the bulk load.")
+            End Using
+            db.Exec("RELEASE bulk")
+            Return rows
+        Catch
+            db.Exec("ROLLBACK TO bulk") : db.Exec("RELEASE bulk")
+            Throw
+        End Try
     End Function
 
     ' Transaction manager requests: begin, commit, rollback.
