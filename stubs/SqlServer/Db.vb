@@ -149,9 +149,49 @@ Public Class Db
                 RunProc(nm, args, w) : w.ReturnStatus() : w.Done(&HFE, 1, 0, 0)
                 Return
         End Select
+        t = DateParams(t)
         Query(Rw(t, 0, t.Count), pars, If(f = "SELECT" OrElse f = "WITH", Hints(t), Nothing), w, dn,
               f = "INSERT" OrElse f = "UPDATE" OrElse f = "DELETE" OrElse f = "TRUNCATE")
     End Sub
+
+    ' SQL Server converts a value compared with a datetime column to datetime (the DAOs pass dates as
+    ' strings): "col op @p", "@p op col" and "col [NOT] BETWEEN @a AND @b" get the column's conversion,
+    ' for the columns declared datetime/date in the tables that the statement names.
+    Function DateParams(t As List(Of Tok)) As List(Of Tok)
+        If Not t.Any(Function(x) x.K = TK.Param AndAlso Not x.T.StartsWith("@@")) Then Return t
+        Dim dts As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        For j = 0 To t.Count - 2
+            If Not t(j).W("FROM", "JOIN", "UPDATE", "INTO", "DELETE") Then Continue For
+            Dim i = j + 1
+            While i + 2 < t.Count AndAlso t(i + 1).S(".") : i += 2 : End While
+            Using cmd = C.CreateCommand()
+                cmd.CommandText = "SELECT name, type FROM pragma_table_info($0)"
+                cmd.Parameters.AddWithValue("$0", t(i).T)
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        If ParseType(r.GetString(1)).Kind = K.Dt Then dts(r.GetString(0)) = r.GetString(1).ToLowerInvariant()
+                    End While
+                End Using
+            End Using
+        Next
+        If dts.Count = 0 Then Return t
+        Dim cmp = Function(k As Integer) k >= 0 AndAlso k < t.Count AndAlso t(k).K = TK.Sym AndAlso {"=", "<>", "!=", "<", ">", "<=", ">="}.Contains(t(k).T)
+        Dim col = Function(k As Integer) As String
+                      If k > 0 AndAlso t(k).W("NOT") Then k -= 1
+                      If k + 2 < t.Count AndAlso t(k + 1).S(".") Then k += 2
+                      Return If(k >= 0 AndAlso k < t.Count AndAlso (t(k).K = TK.Word OrElse t(k).K = TK.Ident), t(k).T, "")
+                  End Function
+        Dim res As New List(Of Tok)(t)
+        For j = 0 To t.Count - 1
+            If t(j).K <> TK.Param OrElse t(j).T.StartsWith("@@") Then Continue For
+            Dim c = ""
+            If cmp(j - 1) Then c = col(j - 2) Else If j >= 2 AndAlso t(j - 1).W("BETWEEN") Then c = col(j - 2)
+            If c = "" AndAlso j >= 4 AndAlso t(j - 1).W("AND") AndAlso t(j - 3).W("BETWEEN") Then c = col(j - 4)
+            If Not dts.ContainsKey(c) AndAlso cmp(j + 1) Then c = col(j + 2)
+            If dts.ContainsKey(c) Then res(j) = New Tok(TK.Word, "__cv('" & dts(c) & "', " & t(j).T.ToLowerInvariant() & ")")
+        Next
+        Return res
+    End Function
 
     Sub Query(sqlText As String, pars As Dictionary(Of String, Object), hints As Dictionary(Of String, String), w As TdsW, dn As Byte, dml As Boolean)
         Using cmd = C.CreateCommand()
