@@ -52,8 +52,10 @@ Public Class frmBrowseInvoice
     Sub Filter()
         Try
             Dim dv As New DataView(head)
+            ' Wildcards and brackets typed by the user are matched as plain characters.
+            Dim find As String = quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]"))
             For Each column As String In {"INVOICE", "CUSTCODE", "CUSTNAME", "SMCODE"}
-                dv.RowFilter = column & " LIKE '*" & quotErr(txtFind.Text.Trim) & "*'"
+                dv.RowFilter = column & " LIKE '*" & find & "*'"
                 If dv.Count > 0 Then Exit For
             Next
             dataHead.DataSource = dv

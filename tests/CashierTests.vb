@@ -110,6 +110,9 @@ Public Class CashierTests
             Assert.Equal({"SI6005", "SI6006"}, Column(.dataHead, "INVOICE"))
             Assert.Equal(2, .dataItem.RowCount)
 
+            .txtFind.Text = "C6*["
+            Assert.Empty(Column(.dataHead, "INVOICE"))
+            Assert.Empty(TestDb.Messages)
             .txtFind.Text = "C6C"
             Assert.Equal({"SI6006"}, Column(.dataHead, "INVOICE"))
             .Button3.PerformClick()
