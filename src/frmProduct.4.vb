@@ -686,6 +686,112 @@ Partial Public Class frmProduct
 
     End Sub
 
+    Private Sub txtScheme4_KeyDown(sender As Object, e As KeyEventArgs) Handles txtScheme4.KeyDown
+        If e.KeyCode = Keys.Down Then
+            txtLSCH4.Focus()
+        ElseIf e.KeyCode = Keys.Up Then
+            txtSM4.Focus()
+        ElseIf e.KeyCode = Keys.Enter Then
+            If txtScheme4.Text = "" Or txtScheme4.Text = "0" Then
+                'zero value for null
+                txtScheme4.Text = "0"
+                txtLSCH4.Text = "0"
+                txtSM4.Text = "0"
+            Else
+                'INPUTING MARKUP VALUE
+                MARKUP4()
+                txtLSCH4.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Sub txtSM_LostFocus(sender As Object, e As EventArgs) Handles txtSM1.LostFocus, txtSM2.LostFocus, txtSM3.LostFocus, txtSM4.LostFocus, txtScheme1.LostFocus, txtScheme2.LostFocus, txtScheme3.LostFocus, txtScheme4.LostFocus
+        ZeroOnLooseFocus(sender)
+    End Sub
+
+#End Region
+
+#Region "NUMBERS AND MOVES"
+    ''' <summary>
+    ''' A box left empty reads 0, so Save and Update1 can pass it through CDbl.
+    ''' </summary>
+    Private Sub ZeroOnLooseFocus(ByVal tb As TextBox)
+        If tb.Text.Trim = "" Then
+            tb.Text = "0"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Digits, control keys and one decimal point, as in the cost boxes.
+    ''' </summary>
+    Private Sub Amount_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSM1.KeyPress, txtSM2.KeyPress, txtSM3.KeyPress, txtSM4.KeyPress, txtScheme1.KeyPress, txtScheme2.KeyPress, txtScheme3.KeyPress, txtScheme4.KeyPress, txtLSCH1.KeyPress, txtLSCH2.KeyPress, txtLSCH3.KeyPress, txtLSCH4.KeyPress, txtBuffer.KeyPress
+        If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
+            e.Handled = False
+        ElseIf e.KeyChar = "."c Then
+            e.Handled = sender.Text.Contains(".")
+        Else
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enter and Down move to the next box, Up to the previous one.
+    ''' </summary>
+    Private Sub MoveOnKey(ByVal e As KeyEventArgs, ByVal previous As Control, ByVal nextBox As Control)
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
+            nextBox.Focus()
+        ElseIf e.KeyCode = Keys.Up Then
+            previous.Focus()
+        End If
+    End Sub
+
+    Private Sub txtDescription_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDescription.KeyDown
+        MoveOnKey(e, txtPCode, txtCCode)
+    End Sub
+
+    Private Sub txtLSCH1_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLSCH1.KeyDown
+        MoveOnKey(e, txtScheme1, txtSM2)
+    End Sub
+
+    Private Sub txtLSCH2_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLSCH2.KeyDown
+        MoveOnKey(e, txtScheme2, txtSM3)
+    End Sub
+
+    Private Sub txtLSCH3_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLSCH3.KeyDown
+        MoveOnKey(e, txtScheme3, txtSM4)
+    End Sub
+
+    Private Sub txtLSCH4_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLSCH4.KeyDown
+        MoveOnKey(e, txtScheme4, txtBarcode)
+    End Sub
+
+    Private Sub txtBarcode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBarcode.KeyDown
+        MoveOnKey(e, txtLSCH4, txtBarcodePcs)
+    End Sub
+
+    Private Sub txtBarcodePcs_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBarcodePcs.KeyDown
+        MoveOnKey(e, txtBarcode, txtSupplierPcode)
+    End Sub
+
+    Private Sub txtSupplierPcode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSupplierPcode.KeyDown
+        MoveOnKey(e, txtBarcodePcs, txtSupplierPname)
+    End Sub
+
+    Private Sub txtSupplierPname_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSupplierPname.KeyDown
+        MoveOnKey(e, txtSupplierPcode, txtBuffer)
+    End Sub
+
+    Private Sub txtBuffer_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBuffer.KeyDown
+        MoveOnKey(e, txtSupplierPname, Button1)
+    End Sub
+
+    Private Sub txtGood_KeyDown(sender As Object, e As KeyEventArgs) Handles txtGood.KeyDown
+        MoveOnKey(e, txtBarcode, txtBad)
+    End Sub
+
+    Private Sub txtBad_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBad.KeyDown
+        MoveOnKey(e, txtGood, txtBarcodePcs)
+    End Sub
 #End Region
 
 End Class
