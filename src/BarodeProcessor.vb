@@ -144,8 +144,8 @@ Public Class BarodeProcessor
         End If
 
         gridView.CurrentCell = gridView.Rows(index).Cells(fieldName)
-        gridView.BeginEdit(True)
         gridView.CurrentCell.Value += 1
+        gridView.BeginEdit(True)
         gridView.EndEdit()
     End Sub
     ''' <summary>
