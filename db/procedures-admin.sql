@@ -112,21 +112,6 @@ BEGIN
 END
 GO
 
--- Recomputes an invoice's sale totals from its items and carries the net sale to the loading
--- summary and the receivable.
-CREATE PROCEDURE FIXSALE @INV varchar(30)
-AS
-BEGIN
-    UPDATE SI_HEAD SET
-        TOTSALES = (SELECT ISNULL(SUM(TOT_PRICE), 0) FROM SI_ITEM WHERE INVOICE = @INV),
-        DISCSALE = (SELECT ISNULL(SUM(AMT_DISC), 0) FROM SI_ITEM WHERE INVOICE = @INV),
-        NETSALE = (SELECT ISNULL(SUM(TOT_PRICE), 0) - ISNULL(SUM(AMT_DISC), 0) FROM SI_ITEM WHERE INVOICE = @INV)
-    WHERE INVOICE = @INV;
-    UPDATE LS_HEAD SET NETSALE = (SELECT NETSALE FROM SI_HEAD WHERE INVOICE = @INV) WHERE INVOICE = @INV;
-    UPDATE ACC_MASTER_INVOICE SET NETSALE = (SELECT NETSALE FROM SI_HEAD WHERE INVOICE = @INV) WHERE INVOICE = @INV;
-END
-GO
-
 -- Posted sales lines of the dates, in the column order of EXPORT_SALES_TEMP.
 CREATE PROCEDURE exportselect @date1 datetime, @date2 datetime
 AS

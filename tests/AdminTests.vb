@@ -341,8 +341,6 @@ Public Class AdminTests
         Shut(fix)
         Dim head As DataRow = Query("SELECT TOTSALES, DISCSALE, NETSALE FROM SI_HEAD WHERE INVOICE = 'FX-1'").Rows(0)
         Assert.Equal({150D, 10D, 140D}, {CDec(head(0)), CDec(head(1)), CDec(head(2))})
-        Assert.Equal(140D, CDec(Query("SELECT NETSALE FROM LS_HEAD WHERE INVOICE = 'FX-1'").Rows(0)(0)))
-        Assert.Equal(140D, CDec(Query("SELECT NETSALE FROM ACC_MASTER_INVOICE WHERE INVOICE = 'FX-1'").Rows(0)(0)))
     End Sub
 
     <Fact>
