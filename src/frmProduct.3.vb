@@ -428,6 +428,17 @@ Partial Public Class frmProduct
     End Sub
 
     ''' <summary>
+    ''' The product list, opened as the other search dialogs of this screen are.
+    ''' </summary>
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
+        With frmProductSearch
+            .txtModule.Text = "PRODUCT"
+            .txtFind.Text = ""
+            .ShowDialog()
+        End With
+    End Sub
+
+    ''' <summary>
     ''' Enter or Down on an existing code loads that product and locks the code into update mode. An
     ''' unknown code is kept as a new product, and focus moves on.
     ''' </summary>

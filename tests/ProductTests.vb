@@ -57,6 +57,7 @@ Public Class ProductTests
     <Fact>
     Public Sub PasswordGateRefusesWrongPasswordAndOpensProductOnRight()
         Call New ProductDao2().updateProductPassword("OPEN1")
+        MyProject.Forms.frmProduct.Hide()
         Dim f = MyProject.Forms.frmPassword
         f.Show()
         f.txtPassword.Text = "open1"
@@ -170,5 +171,113 @@ Public Class ProductTests
         Dim p1 = New ProductDao2().getProduct("TTR001").Rows(0)
         Dim p2 = New ProductDao2().getProduct("TTR002").Rows(0)
         Assert.Equal({"TTR001 ITEM", "PTTR002"}, {p1("PNAME"), p2("BARCODE_PCS")})
+    End Sub
+
+    ''' <summary>Types a new product of supplier TPR on the product screen, as a user fills the boxes.</summary>
+    Private Shared Function NewProduct(ByVal pcode As String) As frmProduct
+        Supplier("TPR", "TPR001")
+        Exec("INSERT INTO UNIT (UCODE, DESCRIPTION) SELECT 'CS', 'CASE' WHERE NOT EXISTS (SELECT 1 FROM UNIT WHERE UCODE = 'CS')")
+        Exec("INSERT INTO UNIT (UCODE, DESCRIPTION) SELECT 'PC', 'PIECE' WHERE NOT EXISTS (SELECT 1 FROM UNIT WHERE UCODE = 'PC')")
+        Dim f = MyProject.Forms.frmProduct
+        f.Show()
+        f.Button3.PerformClick()
+        f.txtSPCode.Text = "tpr"
+        Key(f.txtSPCode, Keys.Enter)
+        If pcode <> "" Then f.txtPCode.Text = pcode
+        f.txtDescription.Text = "SOAP 100G"
+        f.txtUnitUse.Text = "CS" : f.txtCostuse.Text = "1200"
+        f.txtMFL.Text = "CS" : f.txtQTTCase.Text = "12"
+        f.txtMLS.Text = "PC" : f.txtQTYLoose.Text = "12"
+        f.txtSM1.Text = "25"
+        Key(f.txtSM1, Keys.Enter)
+        f.txtScheme2.Text = "130"
+        Key(f.txtScheme2, Keys.Enter)
+        Key(f.txtSM3, Keys.Enter)
+        Key(f.txtSM4, Keys.Enter)
+        f.txtBarcode.Text = "4801" & pcode
+        f.txtBarcodePcs.Text = "4802" & pcode
+        f.cboActivate.Checked = True
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ProductIsAddedFoundChangedAndDeleted()
+        Exec("DELETE FROM STOCKLEDGER WHERE PCODE LIKE 'TPR%'")
+        Dim f = NewProduct("")
+        Assert.Equal({"TPR TRADING", "TPR002", "100.00", "8.33"}, {f.txtSPname.Text, f.txtPCode.Text, f.txtCostFL.Text, f.txtCostLoose.Text})
+        Assert.Equal({"125.00", "10.41", "30", "10.83", "0"}, {f.txtScheme1.Text, f.txtLSCH1.Text, f.txtSM2.Text, f.txtLSCH2.Text, f.txtSM4.Text})
+        f.Button1.PerformClick()
+        Assert.Equal({"Record save"}, TestDb.Messages)
+        Assert.False(f.txtPCode.Enabled)
+        ' Found by either barcode, as a scan finds it.
+        For Each code As String In {"4801", "4802"}
+            Assert.Equal("TPR002", New ProductDao2().getProductCode(code).Rows(0)("PCODE"))
+        Next
+        f.Button3.PerformClick()
+        Exec("INSERT INTO STOCKLEDGER (PCODE, STOCK_TYPE, QTY) VALUES ('TPR002', 'GOOD', 36)")
+        f.txtPCode.Text = "tpr002"
+        Key(f.txtPCode, Keys.Enter)
+        Assert.Equal({"TPR002", "SOAP 100G", "125.00", "4801", "4802", "36.00", "ADMIN"}, {f.txtPCode.Text, f.txtDescription.Text, f.txtScheme1.Text, f.txtBarcode.Text, f.txtBarcodePcs.Text, f.txtGood.Text, f.txtCreateUserID.Text})
+        Assert.True(f.cboActivate.Checked)
+        f.txtDescription.Text = "SOAP 120G"
+        f.Button1.PerformClick()
+        Assert.Equal("Record updated", TestDb.Messages.Last)
+        Assert.Equal({"SOAP 120G", "ADMIN"}, {f.txtDescription.Text, f.txtUpdateuserID.Text})
+        f.Button2.PerformClick()
+        Assert.Equal("Unable to delete Pcode have entry in GL", TestDb.Messages.Last)
+        Exec("DELETE FROM STOCKLEDGER WHERE PCODE = 'TPR002'")
+        TestDb.Confirm = False
+        f.Button2.PerformClick()
+        Assert.True(recordexist("TPR002", "product", "pcode"))
+        TestDb.Confirm = True
+        f.Button2.PerformClick()
+        Assert.Equal("Record deleted", TestDb.Messages.Last)
+        Assert.False(recordexist("TPR002", "product", "pcode"))
+        Assert.True(f.txtPCode.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ProductSaveRefusesDuplicateCodeBadUnitAndHighMarkup()
+        Dim f = NewProduct("TPR001")
+        f.Button1.PerformClick()
+        Assert.Equal("Product code already used", TestDb.Messages.Last)
+        f.txtPCode.Text = "TPR009"
+        f.txtSM3.Text = "150"
+        f.Button1.PerformClick()
+        Assert.Equal("Unable to save, markup 3 is too high", TestDb.Messages.Last)
+        f.txtMLS.Text = "XX"
+        f.Button1.PerformClick()
+        Assert.Equal("Unable to save invalid MLS", TestDb.Messages.Last)
+        Assert.False(recordexist("TPR009", "product", "pcode"))
+    End Sub
+
+    <Fact>
+    Public Sub ProductTransferTabExportsByFilter()
+        Supplier("TPR", "TPR001", "TPR002")
+        Exec("UPDATE PRODUCT SET LOCKNA = '0' WHERE PCODE = 'TPR002'")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "syvanex-transfer")
+        IO.Directory.CreateDirectory(folder)
+        Dim f = MyProject.Forms.frmProduct
+        f.Show()
+        f.Control.SelectedTab = f.TabPage2
+        Assert.False(f.rbExcel.Enabled Or f.rbCompany.Enabled)
+        f.txtDestination.Text = folder
+        f.cboSupplier.SelectedIndex = -1
+        f.rbSupplier.Checked = True
+        f.Button9.PerformClick()
+        Assert.Equal("Supplier is required", TestDb.Messages.Last)
+        f.rbAll.Checked = True
+        f.cboSupplier.SelectedValue = "TPR"
+        Assert.True(f.rbSupplier.Checked)
+        f.Button9.PerformClick()
+        Assert.Equal("2 product(s) exported to " & IO.Path.Combine(folder, "PRODUCT_TPR.xml"), TestDb.Messages.Last)
+        f.rbAllInActive.Checked = True
+        f.Button9.PerformClick()
+        Dim ds As New DataSet
+        ds.ReadXml(IO.Path.Combine(folder, "PRODUCT_INACTIVE.xml"))
+        Dim codes = ds.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r("pcode").ToString).ToList
+        Assert.Contains("TPR002", codes)
+        Assert.DoesNotContain("TPR001", codes)
+        f.Control.SelectedTab = f.TabPage1
     End Sub
 End Class
