@@ -248,9 +248,9 @@ Public Class AdminTests
                      sales.Tables("sales").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName.ToUpper))
     End Sub
 
-    <Fact(Skip:="The SQL Server stand-in does not take SqlBulkCopy (TDS bulk load), which the sales import uses")>
+    <Fact>
     Public Sub ImportOfExportedSalesCarriesItsRowsAndDeleteByDateRemovesThem()
-        Dim day As New Date(2031, 3, 16)
+        Dim day As New Date(2031, 3, 18)
         AddInvoice("IMP-1", day, "1", 100D, 5D, 60D, 0D)
         AddInvoice("IMP-2", day, "1", 30D, 0D)
         Dim file As String = ExportDay(day)
