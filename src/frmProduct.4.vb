@@ -127,7 +127,7 @@ Partial Public Class frmProduct
                 txtBcode.Text = ""
                 BrandSearch()
             Else
-                If Not recordexist(txtBcode.Text.ToString.ToUpper.Trim, "category", "ccode") Then
+                If Not recordexist(txtBcode.Text.ToString.ToUpper.Trim, "brand", "bcode") Then
                     txtBcode.Text = ""
                     BrandSearch()
                 Else

@@ -203,7 +203,10 @@ Public Class ProductTests
     <Fact>
     Public Sub ProductIsAddedFoundChangedAndDeleted()
         Exec("DELETE FROM STOCKLEDGER WHERE PCODE LIKE 'TPR%'")
+        Exec("INSERT INTO BRAND (BCODE, BNAME) SELECT 'TBR', 'BRAND' WHERE NOT EXISTS (SELECT 1 FROM BRAND WHERE BCODE = 'TBR')")
         Dim f = NewProduct("")
+        f.txtBcode.Text = "TBR"
+        Key(f.txtBcode, Keys.Enter)
         Assert.Equal({"TPR TRADING", "TPR002", "100.00", "8.33"}, {f.txtSPname.Text, f.txtPCode.Text, f.txtCostFL.Text, f.txtCostLoose.Text})
         Assert.Equal({"125.00", "10.41", "30", "10.83", "0"}, {f.txtScheme1.Text, f.txtLSCH1.Text, f.txtSM2.Text, f.txtLSCH2.Text, f.txtSM4.Text})
         f.Button1.PerformClick()
@@ -217,7 +220,7 @@ Public Class ProductTests
         Exec("INSERT INTO STOCKLEDGER (PCODE, STOCK_TYPE, QTY) VALUES ('TPR002', 'GOOD', 36)")
         f.txtPCode.Text = "tpr002"
         Key(f.txtPCode, Keys.Enter)
-        Assert.Equal({"TPR002", "SOAP 100G", "125.00", "4801", "4802", "36.00", "ADMIN"}, {f.txtPCode.Text, f.txtDescription.Text, f.txtScheme1.Text, f.txtBarcode.Text, f.txtBarcodePcs.Text, f.txtGood.Text, f.txtCreateUserID.Text})
+        Assert.Equal({"TPR002", "SOAP 100G", "TBR", "125.00", "4801", "4802", "36.00", "ADMIN"}, {f.txtPCode.Text, f.txtDescription.Text, f.txtBcode.Text, f.txtScheme1.Text, f.txtBarcode.Text, f.txtBarcodePcs.Text, f.txtGood.Text, f.txtCreateUserID.Text})
         Assert.True(f.cboActivate.Checked)
         f.txtDescription.Text = "SOAP 120G"
         f.Button1.PerformClick()
