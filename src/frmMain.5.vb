@@ -114,7 +114,7 @@ Partial Public Class frmMain
         ' Dock Fill makes the tree take the whole panel once the others are hidden.
         tree7.Dock = DockStyle.Fill
     End Sub
-    Private Sub tree7_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs)
+    Private Sub tree7_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles tree7.NodeMouseClick
         Select Case e.Node.Text
             Case "Discount Type"
                 With frmDiscount

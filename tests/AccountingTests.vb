@@ -172,4 +172,79 @@ Public Class AccountingTests
         Assert.Equal("WRONG AMOUNT", row("CANCEL_REASON"))
         Assert.Equal("TYPO IN AMOUNT", row("CANCEL_REMARKS"))
     End Sub
+    <Fact>
+    Public Sub APostedSupplierAdjustmentCountsInTheSuppliersBalance()
+        Supplier("SP16")
+        Dim dao As New SupplierAdjustmentDao
+        ' As frmSupplierAdjustment's Save and Post do.
+        dao.deleteSupplierAdjustment("SA1601")
+        dao.saveSupplierAdjustment("SA1601", 1, "2031-03-05", "ADJUSTMENTS", "SA1601-1", "2031-03-05", "SP16", "DEBIT", "BO", "BAD ORDER", 300, "", "DM-1", "", False)
+        dao.saveSupplierAdjustment("SA1601", 2, "2031-03-05", "ADJUSTMENTS", "SA1601-2", "2031-03-05", "SP16", "CREDIT", "PA", "PRICE ADJ", 50, "", "", "", False)
+        Assert.Equal({"SA1601-1", "SA1601-2"}, Column(dao.getAdjustmentItems("SA1601"), "RECORD_ID"))
+        Assert.Contains("SA1601", Column(dao.getAdjustmentList(False), "REFERENCE_NO"))
+        F.frmReceivableDetails.Visible = True
+        F.frmReceivableDetails.cboSupplier.SelectedValue = "SP16"
+        F.frmReceivableDetails.Button2.PerformClick()
+        Assert.Equal("100.00", F.frmReceivableDetails.txtTotal.Text)
+
+        dao.postSupplierAdjustment("SA1601")
+        Assert.Contains("SA1601", Column(dao.getAdjustmentList(True), "REFERENCE_NO"))
+        F.frmReceivableDetails.Button2.PerformClick()
+        Assert.Equal("350.00", F.frmReceivableDetails.txtTotal.Text)
+        F.fromSupplierAR.Visible = True
+        F.fromSupplierAR.loadSummary()
+        Dim summary As DataTable = F.fromSupplierAR.Data.DataSource
+        Dim row = summary.Rows.Cast(Of DataRow).First(Function(r) r("SPCODE").ToString = "SP16")
+        Assert.Equal({400D, 50D, 350D}, {CDec(row("DEBIT")), CDec(row("CREDIT")), CDec(row("BALANCE"))})
+        Assert.Equal(3, CType(New SupplierAdjustmentDao().getARDetails("SP16"), DataTable).Rows.Count)
+
+        ' Reopened, it leaves the balance; a posted one is not deleted by a new save.
+        dao.reOpenSupplierAdjustment("SA1601")
+        F.frmReceivableDetails.Button2.PerformClick()
+        Assert.Equal("100.00", F.frmReceivableDetails.txtTotal.Text)
+        dao.postSupplierAdjustment("SA1601")
+        dao.deleteSupplierAdjustment("SA1601")
+        Assert.Equal(2, dao.getAdjustmentItems("SA1601").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ThePayablesOfACompanyAddUp()
+        Supplier("SP17", "PB1701:1000:1", "PB1702:500:2")
+        Exec("DELETE FROM COMPANY WHERE IDNO = 'C14'", "INSERT INTO COMPANY (IDNO, NAME) VALUES ('C14', 'COMPANY FOURTEEN')",
+             "DELETE FROM PURCHASE_BOOK WHERE REFERENCE_NO IN ('PB1703', 'PB1704')",
+             "INSERT INTO PURCHASE_BOOK (REFERENCE_NO, INVDATE, SPCODE, SPNAME, DELIVER_TO, PAYABLE, POSTED) VALUES ('PB1703', '2031-03-02', 'SP17', 'SUPPLIER SP17', 'C15', 250, 1)",
+             "INSERT INTO PURCHASE_BOOK (REFERENCE_NO, INVDATE, SPCODE, SPNAME, DELIVER_TO, PAYABLE, POSTED) VALUES ('PB1704', '2031-03-02', 'SP17', 'SUPPLIER SP17', 'C14', 900, 0)")
+        With F.frmPayablePerCompanyDetail
+            .Visible = True
+            .cboCompany.SelectedValue = "C14"
+            .cboSupplier.SelectedValue = "SP17"
+            .Button2.PerformClick()
+            Assert.Equal({"PB1701", "PB1702"}, Column(.Data.DataSource, "REFERENCE_NO"))
+            Assert.Equal("1,500.00", .txtTotal.Text)
+        End With
+        With F.frmPayablePerCompany
+            .Visible = True
+            .cboCompany.SelectedValue = "C14"
+            .Date1.Value = New Date(2031, 3, 31)
+            .Button2.PerformClick()
+            Dim t As DataTable = .Data.DataSource
+            Assert.Equal(1500D, CDec(t.Rows.Cast(Of DataRow).First(Function(r) r("SPCODE").ToString = "SP17")("PAYABLE")))
+            ' A cutoff before the second invoice leaves it out.
+            .Date1.Value = New Date(2031, 3, 1)
+            .Button2.PerformClick()
+            t = .Data.DataSource
+            Assert.Equal(1000D, CDec(t.Rows.Cast(Of DataRow).First(Function(r) r("SPCODE").ToString = "SP17")("PAYABLE")))
+        End With
+        With F.frmPayableAllCompany
+            .Visible = True
+            .Date1.Value = New Date(2031, 3, 31)
+            .Button2.PerformClick()
+            Dim t As DataTable = .Data.DataSource
+            Assert.Equal(1750D, CDec(t.Rows.Cast(Of DataRow).First(Function(r) r("SPCODE").ToString = "SP17")("PAYABLE")))
+        End With
+        F.frmSupplierAP.Visible = True
+        F.frmSupplierAP.loadSummary()
+        Dim ap As DataTable = F.frmSupplierAP.Data.DataSource
+        Assert.Equal({1500D, 250D}, ap.Rows.Cast(Of DataRow).Where(Function(r) r("SPCODE").ToString = "SP17").Select(Function(r) CDec(r("PAYABLE"))))
+    End Sub
 End Class
