@@ -165,3 +165,42 @@ INSERT INTO VIEW_MODULE_QUERY (VIEW_MODULE_QUERY_ID, VIEW_MODULE_ID, NAME, DESCR
     ('CASH002-2', 'CASH002', 'Deposited', 'Checks already deposited', 'SP', 'CASH002_LIST_DEPOSITED', 2),
     ('SCH001-1', 'SCH001', 'Stock checks', 'All stock checks', 'SP', 'SCH001_LIST', 1);
 GO
+
+-- Report definitions for the codes that frmReportViewer.setCode gets (frmMain.2, .4, .5). REPORT_FILE_NAME is the
+-- template in CR_Template without ".rpt"; the parameters are asked in the order of their rows.
+INSERT INTO REPORTS (CODE, REPORT_LABEL, REPORT_FILE_NAME, DESCRIPTION, SYSTEM_REQUIRED) VALUES
+    ('CNC001', 'Collection Projection Summary', 'COLLECTION_PROJECTION_SUMMARY', 'Invoices falling due in a date range', 1),
+    ('CNC002', 'Collection Projection Per Agent', 'COLLECTION_PROJECTION_AGENT', 'Invoices falling due in a date range, for one agent', 1),
+    ('CNC003', 'Sales vs Collection', 'SALES_VS_COLLECTION', 'Sales against collections in a date range', 1),
+    ('CNC004', 'Daily Blocking Activity', 'DAILY_BLOCKING_ACTIVITY', 'Customers blocked and unblocked on a day', 1),
+    ('WAB003', 'System Inventory', 'SYSTEM_INVENTORY', 'Stock on hand of a supplier''s products', 1),
+    ('WAB004', 'Packaging Summary', 'PACKAGING_SUMMARY', 'Cases and pieces loaded in a date range', 1),
+    ('PUR001', 'Product Barcode', 'PRODUCT_BARCODE', 'Barcodes of a supplier''s products', 1),
+    ('PUR002', 'Product Barcode & Price', 'PRODUCT_BARCODE_PRICE', 'Barcodes and prices of a supplier''s products', 1),
+    ('ACC001', 'DM Summary', 'DM_SUMMARY', 'Debit memos in a date range', 1),
+    ('ACC002', 'Purchase Invoice', 'PURCHASE_INVOICE', 'Purchase invoices of a supplier in a date range', 1),
+    ('ACC003', 'Cash Disbursement Summary', 'CASH_DISBURSEMENT_SUMMARY', 'Disbursements in a date range', 1),
+    ('ACC004', 'Cash Disbursement Detail', 'CASH_DISBURSEMENT_DETAIL', 'Disbursements in a date range, with their lines', 1),
+    ('ACC005', 'Check Summary', 'CHECK_SUMMARY', 'Checks issued in a date range', 1),
+    ('ACC007', 'Supplier SOA', 'SUPPLIER_SOA', 'Statement of account of a supplier', 1),
+    ('ACC008', 'Supplier Account Aging Summary', 'SUPPLIER_AGING_SUMMARY', 'Payables of all suppliers by age', 1),
+    ('ACC009', 'Supplier Account Aging', 'SUPPLIER_AGING', 'Payables of a supplier by age', 1),
+    ('CAS002', 'Daily Deposit Summary', 'DAILY_DEPOSIT_SUMMARY', 'Deposits of a day', 1),
+    ('CAS003', 'Deposit Summary', 'DEPOSIT_SUMMARY', 'Deposits in a date range', 1);
+INSERT INTO REPORT_PARAMETER (REPORT_ID, REPORT_CODE, PARAMETER_TYPE_ID, PARAMETER_NAME, PARAMETER_LABEL, DEFAULT_VALUE)
+    SELECT ID, CODE, 3, 'DATE1', 'Date from', '' FROM REPORTS
+    WHERE CODE IN ('CNC001', 'CNC002', 'CNC003', 'WAB004', 'ACC001', 'ACC002', 'ACC003', 'ACC004', 'ACC005', 'CAS003');
+INSERT INTO REPORT_PARAMETER (REPORT_ID, REPORT_CODE, PARAMETER_TYPE_ID, PARAMETER_NAME, PARAMETER_LABEL, DEFAULT_VALUE)
+    SELECT ID, CODE, 3, 'DATE1', 'Date', '' FROM REPORTS WHERE CODE IN ('CNC004', 'CAS002');
+INSERT INTO REPORT_PARAMETER (REPORT_ID, REPORT_CODE, PARAMETER_TYPE_ID, PARAMETER_NAME, PARAMETER_LABEL, DEFAULT_VALUE)
+    SELECT ID, CODE, 3, 'DATE1', 'As of', '' FROM REPORTS WHERE CODE IN ('ACC007', 'ACC008', 'ACC009');
+INSERT INTO REPORT_PARAMETER (REPORT_ID, REPORT_CODE, PARAMETER_TYPE_ID, PARAMETER_NAME, PARAMETER_LABEL, DEFAULT_VALUE)
+    SELECT ID, CODE, 3, 'DATE2', 'Date to', '' FROM REPORTS
+    WHERE CODE IN ('CNC001', 'CNC002', 'CNC003', 'WAB004', 'ACC001', 'ACC002', 'ACC003', 'ACC004', 'ACC005', 'CAS003');
+INSERT INTO REPORT_PARAMETER (REPORT_ID, REPORT_CODE, PARAMETER_TYPE_ID, PARAMETER_NAME, PARAMETER_LABEL, DEFAULT_VALUE)
+    SELECT ID, CODE, 6, 'SMCODE', 'Agent', '' FROM REPORTS WHERE CODE = 'CNC002';
+INSERT INTO REPORT_PARAMETER (REPORT_ID, REPORT_CODE, PARAMETER_TYPE_ID, PARAMETER_NAME, PARAMETER_LABEL, DEFAULT_VALUE)
+    SELECT ID, CODE, 4, 'SPCODE', 'Supplier', '' FROM REPORTS WHERE CODE IN ('WAB003', 'PUR001', 'PUR002', 'ACC002', 'ACC007', 'ACC009');
+INSERT INTO REPORT_PARAMETER (REPORT_ID, REPORT_CODE, PARAMETER_TYPE_ID, PARAMETER_NAME, PARAMETER_LABEL, DEFAULT_VALUE)
+    SELECT ID, CODE, 1, 'BANK_CODE', 'Bank', '' FROM REPORTS WHERE CODE IN ('ACC003', 'ACC004', 'ACC005');
+GO

@@ -1,0 +1,25 @@
+''' <summary>
+''' The sales of a day.
+''' </summary>
+Public Class frmDailySale
+    Dim rptUtil As New ReportUtil
+
+    Private Sub frmDailySale_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.MdiParent = frmMain
+        ReportUtil.FormatViewer(CR)
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Dim params As New Dictionary(Of String, Object)
+        params.Add("DATE1", Date1.Value.Date)
+        rptUtil.Generate("DAILY_SALE", params, CR)
+    End Sub
+
+    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
+        rptUtil.printToPrinter()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+End Class
