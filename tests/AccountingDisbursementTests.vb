@@ -1,8 +1,3 @@
-#If ACCOUNTING_DISBURSEMENT Then
-' DisbursementDao (and with it frmAccDisbursement, DisbursementAction, frmAccDisbursementUpdate and the
-' disbursement dialogs) waits for LogsDao; these tests come into the build with them: remove the #If
-' and its #End If.
-
 ''' <summary>
 ''' Cash disbursements (ACCT001) with their GL lines, status steps and logs, against the stand-in.
 ''' </summary>
@@ -149,4 +144,3 @@ Public Class AccountingDisbursementTests
         Assert.Equal("CR14", Rows("SELECT CANCEL_REASON FROM ACT_DISBURSEMENT WHERE REFERENCE = 'DB1411'").Rows(0)(0))
     End Sub
 End Class
-#End If
