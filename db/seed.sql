@@ -165,3 +165,7 @@ INSERT INTO VIEW_MODULE_QUERY (VIEW_MODULE_QUERY_ID, VIEW_MODULE_ID, NAME, DESCR
     ('CASH002-2', 'CASH002', 'Deposited', 'Checks already deposited', 'SP', 'CASH002_LIST_DEPOSITED', 2),
     ('SCH001-1', 'SCH001', 'Stock checks', 'All stock checks', 'SP', 'SCH001_LIST', 1);
 GO
+
+-- Warehouse personnel types (the pickers, checkers and auditor of a sales order).
+INSERT INTO WAREHOUSE_PERSONNEL_TYPE (ID, NAME) VALUES ('PICKER', 'Picker'), ('CHECKER', 'Checker'), ('AUDITOR', 'Auditor');
+GO

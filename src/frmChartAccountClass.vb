@@ -77,11 +77,6 @@ Public Class frmChartAccountClass
         crudAction.newEntry()
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim listView As GenericListView = ViewFactory.getChartAccountClassView()
-        listView.Visible = True
-        listView.BringToFront()
-    End Sub
 
     Public Sub DeleteFromList(keyValue As Object) Implements ICrudListEntryBridge.DeleteFromList
         ' The list can call this before the form has ever been shown, so Load may not have run;
