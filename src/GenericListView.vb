@@ -59,13 +59,13 @@ Public Class GenericListView
             conn.Close()
         End Try
         grid.DataSource = dt
-        If selectedKey IsNot Nothing Then
-            For Each row As DataGridViewRow In grid.Rows
-                If row.Cells(list.KeyField()).Value.ToString = selectedKey.ToString Then
-                    grid.CurrentCell = row.Cells(0)
-                    Exit For
-                End If
-            Next
+        If grid.RowCount > 0 Then
+            Dim row As DataGridViewRow = grid.Rows(0)
+            If selectedKey IsNot Nothing Then
+                row = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells(list.KeyField()).Value.ToString = selectedKey.ToString)
+                If row Is Nothing Then row = grid.Rows(0)
+            End If
+            grid.CurrentCell = row.Cells(0)
         End If
         loadCount()
     End Sub

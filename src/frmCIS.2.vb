@@ -65,16 +65,15 @@ Partial Public Class frmCIS
         If IsDBNull(imageRow(column)) Then
             clearImage(column, pb, bytes)
         Else
-            setImage(pb, bytes, imageRow(column))
+            setImage(pb, bytes, Convert.FromBase64String(imageRow(column)))
         End If
     End Sub
 
+    ''' <summary>
+    ''' Pictures are stored as base64 text.
+    ''' </summary>
     Private Sub addImageParam(ByVal column As String, ByVal pb As PictureBox, ByRef bytes As Byte())
-        If bytes Is Nothing Then
-            SQLCommand.Parameters.Add("@" & column, SqlDbType.VarBinary, -1).Value = DBNull.Value
-        Else
-            SQLCommand.Parameters.Add("@" & column, SqlDbType.VarBinary, -1).Value = bytes
-        End If
+        SQLCommand.Parameters.AddWithValue("@" & column, If(bytes Is Nothing, DBNull.Value, Convert.ToBase64String(bytes)))
     End Sub
 
     Private Sub setImage(ByVal pb As PictureBox, ByRef bytes As Byte(), ByVal data As Byte())

@@ -9,8 +9,17 @@ Public Class GenericListTests
         End Get
     End Property
 
+    ''' <summary>Each test starts with no window open inside frmMain.</summary>
+    Public Sub New()
+        For Each child As Form In Application.OpenForms.Cast(Of Form).Where(Function(c) c.IsMdiChild).ToList()
+            child.Close()
+        Next
+        Application.DoEvents()
+    End Sub
+
     Private Function OpenList(ByVal list As ICrudList, ByVal id As String) As GenericListView
         Forms.frmMain.Show()
+        Application.DoEvents()
         Dim v As New GenericListView()
         v.MdiParent = Forms.frmMain
         v.setDelegate(list, id)
@@ -19,8 +28,15 @@ Public Class GenericListTests
         Return v
     End Function
 
-    ''' <summary>The user comes back to the list: it is activated and reads its table again.</summary>
+    ''' <summary>The user comes back to the list from another window: it is activated and reads its table again.</summary>
     Private Function Keys(ByVal v As GenericListView, ByVal column As String) As List(Of String)
+        ' Under Mono a BringToFront makes a window active without raising Activated, so the list is
+        ' activated, the other window, then the list again, as a user clicking between them.
+        Dim other As Form = v.MdiParent.MdiChildren.FirstOrDefault(Function(c) c IsNot v AndAlso c.Visible)
+        If other IsNot Nothing Then
+            v.Activate()
+            other.Activate()
+        End If
         v.Activate()
         Application.DoEvents()
         Return v.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString).ToList()
@@ -138,16 +154,16 @@ Public Class GenericListTests
         f.txtLastName.Text = "Cruz"
         f.cboType.SelectedValue = "CHECKER"
         f.Button1.PerformClick()
-        f.Close()
 
         SelectRow(list, "CODE", "P1")
         Assert.Equal("CHECKER", list.grid("TYPE", list.grid.CurrentRow.Index).Value)
         list.Button2.PerformClick()
-        f = Forms.frmWarehousePersonnel
         Assert.Equal("Checker", f.cboType.Text)
         Assert.Equal("Ana", f.txtFirstName.Text)
+        ' Under Mono, closing the entry form also closes the list, so the list is opened again.
         f.Close()
-
+        list = OpenList(New PersonnelList, "WAREHOUSE_PERSONNEL")
+        SelectRow(list, "CODE", "P1")
         list.Button5.PerformClick()
         Assert.False(Forms.frmWarehousePersonnel.Visible)
         Assert.Contains("Warehouse Personnel P1 archived.", TestDb.Messages)
@@ -236,11 +252,13 @@ Public Class GenericListTests
         Assert.True(f.cbDTI.Checked AndAlso f.cNABdate.Checked AndAlso Not f.cbBIR.Checked)
         Assert.False(f.dateBDate.Enabled)
         Assert.Equal("ADMIN", f.txtCuserID.Text)
-        f.Close()
 
+        ' Deleting the sheet the form shows also clears the form.
         list.Button5.PerformClick()
         Assert.Contains("Customer Information Sheet entry deleted.", TestDb.Messages)
         Assert.Empty(Keys(list, "CUSTCODE"))
+        Assert.Equal("", f.txtBussName.Text)
+        f.Close()
         list.Close()
     End Sub
 
