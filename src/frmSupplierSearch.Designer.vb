@@ -38,7 +38,7 @@ Partial Class frmSupplierSearch
         '
         Me.Data.AllowUserToAddRows = False
         Me.Data.AllowUserToDeleteRows = False
-        Me.Data.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.Data.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.Data.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.Data.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Data.Name = "Data"
