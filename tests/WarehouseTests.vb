@@ -1,0 +1,242 @@
+''' <summary>
+''' Warehouse jobs through the program's forms and DAOs against the stand-in: receiving and its
+''' posting, stock transfer, the inventory schedule and count, inventory adjustment, stock check.
+''' Stock is read from PRODUCT (BALANCE good, BOBALANCE bad) and the ledger per location.
+''' </summary>
+Public Class WarehouseTests
+    ''' <summary>The screens are MDI children; they stay open between tests.</summary>
+    Public Sub New()
+        TestDb.Init()
+        If Not MyProject.Forms.frmMain.Visible Then MyProject.Forms.frmMain.Show()
+    End Sub
+
+    Private ReadOnly Property F As MyProject.MyForms
+        Get
+            Return MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared Sub Exec(ByVal ParamArray sqls() As String)
+        For Each s As String In sqls
+            Call New BaseDao().executeRawSql(s)
+        Next
+    End Sub
+
+    Private Shared Function Value(ByVal sql As String) As Object
+        Return New BaseDao().queryRawSql(sql).Rows(0)(0)
+    End Function
+
+    Private Shared Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(name).Value.ToString.Trim).ToList()
+    End Function
+
+    ''' <summary>Good and bad stock of a product: PRODUCT's balances, which the ledger must match.</summary>
+    Private Shared Function Stock(ByVal pcode As String) As Double()
+        Dim p = New BaseDao().queryRawSql("SELECT BALANCE, BOBALANCE, (SELECT SUM(QTY) FROM STOCKLEDGER WHERE PCODE = '" & pcode &
+            "' AND STOCK_TYPE = 'GOOD'), (SELECT SUM(QTY) FROM STOCKLEDGER WHERE PCODE = '" & pcode & "' AND STOCK_TYPE = 'BAD') FROM PRODUCT WHERE PCODE = '" & pcode & "'").Rows(0)
+        Assert.Equal(Val(p(0).ToString), Val(p(2).ToString))
+        Assert.Equal(Val(p(1).ToString), Val(p(3).ToString))
+        Return {Val(p(0).ToString), Val(p(1).ToString)}
+    End Function
+
+    Private Shared Function AtLocation(ByVal pcode As String, ByVal location As String, ByVal type As String) As Double
+        Return Val(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE PCODE = '" & pcode & "' AND LOCATION = '" & location & "' AND STOCK_TYPE = '" & type & "'").ToString)
+    End Function
+
+    ''' <summary>Products of 12 pieces a case (120 a case, 10 a piece), no stock; two locations.</summary>
+    Private Shared Sub Products(ByVal ParamArray codes() As String)
+        For Each c In codes
+            Exec("DELETE FROM PRODUCT WHERE PCODE = '" & c & "'", "DELETE FROM STOCKLEDGER WHERE PCODE = '" & c & "'", "DELETE FROM INVENTORY_ADJUSTMENT WHERE PCODE = '" & c & "'",
+                 "INSERT INTO PRODUCT (PCODE, PNAME, SPCODE, QTYLOOSE, COST_FL, COST_LS, BALANCE, BOBALANCE) VALUES ('" & c & "', 'ITEM " & c & "', 'SP12', 12, 120, 10, 0, 0)")
+        Next
+        Exec("DELETE FROM LOCATION WHERE CODE IN ('WH12A', 'WH12B')", "INSERT INTO LOCATION (CODE, DESCRIPTION) VALUES ('WH12A', 'MAIN'), ('WH12B', 'ANNEX')")
+    End Sub
+
+    Private Shared Sub AddLine(ByVal grid As DataGridView, ByVal ParamArray cells() As Object)
+        Dim t As DataTable = grid.DataSource
+        Dim r = t.NewRow()
+        For i = 0 To cells.Length - 1 Step 2
+            r(cells(i)) = cells(i + 1)
+        Next
+        t.Rows.Add(r)
+    End Sub
+
+    ''' <summary>Schedule open now (or closed), saved through its screen.</summary>
+    Private Sub Schedule(ByVal open As Boolean)
+        With F.frmInventorySchedule
+            .Visible = True
+            .dtFrom.Value = Now.AddDays(If(open, -1, -3))
+            .dtTo.Value = Now.AddDays(If(open, 1, -2))
+            .Button1.PerformClick()
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub APostedReceivingRaisesTheStockAtItsLocation()
+        Products("P12A", "P12B")
+        Exec("DELETE FROM RECEIVING WHERE INVOICE IN ('RC12001', 'RC12002')")
+        For Each line In {({"1", "P12A", "2", "3"}), ({"2", "P12B", "0", "5"})}
+            Call New BaseDao().executeSP("RECEIVING_ITEM_ADD", New Dictionary(Of String, Object) From {{"@INVOICE", "RC12001"}, {"@NUM", line(0)},
+                {"@INVDATE", "2031-04-01"}, {"@PODATE", "2031-03-30"}, {"@RECEIVING_TYPE", "GOOD"}, {"@PCODE", line(1)}, {"@CASE", line(2)},
+                {"@PCS", line(3)}, {"@USERID", "ADMIN"}, {"@USERNAME", "ADMINISTRATOR"}})
+        Next
+        Call New ReceivingDao().updateReceivingScanHeader("RC12001", "SP12", "SUPPLIER 12", "CITY", "COD", "SO12", New Date(2031, 3, 31), "PO12", "DR12", "GOOD", "WH12A")
+        With F.frmReceivingPost
+            .Visible = True
+            .txtNO.Text = "rc12001"
+            .LoadReceiving()
+            Assert.Equal({"P12A", "P12B"}, Column(.data, "PCODE"))
+            Assert.Equal("SP12 SUPPLIER 12", .txtSupplier.Text)
+            Assert.Equal("WH12A", .txtLocation.Text)
+            Assert.Equal("320.00", .txtTotal.Text)
+
+            TestDb.Confirm = False
+            .Button1.PerformClick()
+            Assert.Equal({0.0, 0.0}, Stock("P12A"))
+            TestDb.Confirm = True
+            .Button1.PerformClick()
+            Assert.Contains("Receiving posted", TestDb.Messages)
+            Assert.Equal({27.0, 0.0}, Stock("P12A"))
+            Assert.Equal({5.0, 0.0}, Stock("P12B"))
+            Assert.Equal(27.0, AtLocation("P12A", "WH12A", "GOOD"))
+
+            .txtNO.Text = "RC12001"
+            .Button1.PerformClick()
+            Assert.Contains("Receiving # RC12001 is already posted", TestDb.Messages)
+            .txtNO.Text = "RC12002"
+            .LoadReceiving()
+            Assert.Contains("Receiving # RC12002 not found", TestDb.Messages)
+            Assert.Equal({27.0, 0.0}, Stock("P12A"))
+        End With
+
+        Dim book = New ReceivingDao().getReceivingPurchaseBook("RC12001", "RC12001")
+        Assert.Equal({"PO12", "SP12", "SO12", "COD"}, {"PONO", "SPCODE", "SONO", "TERM"}.Select(Function(c) book.Rows(0)(c).ToString).ToArray())
+        Assert.Equal(320.0, CDbl(book.Rows(0)("TOTAL_AMOUNT")))
+        With F.frmReceivingPostView
+            .Visible = True
+            .refreshList()
+            Assert.Contains("RC12001", Column(.dataHead, "INVOICE"))
+            .dataHead.CurrentCell = .dataHead.Rows(Column(.dataHead, "INVOICE").IndexOf("RC12001")).Cells("INVOICE")
+            .Button2.PerformClick()
+        End With
+        Assert.Equal("RC12001", F.frmReceivingPosted.txtNo.Text)
+        Assert.Equal({"3", "5"}, Column(F.frmReceivingPosted.data, "PCS"))
+        Assert.Equal("320.00", F.frmReceivingPosted.txtTotal.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AStockTransferMovesStockBetweenLocations()
+        Products("P12C", "P12D")
+        Exec("DELETE FROM STOCK_TRANSFER WHERE REFERENCE IN ('ST12001', 'ST12002')", "DELETE FROM STOCK_TRANSFER_ITEM WHERE REFERENCE = 'ST12001'",
+             "INSERT INTO STOCKLEDGER (PCODE, MODULE, STOCK_TYPE, LOCATION, QTY) VALUES ('P12C', 'RECEIVING', 'GOOD', 'WH12A', 30), ('P12D', 'RECEIVING', 'GOOD', 'WH12A', 8)",
+             "UPDATE PRODUCT SET BALANCE = 30 WHERE PCODE = 'P12C'", "UPDATE PRODUCT SET BALANCE = 8 WHERE PCODE = 'P12D'")
+        With F.frmStockTransfer
+            .Visible = True
+            .LoadLocation()
+            .LoadDefault()
+            .txtNo.Text = "ST12001"
+            .cboFrom.Text = "WH12A"
+            .cboTo.Text = "WH12A"
+            AddLine(.data, "PCODE", "P12C", "CASE", 1, "PCS", 6)
+            AddLine(.data, "PCODE", "P12D", "CASE", 0, "PCS", 2)
+            .Button2.PerformClick()
+            Assert.Contains("Unable to transfer to the same location", TestDb.Messages)
+            .cboTo.Text = "WH12B"
+            .Button2.PerformClick()
+            Assert.Contains("Stock transfer saved", TestDb.Messages)
+            Assert.Equal({"18", "2"}, Column(.data, "QTY"))
+            .Button3.PerformClick()
+            Assert.Contains("Stock transfer posted", TestDb.Messages)
+        End With
+        Assert.Equal(12.0, AtLocation("P12C", "WH12A", "GOOD"))
+        Assert.Equal(18.0, AtLocation("P12C", "WH12B", "GOOD"))
+        Assert.Equal(2.0, AtLocation("P12D", "WH12B", "GOOD"))
+        Assert.Equal({30.0, 0.0}, Stock("P12C"))
+
+        With F.frmStockTransferPosted
+            .Visible = True
+            .txtNo.Text = "ST12001"
+            .LoadItem()
+            Assert.Equal("WH12B", .txtTo.Text)
+            Assert.Equal({"P12C", "P12D"}, Column(.data, "PCODE"))
+            .txtNo.Text = "ST12002"
+            .LoadItem()
+            Assert.Contains("No posted stock transfer # ST12002", TestDb.Messages)
+            Assert.Empty(Column(.data, "PCODE"))
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub AnAdjustmentChangesGoodAndBadStockOnlyWithTheRole()
+        Products("P12E")
+        TestDb.SignIn("CLERK", "CLERK")
+        Assert.False(New UserDao().canAdjustInvoice())
+        TestDb.SignIn("ADMIN", "ADMINISTRATOR")
+        Assert.True(New UserDao().canAdjustInvoice())
+        Call New InventoryDao().addAdjustment("P12E", "ITEM P12E", "SP12", 10, 4)
+        Call New InventoryDao().addAdjustment("P12E", "ITEM P12E", "SP12", -3, 0)
+        Assert.Equal({7.0, 4.0}, Stock("P12E"))
+        Assert.Equal(2.0, CDbl(Value("SELECT COUNT(*) FROM INVENTORY_ADJUSTMENT WHERE PCODE = 'P12E'")))
+        Assert.Equal(-3.0, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE PCODE = 'P12E' AND MODULE = 'LOST ADJUST'")))
+    End Sub
+
+    <Fact>
+    Public Sub ACountIsRefusedOutsideTheScheduleAndPostedInsideItSetsTheStock()
+        Products("P12F")
+        Exec("DELETE FROM INVENTORY_COUNT WHERE REFERENCE = 'IC12001'",
+             "INSERT INTO STOCKLEDGER (PCODE, MODULE, STOCK_TYPE, LOCATION, QTY) VALUES ('P12F', 'RECEIVING', 'GOOD', 'WH12A', 20), ('P12F', 'RECEIVING', 'GOOD', 'WH12B', 5)",
+             "UPDATE PRODUCT SET BALANCE = 25 WHERE PCODE = 'P12F'")
+        Schedule(False)
+        Assert.False(F.frmInventory.Schedule)
+        With F.frmInventory
+            .Visible = True
+            .txtNo.Text = "IC12001"
+            .cboLocation.Text = "WH12A"
+            AddLine(.data, "PCODE", "P12F", "GOOD", 17, "BAD", 2)
+            .Button2.PerformClick()
+            Assert.Contains("No Inventory schedule is set for this time", TestDb.Messages)
+            Assert.False(recordexist("IC12001", "INVENTORY_COUNT", "REFERENCE"))
+
+            Schedule(True)
+            Assert.True(.Schedule)
+            .Button2.PerformClick()
+            Assert.Contains("Inventory count saved", TestDb.Messages)
+            .Button3.PerformClick()
+            Assert.Contains("Inventory count posted", TestDb.Messages)
+        End With
+        Assert.Equal(17.0, AtLocation("P12F", "WH12A", "GOOD"))
+        Assert.Equal(5.0, AtLocation("P12F", "WH12B", "GOOD"))
+        Assert.Equal({22.0, 2.0}, Stock("P12F"))
+        With F.frmPostedInventory
+            .Visible = True
+            .txtNo.Text = "IC12001"
+            .LoadItem()
+            Assert.Equal("WH12A", .txtLocation.Text)
+            Assert.Equal({"17"}, Column(.data, "GOOD"))
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub AStockCheckIsListedAndDeleted()
+        Exec("DELETE FROM STOCK_CHECK WHERE REFERENCE IN ('SC12001', 'SC12002')",
+             "INSERT INTO STOCK_CHECK (REFERENCE, NUM, CHECK_DATE, PCODE, PNAME, LOCATION, SYSTEM_GOOD, PHYSICAL_GOOD) VALUES " &
+             "('SC12001', 1, '2031-05-01', 'P12A', 'ITEM P12A', 'WH12A', 10, 9), ('SC12001', 2, '2031-05-01', 'P12B', 'ITEM P12B', 'WH12A', 4, 4), " &
+             "('SC12002', 1, '2031-05-02', 'P12C', 'ITEM P12C', 'WH12B', 1, 1)")
+        Dim dao As New BaseDao
+        Dim listed = dao.querySP("SCH001_LIST").Select("REFERENCE = 'SC12001'")
+        Assert.Equal(2, CInt(listed(0)("ITEMS")))
+        Assert.Equal({"SC12002"}, dao.querySP("SCH001_SEARCH", New Dictionary(Of String, Object) From {{"@param", "p12c"}}).Rows.Cast(Of DataRow).Select(Function(r) r("REFERENCE").ToString).ToArray())
+        Assert.Equal({"P12A", "P12B"}, dao.querySP("SCH001_DETAIL", New Dictionary(Of String, Object) From {{"@param", "SC12001"}}).Rows.Cast(Of DataRow).Select(Function(r) r("PCODE").ToString).ToArray())
+
+        Dim action As New StockCheckAction
+        Assert.False(action.showNewButton())
+        TestDb.Confirm = False
+        Assert.False(action.actionDelete("SC12001"))
+        TestDb.Confirm = True
+        Assert.True(action.actionDelete("SC12001"))
+        Assert.Contains("Stock check entry deleted.", TestDb.Messages)
+        Assert.False(recordexist("SC12001", "STOCK_CHECK", "REFERENCE"))
+        Assert.False(action.actionDelete("SC12001"))
+        Assert.Contains("Unable to find record for stock check # SC12001", TestDb.Messages)
+    End Sub
+End Class
