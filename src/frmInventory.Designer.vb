@@ -87,9 +87,11 @@ Partial Class frmInventory
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.data.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.data.AllowUserToAddRows = False
+        Me.data.AllowUserToDeleteRows = False
         Me.data.Location = New System.Drawing.Point(12, 45)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(696, 330)
+        Me.data.Size = New System.Drawing.Size(676, 330)
         Me.data.TabIndex = 6
         '
         'Button1
@@ -136,7 +138,7 @@ Partial Class frmInventory
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(720, 420)
+        Me.ClientSize = New System.Drawing.Size(700, 420)
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)

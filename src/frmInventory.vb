@@ -39,6 +39,10 @@ Public Class frmInventory
     Sub LoadItem()
         Try
             table = dao.querySP("INVENTORY_COUNT_SELECT", New Dictionary(Of String, Object) From {{"@REFERENCE", no()}})
+            ' Lines are typed into blank rows (the grid adds none itself); blank rows are not saved.
+            For i As Integer = 1 To 30
+                table.Rows.Add(table.NewRow())
+            Next
             data.DataSource = table
             For Each col As String In {"REFERENCE", "COUNT_DATE", "LOCATION", "POSTED"}
                 data.Columns(col).Visible = False
@@ -55,9 +59,9 @@ Public Class frmInventory
                 MsgBox("Inventory count # " & no() & " is already posted", MsgBoxStyle.Exclamation)
             Else
                 LoadItem()
-                If table.Rows.Count > 0 Then
-                    date1.Value = table.Rows(0)("COUNT_DATE")
-                    cboLocation.Text = table.Rows(0)("LOCATION").ToString
+                If lines.Count > 0 Then
+                    date1.Value = lines(0)("COUNT_DATE")
+                    cboLocation.Text = lines(0)("LOCATION").ToString
                     txtNo.Enabled = False
                 End If
             End If

@@ -88,7 +88,7 @@ Partial Class frmPostedInventory
         Me.data.AllowUserToDeleteRows = False
         Me.data.Location = New System.Drawing.Point(12, 45)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(696, 330)
+        Me.data.Size = New System.Drawing.Size(676, 330)
         Me.data.TabIndex = 6
         '
         'Button1
@@ -105,7 +105,7 @@ Partial Class frmPostedInventory
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(720, 420)
+        Me.ClientSize = New System.Drawing.Size(700, 420)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.data)
         Me.Controls.Add(Me.txtLocation)

@@ -69,9 +69,9 @@ Partial Class frmReceiving
         '
         'txtNo
         '
-        Me.txtNo.Location = New System.Drawing.Point(82, 12)
+        Me.txtNo.Location = New System.Drawing.Point(92, 12)
         Me.txtNo.Name = "txtNo"
-        Me.txtNo.Size = New System.Drawing.Size(120, 20)
+        Me.txtNo.Size = New System.Drawing.Size(110, 20)
         Me.txtNo.TabIndex = 1
         '
         'Label2
@@ -86,7 +86,7 @@ Partial Class frmReceiving
         '
         Me.date1.CustomFormat = "MM/dd/yyyy"
         Me.date1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.date1.Location = New System.Drawing.Point(287, 12)
+        Me.date1.Location = New System.Drawing.Point(262, 12)
         Me.date1.Name = "date1"
         Me.date1.Size = New System.Drawing.Size(100, 20)
         Me.date1.TabIndex = 3
@@ -94,7 +94,7 @@ Partial Class frmReceiving
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(402, 15)
+        Me.Label3.Location = New System.Drawing.Point(377, 15)
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "Type"
         Me.Label3.TabIndex = 4
@@ -102,15 +102,15 @@ Partial Class frmReceiving
         'cboType
         '
         Me.cboType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboType.Location = New System.Drawing.Point(472, 12)
+        Me.cboType.Location = New System.Drawing.Point(417, 12)
         Me.cboType.Name = "cboType"
-        Me.cboType.Size = New System.Drawing.Size(80, 20)
+        Me.cboType.Size = New System.Drawing.Size(70, 20)
         Me.cboType.TabIndex = 5
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(567, 15)
+        Me.Label4.Location = New System.Drawing.Point(502, 15)
         Me.Label4.Name = "Label4"
         Me.Label4.Text = "Location"
         Me.Label4.TabIndex = 6
@@ -118,9 +118,9 @@ Partial Class frmReceiving
         'cboLocation
         '
         Me.cboLocation.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboLocation.Location = New System.Drawing.Point(637, 12)
+        Me.cboLocation.Location = New System.Drawing.Point(562, 12)
         Me.cboLocation.Name = "cboLocation"
-        Me.cboLocation.Size = New System.Drawing.Size(120, 20)
+        Me.cboLocation.Size = New System.Drawing.Size(110, 20)
         Me.cboLocation.TabIndex = 7
         '
         'Label5
@@ -133,9 +133,9 @@ Partial Class frmReceiving
         '
         'txtSupplierCode
         '
-        Me.txtSupplierCode.Location = New System.Drawing.Point(82, 40)
+        Me.txtSupplierCode.Location = New System.Drawing.Point(92, 40)
         Me.txtSupplierCode.Name = "txtSupplierCode"
-        Me.txtSupplierCode.Size = New System.Drawing.Size(120, 20)
+        Me.txtSupplierCode.Size = New System.Drawing.Size(110, 20)
         Me.txtSupplierCode.TabIndex = 9
         '
         'Label6
@@ -148,24 +148,24 @@ Partial Class frmReceiving
         '
         'txtSupplierName
         '
-        Me.txtSupplierName.Location = New System.Drawing.Point(287, 40)
+        Me.txtSupplierName.Location = New System.Drawing.Point(262, 40)
         Me.txtSupplierName.Name = "txtSupplierName"
-        Me.txtSupplierName.Size = New System.Drawing.Size(195, 20)
+        Me.txtSupplierName.Size = New System.Drawing.Size(230, 20)
         Me.txtSupplierName.TabIndex = 11
         '
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(497, 43)
+        Me.Label7.Location = New System.Drawing.Point(507, 43)
         Me.Label7.Name = "Label7"
         Me.Label7.Text = "Term"
         Me.Label7.TabIndex = 12
         '
         'txtTerm
         '
-        Me.txtTerm.Location = New System.Drawing.Point(567, 40)
+        Me.txtTerm.Location = New System.Drawing.Point(547, 40)
         Me.txtTerm.Name = "txtTerm"
-        Me.txtTerm.Size = New System.Drawing.Size(120, 20)
+        Me.txtTerm.Size = New System.Drawing.Size(110, 20)
         Me.txtTerm.TabIndex = 13
         '
         'Label8
@@ -178,24 +178,24 @@ Partial Class frmReceiving
         '
         'txtAddress
         '
-        Me.txtAddress.Location = New System.Drawing.Point(82, 68)
+        Me.txtAddress.Location = New System.Drawing.Point(92, 68)
         Me.txtAddress.Name = "txtAddress"
-        Me.txtAddress.Size = New System.Drawing.Size(330, 20)
+        Me.txtAddress.Size = New System.Drawing.Size(390, 20)
         Me.txtAddress.TabIndex = 15
         '
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(427, 71)
+        Me.Label9.Location = New System.Drawing.Point(497, 71)
         Me.Label9.Name = "Label9"
         Me.Label9.Text = "Ext Doc"
         Me.Label9.TabIndex = 16
         '
         'txtExtDoc
         '
-        Me.txtExtDoc.Location = New System.Drawing.Point(497, 68)
+        Me.txtExtDoc.Location = New System.Drawing.Point(557, 68)
         Me.txtExtDoc.Name = "txtExtDoc"
-        Me.txtExtDoc.Size = New System.Drawing.Size(120, 20)
+        Me.txtExtDoc.Size = New System.Drawing.Size(110, 20)
         Me.txtExtDoc.TabIndex = 17
         '
         'Label10
@@ -208,9 +208,9 @@ Partial Class frmReceiving
         '
         'txtSONo
         '
-        Me.txtSONo.Location = New System.Drawing.Point(82, 96)
+        Me.txtSONo.Location = New System.Drawing.Point(92, 96)
         Me.txtSONo.Name = "txtSONo"
-        Me.txtSONo.Size = New System.Drawing.Size(120, 20)
+        Me.txtSONo.Size = New System.Drawing.Size(110, 20)
         Me.txtSONo.TabIndex = 19
         '
         'Label11
@@ -225,7 +225,7 @@ Partial Class frmReceiving
         '
         Me.dtSODate.CustomFormat = "MM/dd/yyyy"
         Me.dtSODate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtSODate.Location = New System.Drawing.Point(287, 96)
+        Me.dtSODate.Location = New System.Drawing.Point(272, 96)
         Me.dtSODate.Name = "dtSODate"
         Me.dtSODate.Size = New System.Drawing.Size(100, 20)
         Me.dtSODate.TabIndex = 21
@@ -233,14 +233,14 @@ Partial Class frmReceiving
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(402, 99)
+        Me.Label12.Location = New System.Drawing.Point(387, 99)
         Me.Label12.Name = "Label12"
         Me.Label12.Text = "PO No"
         Me.Label12.TabIndex = 22
         '
         'txtPONo
         '
-        Me.txtPONo.Location = New System.Drawing.Point(472, 96)
+        Me.txtPONo.Location = New System.Drawing.Point(437, 96)
         Me.txtPONo.Name = "txtPONo"
         Me.txtPONo.Size = New System.Drawing.Size(80, 20)
         Me.txtPONo.TabIndex = 23
@@ -248,7 +248,7 @@ Partial Class frmReceiving
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(567, 99)
+        Me.Label13.Location = New System.Drawing.Point(532, 99)
         Me.Label13.Name = "Label13"
         Me.Label13.Text = "PO Date"
         Me.Label13.TabIndex = 24
@@ -257,7 +257,7 @@ Partial Class frmReceiving
         '
         Me.dtPODate.CustomFormat = "MM/dd/yyyy"
         Me.dtPODate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtPODate.Location = New System.Drawing.Point(637, 96)
+        Me.dtPODate.Location = New System.Drawing.Point(587, 96)
         Me.dtPODate.Name = "dtPODate"
         Me.dtPODate.Size = New System.Drawing.Size(100, 20)
         Me.dtPODate.TabIndex = 25
@@ -272,9 +272,9 @@ Partial Class frmReceiving
         '
         'txtBarcodeInput
         '
-        Me.txtBarcodeInput.Location = New System.Drawing.Point(82, 124)
+        Me.txtBarcodeInput.Location = New System.Drawing.Point(92, 124)
         Me.txtBarcodeInput.Name = "txtBarcodeInput"
-        Me.txtBarcodeInput.Size = New System.Drawing.Size(120, 20)
+        Me.txtBarcodeInput.Size = New System.Drawing.Size(110, 20)
         Me.txtBarcodeInput.TabIndex = 27
         '
         'btnScan
@@ -292,9 +292,11 @@ Partial Class frmReceiving
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.data.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.data.AllowUserToAddRows = False
+        Me.data.AllowUserToDeleteRows = False
         Me.data.Location = New System.Drawing.Point(12, 157)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(736, 278)
+        Me.data.Size = New System.Drawing.Size(676, 278)
         Me.data.TabIndex = 29
         '
         'Button1
@@ -351,7 +353,7 @@ Partial Class frmReceiving
         '
         Me.Label15.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(560, 451)
+        Me.Label15.Location = New System.Drawing.Point(500, 451)
         Me.Label15.Name = "Label15"
         Me.Label15.Text = "Total"
         Me.Label15.TabIndex = 35
@@ -360,7 +362,7 @@ Partial Class frmReceiving
         '
         Me.txtTotal.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTotal.ReadOnly = True
-        Me.txtTotal.Location = New System.Drawing.Point(628, 448)
+        Me.txtTotal.Location = New System.Drawing.Point(568, 448)
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(120, 20)
         Me.txtTotal.TabIndex = 36
@@ -369,7 +371,7 @@ Partial Class frmReceiving
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(760, 480)
+        Me.ClientSize = New System.Drawing.Size(700, 480)
         Me.Controls.Add(Me.txtTotal)
         Me.Controls.Add(Me.Label15)
         Me.Controls.Add(Me.Button5)

@@ -69,6 +69,10 @@ Public Class frmReceiving
     Public Sub LoadItem()
         Try
             table = dao.querySP("RECEIVING_SELECT_ITEM", New Dictionary(Of String, Object) From {{"@INVOICE", no()}})
+            ' Lines are typed into blank rows (the grid adds none itself); blank rows are not saved.
+            For i As Integer = 1 To 30
+                table.Rows.Add(table.NewRow())
+            Next
             data.DataSource = table
             For Each col As String In {"PNAME", "COST_FL", "COST_LS", "TOT_COST"}
                 data.Columns(col).ReadOnly = True

@@ -37,7 +37,7 @@ Partial Class frmReceivingPostView
         Me.dataHead.AllowUserToDeleteRows = False
         Me.dataHead.Location = New System.Drawing.Point(12, 17)
         Me.dataHead.Name = "dataHead"
-        Me.dataHead.Size = New System.Drawing.Size(696, 358)
+        Me.dataHead.Size = New System.Drawing.Size(676, 358)
         Me.dataHead.TabIndex = 0
         '
         'Button1
@@ -74,7 +74,7 @@ Partial Class frmReceivingPostView
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(720, 420)
+        Me.ClientSize = New System.Drawing.Size(700, 420)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)

@@ -126,7 +126,7 @@ Partial Class frmReceivingPosted
         Me.data.AllowUserToDeleteRows = False
         Me.data.Location = New System.Drawing.Point(12, 73)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(696, 302)
+        Me.data.Size = New System.Drawing.Size(676, 302)
         Me.data.TabIndex = 10
         '
         'Button1
@@ -143,7 +143,7 @@ Partial Class frmReceivingPosted
         '
         Me.Label6.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(520, 391)
+        Me.Label6.Location = New System.Drawing.Point(500, 391)
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Total"
         Me.Label6.TabIndex = 12
@@ -152,7 +152,7 @@ Partial Class frmReceivingPosted
         '
         Me.txtTotal.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTotal.ReadOnly = True
-        Me.txtTotal.Location = New System.Drawing.Point(588, 388)
+        Me.txtTotal.Location = New System.Drawing.Point(568, 388)
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(120, 20)
         Me.txtTotal.TabIndex = 13
@@ -161,7 +161,7 @@ Partial Class frmReceivingPosted
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(720, 420)
+        Me.ClientSize = New System.Drawing.Size(700, 420)
         Me.Controls.Add(Me.txtTotal)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.Button1)

@@ -131,7 +131,7 @@ Partial Class frmStockTransfer
         '
         Me.txtRemarks.Location = New System.Drawing.Point(502, 40)
         Me.txtRemarks.Name = "txtRemarks"
-        Me.txtRemarks.Size = New System.Drawing.Size(230, 20)
+        Me.txtRemarks.Size = New System.Drawing.Size(180, 20)
         Me.txtRemarks.TabIndex = 11
         '
         'data
@@ -140,9 +140,11 @@ Partial Class frmStockTransfer
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.data.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.data.AllowUserToAddRows = False
+        Me.data.AllowUserToDeleteRows = False
         Me.data.Location = New System.Drawing.Point(12, 73)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(696, 302)
+        Me.data.Size = New System.Drawing.Size(676, 302)
         Me.data.TabIndex = 12
         '
         'Button1
@@ -189,7 +191,7 @@ Partial Class frmStockTransfer
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(720, 420)
+        Me.ClientSize = New System.Drawing.Size(700, 420)
         Me.Controls.Add(Me.Button4)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)

@@ -52,6 +52,10 @@ Public Class frmStockTransfer
     Sub LoadItem()
         Try
             table = dao.querySP("STOCK_TRANSFER_SELECT_ITEM", New Dictionary(Of String, Object) From {{"@REFERENCE", no()}})
+            ' Lines are typed into blank rows (the grid adds none itself); blank rows are not saved.
+            For i As Integer = 1 To 30
+                table.Rows.Add(table.NewRow())
+            Next
             data.DataSource = table
             data.Columns("PNAME").ReadOnly = True
             data.Columns("QTY").ReadOnly = True
@@ -83,7 +87,7 @@ Public Class frmStockTransfer
             Dim code As String = Convert.ToString(data("PCODE", e.RowIndex).Value).ToUpper.Trim
             Dim product As DataTable = dao.querySP("WAREHOUSE_PRODUCT", New Dictionary(Of String, Object) From {{"@PCODE", code}})
             If product.Rows.Count = 0 And code <> "" Then MsgBox("Product code not found", MsgBoxStyle.Exclamation)
-            data("PCODE", e.RowIndex).Value = If(product.Rows.Count > 0, code, "")
+            If product.Rows.Count = 0 Then data("PCODE", e.RowIndex).Value = ""
             data("PNAME", e.RowIndex).Value = If(product.Rows.Count > 0, product.Rows(0)("PNAME").ToString, "")
         End If
     End Sub

@@ -128,7 +128,7 @@ Partial Class frmStockTransferPosted
         Me.txtRemarks.ReadOnly = True
         Me.txtRemarks.Location = New System.Drawing.Point(502, 40)
         Me.txtRemarks.Name = "txtRemarks"
-        Me.txtRemarks.Size = New System.Drawing.Size(230, 20)
+        Me.txtRemarks.Size = New System.Drawing.Size(180, 20)
         Me.txtRemarks.TabIndex = 11
         '
         'data
@@ -142,7 +142,7 @@ Partial Class frmStockTransferPosted
         Me.data.AllowUserToDeleteRows = False
         Me.data.Location = New System.Drawing.Point(12, 73)
         Me.data.Name = "data"
-        Me.data.Size = New System.Drawing.Size(696, 302)
+        Me.data.Size = New System.Drawing.Size(676, 302)
         Me.data.TabIndex = 12
         '
         'Button1
@@ -159,7 +159,7 @@ Partial Class frmStockTransferPosted
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(720, 420)
+        Me.ClientSize = New System.Drawing.Size(700, 420)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.data)
         Me.Controls.Add(Me.txtRemarks)

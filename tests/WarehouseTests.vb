@@ -52,13 +52,12 @@ Public Class WarehouseTests
         Exec("DELETE FROM LOCATION WHERE CODE IN ('WH12A', 'WH12B')", "INSERT INTO LOCATION (CODE, DESCRIPTION) VALUES ('WH12A', 'MAIN'), ('WH12B', 'ANNEX')")
     End Sub
 
+    ''' <summary>Fills the first blank line of an entry grid, as typing into it does.</summary>
     Private Shared Sub AddLine(ByVal grid As DataGridView, ByVal ParamArray cells() As Object)
-        Dim t As DataTable = grid.DataSource
-        Dim r = t.NewRow()
+        Dim r = CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow).First(Function(x) x("PCODE").ToString = "")
         For i = 0 To cells.Length - 1 Step 2
             r(cells(i)) = cells(i + 1)
         Next
-        t.Rows.Add(r)
     End Sub
 
     ''' <summary>Schedule open now (or closed), saved through its screen.</summary>
@@ -144,7 +143,7 @@ Public Class WarehouseTests
             .cboTo.Text = "WH12B"
             .Button2.PerformClick()
             Assert.Contains("Stock transfer saved", TestDb.Messages)
-            Assert.Equal({"18", "2"}, Column(.data, "QTY"))
+            Assert.Equal({"18", "2"}, Column(.data, "QTY").Take(2))
             .Button3.PerformClick()
             Assert.Contains("Stock transfer posted", TestDb.Messages)
         End With
