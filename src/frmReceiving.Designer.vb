@@ -353,7 +353,7 @@ Partial Class frmReceiving
         '
         Me.Label15.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(500, 451)
+        Me.Label15.Location = New System.Drawing.Point(525, 451)
         Me.Label15.Name = "Label15"
         Me.Label15.Text = "Total"
         Me.Label15.TabIndex = 35

@@ -154,7 +154,7 @@ Partial Class frmReceivingPost
         '
         Me.Label6.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(500, 391)
+        Me.Label6.Location = New System.Drawing.Point(525, 391)
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Total"
         Me.Label6.TabIndex = 13

@@ -53,6 +53,8 @@ Public Class frmStockTransfer
         Try
             table = dao.querySP("STOCK_TRANSFER_SELECT_ITEM", New Dictionary(Of String, Object) From {{"@REFERENCE", no()}})
             ' Lines are typed into blank rows (the grid adds none itself); blank rows are not saved.
+            table.Columns("CASE").DefaultValue = 0
+            table.Columns("PCS").DefaultValue = 0
             For i As Integer = 1 To 30
                 table.Rows.Add(table.NewRow())
             Next

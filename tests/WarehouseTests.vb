@@ -47,7 +47,7 @@ Public Class WarehouseTests
     Private Shared Sub Products(ByVal ParamArray codes() As String)
         For Each c In codes
             Exec("DELETE FROM PRODUCT WHERE PCODE = '" & c & "'", "DELETE FROM STOCKLEDGER WHERE PCODE = '" & c & "'", "DELETE FROM INVENTORY_ADJUSTMENT WHERE PCODE = '" & c & "'",
-                 "INSERT INTO PRODUCT (PCODE, PNAME, SPCODE, QTYLOOSE, COST_FL, COST_LS, BALANCE, BOBALANCE) VALUES ('" & c & "', 'ITEM " & c & "', 'SP12', 12, 120, 10, 0, 0)")
+                 "INSERT INTO PRODUCT (PCODE, PNAME, SPCODE, SPNAME, QTYLOOSE, COST_FL, COST_LS, BALANCE, BOBALANCE) VALUES ('" & c & "', 'ITEM " & c & "', 'SP12', 'SUPPLIER 12', 12, 120, 10, 0, 0)")
         Next
         Exec("DELETE FROM LOCATION WHERE CODE IN ('WH12A', 'WH12B')", "INSERT INTO LOCATION (CODE, DESCRIPTION) VALUES ('WH12A', 'MAIN'), ('WH12B', 'ANNEX')")
     End Sub
@@ -70,20 +70,57 @@ Public Class WarehouseTests
         End With
     End Sub
 
+    ''' <summary>Types a value into a grid cell and leaves it, as a user does.</summary>
+    Private Shared Sub TypeIn(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As String, ByVal text As String)
+        grid.CurrentCell = grid(col, row)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
+        c.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
     <Fact>
     Public Sub APostedReceivingRaisesTheStockAtItsLocation()
         Products("P12A", "P12B")
-        Exec("DELETE FROM RECEIVING WHERE INVOICE IN ('RC12001', 'RC12002')")
-        For Each line In {({"1", "P12A", "2", "3"}), ({"2", "P12B", "0", "5"})}
-            Call New BaseDao().executeSP("RECEIVING_ITEM_ADD", New Dictionary(Of String, Object) From {{"@INVOICE", "RC12001"}, {"@NUM", line(0)},
-                {"@INVDATE", "2031-04-01"}, {"@PODATE", "2031-03-30"}, {"@RECEIVING_TYPE", "GOOD"}, {"@PCODE", line(1)}, {"@CASE", line(2)},
-                {"@PCS", line(3)}, {"@USERID", "ADMIN"}, {"@USERNAME", "ADMINISTRATOR"}})
-        Next
-        Call New ReceivingDao().updateReceivingScanHeader("RC12001", "SP12", "SUPPLIER 12", "CITY", "COD", "SO12", New Date(2031, 3, 31), "PO12", "DR12", "GOOD", "WH12A")
-        With F.frmReceivingPost
+        Exec("UPDATE PRODUCT SET BARCODE = 'C12A' WHERE PCODE = 'P12A'", "DELETE FROM RECEIVING WHERE INVOICE IN ('RC12001', 'RC12002')",
+             "DELETE FROM SUPPLIER WHERE SPCODE = 'SP12'", "INSERT INTO SUPPLIER (SPCODE, SPNAME, ADDRESS, TERMS) VALUES ('SP12', 'SUPPLIER 12', 'CITY', 'COD')")
+        With F.frmReceiving
             .Visible = True
-            .txtNO.Text = "rc12001"
-            .LoadReceiving()
+            .txtNo.Enabled = True
+            .txtNo.Text = "rc12001"
+            Key(.txtNo, Keys.Enter)
+            .cboLocation.Text = "WH12A"
+            TypeIn(.data, 0, "PCODE", "p12a")
+            TypeIn(.data, 0, "CASE", "1")
+            TypeIn(.data, 0, "PCS", "3")
+            TypeIn(.data, 1, "PCODE", "P12B")
+            TypeIn(.data, 1, "PCS", "5")
+            Assert.Equal("ITEM P12A", .data("PNAME", 0).Value)
+            Assert.Equal("200.00", .txtTotal.Text)
+            .btnScan.PerformClick()
+            .txtBarcodeInput.Text = "C12A"
+            Key(.txtBarcodeInput, Keys.Enter)
+            Assert.Equal(2.0, CDbl(.data("CASE", 0).Value))
+            Assert.Equal("320.00", .txtTotal.Text)
+            .Button2.PerformClick()
+            Assert.Contains("Supplier code not found", TestDb.Messages)
+            .txtSupplierCode.Text = "sp12"
+            Key(.txtSupplierCode, Keys.Enter)
+            Assert.Equal("SUPPLIER 12", .txtSupplierName.Text)
+            .txtPONo.Text = "PO12"
+            .txtSONo.Text = "SO12"
+            .Button2.PerformClick()
+            Assert.Contains("Receiving saved", TestDb.Messages)
+            Assert.False(.txtNo.Enabled)
+            .Button4.PerformClick()
+            Assert.Contains("RC12001", Column(F.frmReceivingView.dataHead, "INVOICE"))
+            .Button3.PerformClick()
+        End With
+        With F.frmReceivingPost
+            Assert.Equal("RC12001", .txtNO.Text)
             Assert.Equal({"P12A", "P12B"}, Column(.data, "PCODE"))
             Assert.Equal("SP12 SUPPLIER 12", .txtSupplier.Text)
             Assert.Equal("WH12A", .txtLocation.Text)
@@ -168,15 +205,31 @@ Public Class WarehouseTests
     <Fact>
     Public Sub AnAdjustmentChangesGoodAndBadStockOnlyWithTheRole()
         Products("P12E")
-        TestDb.SignIn("CLERK", "CLERK")
-        Assert.False(New UserDao().canAdjustInvoice())
-        TestDb.SignIn("ADMIN", "ADMINISTRATOR")
-        Assert.True(New UserDao().canAdjustInvoice())
-        Call New InventoryDao().addAdjustment("P12E", "ITEM P12E", "SP12", 10, 4)
-        Call New InventoryDao().addAdjustment("P12E", "ITEM P12E", "SP12", -3, 0)
-        Assert.Equal({7.0, 4.0}, Stock("P12E"))
-        Assert.Equal(2.0, CDbl(Value("SELECT COUNT(*) FROM INVENTORY_ADJUSTMENT WHERE PCODE = 'P12E'")))
+        Call New InventoryDao().addAdjustment("P12E", "ITEM P12E", "SP12", 20, 0)
+        With F.frmInventoryAdjustment
+            .Show()
+            .txtPcode.Text = "p12e"
+            Key(.txtPcode, Keys.Enter)
+            Assert.Equal("ITEM P12E", .txtDescription.Text)
+            Assert.Equal("20.00", .txtGood.Text)
+            .txtAdjGood.Text = "-3"
+            .txtAdjBad.Text = "4"
+            Assert.Equal("17.00", .txtNewGood.Text)
+            .Button2.PerformClick()
+            Assert.Contains("Justification is required", TestDb.Messages)
+            .txtJustification.Text = "broken in the count"
+            TestDb.SignIn("CLERK", "CLERK")
+            .Button2.PerformClick()
+            Assert.Contains("Sorry, you don't have permission to adjust inventory.", TestDb.Messages)
+            Assert.Equal({20.0, 0.0}, Stock("P12E"))
+            TestDb.SignIn("ADMIN", "ADMINISTRATOR")
+            .Button2.PerformClick()
+            Assert.Contains("Record save", TestDb.Messages)
+            Assert.Equal("", .txtDescription.Text)
+        End With
+        Assert.Equal({17.0, 4.0}, Stock("P12E"))
         Assert.Equal(-3.0, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE PCODE = 'P12E' AND MODULE = 'LOST ADJUST'")))
+        Assert.Equal(4.0, CDbl(Value("SELECT BAD FROM INVENTORY_ADJUSTMENT WHERE PCODE = 'P12E' AND GOOD = -3")))
     End Sub
 
     <Fact>
