@@ -170,6 +170,7 @@ Public Class WarehouseTests
             .Visible = True
             .LoadLocation()
             .LoadDefault()
+            Assert.StartsWith("ST", .txtNo.Text)
             .txtNo.Text = "ST12001"
             .cboFrom.Text = "WH12A"
             .cboTo.Text = "WH12A"
