@@ -292,4 +292,20 @@ Public Class WarehouseTests
         Assert.False(action.actionDelete("SC12001"))
         Assert.Contains("Unable to find record for stock check # SC12001", TestDb.Messages)
     End Sub
+
+    <Fact>
+    Public Sub TheInventoryReportPerCompanyShowsTheTemplateOfTheStockType()
+        Exec("DELETE FROM SUPPLIER WHERE SPCODE = 'SP12'", "INSERT INTO SUPPLIER (SPCODE, SPNAME) VALUES ('SP12', 'SUPPLIER 12')")
+        With F.frmInventoryreportSP
+            .Visible = True
+            .cboSup.Text = "SP99"
+            .Button3.PerformClick()
+            Assert.Contains("Supplier code not found", TestDb.Messages)
+            .cboSup.Text = "sp12"
+            .cboType.Text = "BAD"
+            .Button3.PerformClick()
+            Assert.Contains("INVENTORY_BAD_PERSP.rpt", .CR.ReportText)
+            Assert.Contains("SP12", .CR.ReportText)
+        End With
+    End Sub
 End Class
