@@ -22,7 +22,7 @@ Partial Public Class frmReturn
             MsgBox("Error in  total cost. " & ex.Message.ToString)
         End Try
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Commits pending grid edits and drops rows marked deleted from ReturnDataTable.Rows, so
         ' the loop in save never reads a deleted row, which would throw.
         ReturnDataTable.AcceptChanges()
@@ -212,7 +212,7 @@ Partial Public Class frmReturn
         End Try
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
         If txtInvoiceNo.Text = "" Then
             MsgBox("Invoice is required", MsgBoxStyle.Exclamation)
@@ -231,7 +231,7 @@ Partial Public Class frmReturn
 
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         If txtInvoiceNo.Text = "" Then
             MsgBox("Invoice no is required", MsgBoxStyle.Exclamation)
         ElseIf txtCustCode.Text = "" Then
@@ -292,7 +292,7 @@ Partial Public Class frmReturn
         End If
     End Sub
 
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         With frmRuturnView
             .Visible = True
             .BringToFront()
@@ -300,7 +300,7 @@ Partial Public Class frmReturn
         End With
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Try
             ' Clears the number and re-enables the box, which puts the form back in new-return
             ' mode before the grid and header are reset.
@@ -408,7 +408,7 @@ Partial Public Class frmReturn
 
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 
         If txtInvoiceNo.Text = "" Then
             MsgBox("Invoice is required", MsgBoxStyle.Exclamation)

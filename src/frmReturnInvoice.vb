@@ -337,15 +337,15 @@ Public Class frmReturnInvoice
                 ' An empty or unknown code clears both code and reason, then opens the reason
                 ' search. The reason column is read-only and is filled only from RETURN_reason.
                 If Data(Data.Columns("r_code").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
-                    Data(Data.Columns("R_CODE").Index, Data.CurrentCell.RowIndex).Value = ""
-                    Data(Data.Columns("Reason").Index, Data.CurrentCell.RowIndex).Value = ""
+                    Data(Data.Columns("r_code").Index, Data.CurrentCell.RowIndex).Value = ""
+                    Data(Data.Columns("reason").Index, Data.CurrentCell.RowIndex).Value = ""
 
                     Call SearchReason()
 
                 ElseIf recordexist(Data(Data.Columns("r_code").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim, "RETURN_reason", "idno") = False Then
 
-                    Data(Data.Columns("R_CODE").Index, Data.CurrentCell.RowIndex).Value = ""
-                    Data(Data.Columns("Reason").Index, Data.CurrentCell.RowIndex).Value = ""
+                    Data(Data.Columns("r_code").Index, Data.CurrentCell.RowIndex).Value = ""
+                    Data(Data.Columns("reason").Index, Data.CurrentCell.RowIndex).Value = ""
                     Call SearchReason()
 
                 Else
@@ -363,18 +363,18 @@ Public Class frmReturnInvoice
                 .Item(Data.Columns("reason").Index, Data.CurrentCell.RowIndex).Value = ""
                 ' A blanked row gets today's date as MM/dd/yyyy text and zero amounts, not empty
                 ' values.
-                .Item(Data.Columns("INVDATE").Index, Data.CurrentCell.RowIndex).Value = Format(Date.Now, "MM/dd/yyyy")
-                .Item(Data.Columns("delDATE").Index, Data.CurrentCell.RowIndex).Value = Format(Date.Now, "MM/dd/yyyy")
+                .Item(Data.Columns("invdate").Index, Data.CurrentCell.RowIndex).Value = Format(Date.Now, "MM/dd/yyyy")
+                .Item(Data.Columns("deldate").Index, Data.CurrentCell.RowIndex).Value = Format(Date.Now, "MM/dd/yyyy")
                 .Item(Data.Columns("sm").Index, Data.CurrentCell.RowIndex).Value = ""
                 .Item(Data.Columns("smname").Index, Data.CurrentCell.RowIndex).Value = ""
                 .Item(Data.Columns("custcode").Index, Data.CurrentCell.RowIndex).Value = ""
                 .Item(Data.Columns("custname").Index, Data.CurrentCell.RowIndex).Value = ""
                 .Item(Data.Columns("city").Index, Data.CurrentCell.RowIndex).Value = ""
                 .Item(Data.Columns("province").Index, Data.CurrentCell.RowIndex).Value = ""
-                .Item(Data.Columns("NETAMOUNT").Index, Data.CurrentCell.RowIndex).Value = 0
-                .Item(Data.Columns("DISCOUNT").Index, Data.CurrentCell.RowIndex).Value = 0
-                .Item(Data.Columns("REMARKS").Index, Data.CurrentCell.RowIndex).Value = ""
-                .Item(Data.Columns("STATUS").Index, Data.CurrentCell.RowIndex).Value = ""
+                .Item(Data.Columns("netamount").Index, Data.CurrentCell.RowIndex).Value = 0
+                .Item(Data.Columns("discount").Index, Data.CurrentCell.RowIndex).Value = 0
+                .Item(Data.Columns("remarks").Index, Data.CurrentCell.RowIndex).Value = ""
+                .Item(Data.Columns("status").Index, Data.CurrentCell.RowIndex).Value = ""
             End With
         Catch ex As Exception
             MsgBox(ex.Message.ToString & " :BlankItem")
@@ -387,7 +387,7 @@ Public Class frmReturnInvoice
                     ' Compares against the current cell, so the answer is right only while the
                     ' invoice cell is the one being edited, as in CellEndEdit. The placeholder row
                     ' is included in the scan.
-                    If Data(Data.Columns("INVOICE").Index, r).Value = Data.CurrentCell.Value Then
+                    If Data(Data.Columns("invoice").Index, r).Value = Data.CurrentCell.Value Then
                         Return True
                     End If
                 End If
@@ -426,17 +426,17 @@ Public Class frmReturnInvoice
             If DR.HasRows = True Then
                 While DR.Read
                     With Data
-                        .Item(Data.Columns("INVOICE").Index, Data.CurrentCell.RowIndex).Value = DR.Item("INVOICE").ToString.ToUpper.Trim
-                        .Item(Data.Columns("INVDATE").Index, Data.CurrentCell.RowIndex).Value = DR.Item("INVDATE")
-                        .Item(Data.Columns("DELDATE").Index, Data.CurrentCell.RowIndex).Value = DR.Item("LOADDATE")
-                        .Item(Data.Columns("SM").Index, Data.CurrentCell.RowIndex).Value = DR.Item("SMCODE").ToString.ToUpper.Trim
-                        .Item(Data.Columns("SMNAME").Index, Data.CurrentCell.RowIndex).Value = DR.Item("SMNAME").ToString.ToUpper.Trim
-                        .Item(Data.Columns("CUSTCODE").Index, Data.CurrentCell.RowIndex).Value = DR.Item("CUSTCODE").ToString.ToUpper.Trim
-                        .Item(Data.Columns("CUSTNAME").Index, Data.CurrentCell.RowIndex).Value = DR.Item("CUSTNAME").ToString.ToUpper.Trim
-                        .Item(Data.Columns("CITY").Index, Data.CurrentCell.RowIndex).Value = DR.Item("CITY").ToString.ToUpper.Trim
-                        .Item(Data.Columns("PROVINCE").Index, Data.CurrentCell.RowIndex).Value = DR.Item("PROVINCE").ToString.ToUpper.Trim
-                        .Item(Data.Columns("NETAMOUNT").Index, Data.CurrentCell.RowIndex).Value = DR.Item("NETSALE").ToString.ToUpper.Trim
-                        .Item(Data.Columns("DIScount").Index, Data.CurrentCell.RowIndex).Value = DR.Item("DISCSALE").ToString.ToUpper.Trim
+                        .Item(Data.Columns("invoice").Index, Data.CurrentCell.RowIndex).Value = DR.Item("INVOICE").ToString.ToUpper.Trim
+                        .Item(Data.Columns("invdate").Index, Data.CurrentCell.RowIndex).Value = DR.Item("INVDATE")
+                        .Item(Data.Columns("deldate").Index, Data.CurrentCell.RowIndex).Value = DR.Item("LOADDATE")
+                        .Item(Data.Columns("sm").Index, Data.CurrentCell.RowIndex).Value = DR.Item("SMCODE").ToString.ToUpper.Trim
+                        .Item(Data.Columns("smname").Index, Data.CurrentCell.RowIndex).Value = DR.Item("SMNAME").ToString.ToUpper.Trim
+                        .Item(Data.Columns("custcode").Index, Data.CurrentCell.RowIndex).Value = DR.Item("CUSTCODE").ToString.ToUpper.Trim
+                        .Item(Data.Columns("custname").Index, Data.CurrentCell.RowIndex).Value = DR.Item("CUSTNAME").ToString.ToUpper.Trim
+                        .Item(Data.Columns("city").Index, Data.CurrentCell.RowIndex).Value = DR.Item("CITY").ToString.ToUpper.Trim
+                        .Item(Data.Columns("province").Index, Data.CurrentCell.RowIndex).Value = DR.Item("PROVINCE").ToString.ToUpper.Trim
+                        .Item(Data.Columns("netamount").Index, Data.CurrentCell.RowIndex).Value = DR.Item("NETSALE").ToString.ToUpper.Trim
+                        .Item(Data.Columns("discount").Index, Data.CurrentCell.RowIndex).Value = DR.Item("DISCSALE").ToString.ToUpper.Trim
                     End With
                 End While
             End If
@@ -475,7 +475,7 @@ Public Class frmReturnInvoice
             DR = SQLCommand.ExecuteReader
             If DR.HasRows Then
                 While DR.Read
-                    Data(Data.Columns("REASON").Index, Data.CurrentCell.RowIndex).Value = DR.Item("text").ToString.ToUpper.Trim
+                    Data(Data.Columns("reason").Index, Data.CurrentCell.RowIndex).Value = DR.Item("text").ToString.ToUpper.Trim
 
                 End While
             End If

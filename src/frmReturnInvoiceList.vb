@@ -1,0 +1,55 @@
+''' <summary>
+''' The return invoice references; View opens the selected one in frmReturnInvoice.
+''' </summary>
+Public Class frmReturnInvoiceList
+    Dim table As DataTable
+
+    Private Sub frmReturnInvoiceList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.MdiParent = frmMain
+    End Sub
+
+    Private Sub frmReturnInvoiceList_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        LoadList()
+    End Sub
+
+    Sub LoadList()
+        Try
+            table = New BaseDao().querySP("RETURN_INVOICE_LIST")
+            Filter()
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        End Try
+    End Sub
+
+    Sub Filter()
+        Dim find As String = quotErr(txtFind.Text.Trim)
+        Dim dv As New DataView(table)
+        dv.RowFilter = "IDNO like '*" & find & "*' OR DRIVERCODE like '*" & find & "*' OR DRIVERNAME like '*" & find & "*' OR STATUS like '*" & find & "*'"
+        data.DataSource = dv
+    End Sub
+
+    Private Sub txtFind_TextChanged(sender As Object, e As EventArgs) Handles txtFind.TextChanged
+        If table IsNot Nothing Then Filter()
+    End Sub
+
+    Private Function selected() As String
+        If data.CurrentRow Is Nothing Then Return ""
+        Return data.CurrentRow.Cells("IDNO").Value.ToString
+    End Function
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, data.CellDoubleClick
+        If selected() = "" Then Return
+        With frmReturnInvoice
+            .Visible = True
+            .BringToFront()
+            .txtNo.Text = selected()
+            .LoadUpdate()
+            .Loaditem()
+            .txtNo.Enabled = False
+        End With
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+End Class
