@@ -1,0 +1,306 @@
+Imports System.Reflection
+
+''' <summary>
+''' Warehouse and billing: returns, return invoices, spoilage, debit memos and loading summaries,
+''' driven through the program's own screens and actions.
+''' </summary>
+Public Class ReturnTests
+    Private ReadOnly dao As New BaseDao
+
+    Public Sub New()
+        TestDb.Init()
+        MyProject.Forms.frmMain.Show()
+        For Each sql As String In {
+            "INSERT INTO PRODUCT (PCODE, PNAME, QTYCASE, QTYLOOSE, COST_FL, COST_LS, SCHEME1, LSCH1, SCHEME2, LSCH2) SELECT 'T11P1', 'SOAP BAR', 12, 1, 120, 10, 150, 13, 140, 12 WHERE NOT EXISTS (SELECT 1 FROM PRODUCT WHERE PCODE = 'T11P1')",
+            "INSERT INTO PRODUCT (PCODE, PNAME, QTYCASE, QTYLOOSE, COST_FL, COST_LS, SCHEME1, LSCH1) SELECT 'T11P2', 'SHAMPOO', 24, 1, 240, 10, 300, 13 WHERE NOT EXISTS (SELECT 1 FROM PRODUCT WHERE PCODE = 'T11P2')",
+            "INSERT INTO SUPPLIER (SPCODE, SPNAME) SELECT 'T11S', 'SUPPLIER ONE' WHERE NOT EXISTS (SELECT 1 FROM SUPPLIER WHERE SPCODE = 'T11S')",
+            "INSERT INTO DRIVER (DRIVERCODE, DRIVERNAME) SELECT 'T11D', 'DRIVER ONE' WHERE NOT EXISTS (SELECT 1 FROM DRIVER WHERE DRIVERCODE = 'T11D')",
+            "INSERT INTO AGENT (SMCODE, SMNAME) SELECT 'T11A', 'AGENT ONE' WHERE NOT EXISTS (SELECT 1 FROM AGENT WHERE SMCODE = 'T11A')",
+            "INSERT INTO CUSTOMER (CUSTCODE, CUSTNAME) SELECT 'T11C', 'CUSTOMER ONE' WHERE NOT EXISTS (SELECT 1 FROM CUSTOMER WHERE CUSTCODE = 'T11C')",
+            "UPDATE PRODUCT SET BALANCE = 1000, BOBALANCE = 100 WHERE PCODE IN ('T11P1', 'T11P2')",
+            "DELETE FROM STOCKLEDGER WHERE REFERENCE LIKE 'T11-%'",
+            "DELETE FROM SPOILAGE WHERE INVOICE LIKE 'T11-%'", "DELETE FROM SPOILAGE_ITEM WHERE INVOICE LIKE 'T11-%'",
+            "DELETE FROM DM WHERE INVOICE LIKE 'T11-%'", "DELETE FROM DM_ITEM WHERE INVOICE LIKE 'T11-%'",
+            "DELETE FROM LS_HEAD WHERE LSNO LIKE 'T11-%'", "DELETE FROM ACC_MASTER_INVOICE WHERE INVOICE LIKE 'T11-%'",
+            "DELETE FROM SI_HEAD WHERE INVOICE LIKE 'T11-%'", "DELETE FROM CS WHERE INVOICE LIKE 'T11-%'"}
+            dao.executeRawSql(sql)
+        Next
+        For i As Integer = 1 To 5
+            dao.executeRawSql(String.Format("INSERT INTO SI_HEAD (INVOICE, CUSTCODE, SMCODE, TERM, DAYS, INVDATE, NETSALE, POSTED) " &
+                                            "VALUES ('T11-I{0}', 'T11C', 'T11A', 'COD', 7, '2026-01-0{0}', {0}00, '{1}')", i, If(i = 5, "0", "1")))
+        Next
+    End Sub
+
+    Private Shared Sub Key(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    Private Function Value(sql As String) As Object
+        Return dao.queryRawSql(sql).Rows(0)(0)
+    End Function
+
+    Private Function Stock(pcode As String, column As String) As Double
+        Return CDbl(Value("SELECT " & column & " FROM PRODUCT WHERE PCODE = '" & pcode & "'"))
+    End Function
+
+    ''' <summary>
+    ''' Types a line into an entry grid: the values go into a new row of its table (bound anew, as
+    ''' Mono's grid loses rows added to a bound table), then the grid ends the edit of each typed column.
+    ''' </summary>
+    Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
+        Dim t As DataTable = grid.DataSource
+        Dim r As DataRow = t.NewRow
+        For i As Integer = 0 To values.Length - 1 Step 2
+            r(values(i)) = values(i + 1)
+        Next
+        grid.DataSource = Nothing
+        t.Rows.Add(r)
+        grid.DataSource = t
+        For i As Integer = 0 To values.Length - 1 Step 2
+            EndEdit(grid, t.Rows.Count - 1, values(i))
+        Next
+    End Sub
+
+    Private Shared Sub EndEdit(grid As DataGridView, row As Integer, column As String)
+        Dim col As Integer = grid.Columns(column).Index
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
+    Private Shared Function Rows(grid As DataGridView) As Integer
+        Return grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    <Fact>
+    Public Sub ASpoilageIsSavedPostedAndLeavesTheGoodStock()
+        Dim f = MyProject.Forms.frmSpoilage
+        f.Visible = True
+        f.txtNo.Text = "T11-SP1"
+        Key(f.txtNo, Keys.Enter)
+        f.txtFormNo.Text = "F-1"
+        f.txtPreparedBy.Text = "ANA"
+        f.txtReceiveBy.Text = "BEN"
+        Line(f.data, "PCODE", "t11p1", "CASE", 1, "PCS", 2)
+        Line(f.data, "PCODE", "T11P2", "PCS", 5)
+        Assert.Equal("SOAP BAR", f.data.Rows(0).Cells("PNAME").Value)
+        Assert.Equal("190.00", f.txtTotal.Text)
+        f.Button1.PerformClick()
+        Assert.Contains("Record Save", TestDb.Messages)
+        Assert.False(f.txtNo.Enabled)
+        Assert.Equal(190D, CDbl(Value("SELECT SUM(TOT_COST) FROM SPOILAGE_ITEM WHERE INVOICE = 'T11-SP1'")))
+
+        ' Saved again with a changed header and one line less.
+        f.txtFormNo.Text = "F-2"
+        f.data.CurrentCell = f.data.Rows(0).Cells("PCODE")
+        CType(f.data.DataSource, DataTable).Rows(1).Delete()
+        f.Button1.PerformClick()
+        Assert.Equal("F-2", Value("SELECT FORMNO FROM SPOILAGE WHERE INVOICE = 'T11-SP1'"))
+        Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM SPOILAGE_ITEM WHERE INVOICE = 'T11-SP1'")))
+
+        f.Button3.PerformClick()
+        Dim post = MyProject.Forms.frmSpoilagePost
+        Assert.Contains("F-2", post.txtInfo.Text)
+        post.Button1.PerformClick()
+        Assert.Contains("Spoilage posted", TestDb.Messages)
+        Assert.Equal(986D, Stock("T11P1", "BALANCE"))
+        Assert.Equal(-14D, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE MODULE = 'SPOILAGE' AND REFERENCE = 'T11-SP1' AND STOCK_TYPE = 'GOOD'")))
+        post.Button1.PerformClick()
+        Assert.Contains("Spoilage # T11-SP1 is already posted", TestDb.Messages)
+        Assert.Equal(986D, Stock("T11P1", "BALANCE"))
+
+        Dim list = MyProject.Forms.frmSpoilagePostedView
+        list.Visible = True
+        list.LoadList()
+        list.txtFind.Text = "T11-SP1"
+        Assert.Equal(1, Rows(list.data))
+        list.Button1.PerformClick()
+        Dim posted = MyProject.Forms.frmSpoilagePosted
+        Assert.Equal(1, Rows(posted.data))
+        Assert.Equal("140.00", posted.txtTotal.Text)
+        f.Button2.PerformClick()
+        f.txtNo.Text = "T11-SP1"
+        Key(f.txtNo, Keys.Enter)
+        Assert.Contains("Spoilage # T11-SP1 is already posted", TestDb.Messages)
+        Assert.True(f.txtNo.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ASpoilageRefusesWhatItCannotSave()
+        Dim f = MyProject.Forms.frmSpoilage
+        f.Visible = True
+        f.Button2.PerformClick()
+        f.Button1.PerformClick()
+        f.txtNo.Text = "T11-SP2"
+        f.Button1.PerformClick()
+        Line(f.data, "PCODE", "NOPE", "CASE", 1)
+        Line(f.data, "PCODE", "T11P1")
+        f.Button1.PerformClick()
+        f.data.Rows(0).Cells("PCODE").Value = "T11P2"
+        f.Button1.PerformClick()
+        Assert.Equal({"Spoilage no is required", "Unable to save, no item found", "Product code not found",
+                      "Unable to save, blank row found", "Unable to save, no quantity for T11P1"}, TestDb.Messages)
+        f.Button3.PerformClick()
+        Assert.Contains("Spoilage does not exist, please save the record first", TestDb.Messages)
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM SPOILAGE WHERE INVOICE = 'T11-SP2'")))
+    End Sub
+
+    <Fact>
+    Public Sub ADebitMemoPostsAndReopensInsideOneTransaction()
+        Dim f = MyProject.Forms.frmDebitMemo
+        f.Visible = True
+        f.txtNo.Text = "T11-DM1"
+        Key(f.txtNo, Keys.Enter)
+        f.txtDMNo.Text = "DM-9"
+        f.txtSpCode.Text = "T11S"
+        f.txtSpName.Text = "SUPPLIER ONE"
+        f.cboStockType.Text = "BAD"
+        Line(f.data, "PCODE", "T11P1", "CASE", 2)
+        f.Button1.PerformClick()
+        Assert.Contains("Record Save", TestDb.Messages)
+        Assert.Equal("BAD", Value("SELECT STOCK_TYPE FROM DM WHERE INVOICE = 'T11-DM1'"))
+
+        ' A posting rolled back leaves the memo and the stock as they were.
+        OpenConn()
+        Dim tran = conn.BeginTransaction
+        Assert.True(New DMDao().postDM(conn, tran, "T11-DM1", "C", "A", "", 0))
+        tran.Rollback()
+        conn.Close()
+        Assert.Equal("0", Value("SELECT POSTED FROM DM WHERE INVOICE = 'T11-DM1'"))
+        Assert.Equal(100D, Stock("T11P1", "BOBALANCE"))
+
+        f.Button3.PerformClick()
+        Dim post = MyProject.Forms.frmDMPost
+        Assert.Contains("DM-9", post.txtInfo.Text)
+        post.txtApproveBy.Text = "boss"
+        post.txtDiscount.Text = "5"
+        post.Button1.PerformClick()
+        Assert.Contains("Debit memo posted", TestDb.Messages)
+        Assert.Equal(76D, Stock("T11P1", "BOBALANCE"))
+        Assert.Equal(1000D, Stock("T11P1", "BALANCE"))
+        Assert.Equal("BOSS", Value("SELECT APPROVEBY FROM DM WHERE INVOICE = 'T11-DM1' AND POSTED = '1' AND DISCOUNT = 5"))
+
+        Dim list = MyProject.Forms.frmDMPostedView
+        list.Visible = True
+        list.LoadList()
+        list.txtFind.Text = "DM-9"
+        Assert.Equal(1, Rows(list.data))
+        list.Button1.PerformClick()
+        Dim posted = MyProject.Forms.frmDMPosted
+        Assert.Contains("BOSS", posted.txtInfo.Text)
+        posted.Button1.PerformClick()
+        Assert.Contains("Debit memo reopened", TestDb.Messages)
+        Assert.Equal(100D, Stock("T11P1", "BOBALANCE"))
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM STOCKLEDGER WHERE REFERENCE = 'T11-DM1'")))
+
+        ' Reopened, it can change again.
+        Dim open = MyProject.Forms.frmDebitMemoView
+        open.Visible = True
+        open.LoadList()
+        open.txtFind.Text = "T11-DM1"
+        open.Button1.PerformClick()
+        Assert.False(f.txtNo.Enabled)
+        Assert.Equal("DM-9", f.txtDMNo.Text)
+        Assert.Equal(1, Rows(f.data))
+        f.txtSpCode.Text = "NOPE"
+        f.Button1.PerformClick()
+        Assert.Contains("Supplier code not found", TestDb.Messages)
+    End Sub
+
+    Private Function LoadingSummary(no As String, ParamArray invoices() As String) As frmLSPost
+        Dim f = MyProject.Forms.frmLSPost
+        f.Visible = True
+        f.Button3.PerformClick()
+        f.txtNo.Text = no
+        Key(f.txtNo, Keys.Enter)
+        f.txtDriverCode.Text = "t11d"
+        Key(f.txtDriverCode, Keys.Enter)
+        f.txtPlateNo.Text = "ABC 123"
+        For Each invoice In invoices
+            Line(f.data, "INVOICE", invoice)
+        Next
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ALoadingSummaryOfTwoInvoicesPostsAndOnlyAnUnpostedOneIsDeleted()
+        Dim f = LoadingSummary("T11-LS1", "t11-i1", "T11-I2")
+        Assert.Equal("DRIVER ONE", f.txtDriverName.Text)
+        Assert.Equal("T11-I1", f.data.Rows(0).Cells("INVOICE").Value)
+        Assert.Equal("T11C", f.data.Rows(0).Cells("CUSTCODE").Value)
+        Assert.Equal("300.00", f.txtTotal.Text)
+        f.Button1.PerformClick()
+        Assert.Contains("Record Save", TestDb.Messages)
+        Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM LS_HEAD WHERE LSNO = 'T11-LS1' AND DRIVERCODE = 'T11D' AND POSTED = '0'")))
+        Assert.Equal(1, dao.querySP("LS001_LIST").Select("LSNO = 'T11-LS1' AND INVOICES = 2").Length)
+        Assert.Equal(2, dao.querySP("LS001_DETAIL", New Dictionary(Of String, Object) From {{"@param", "T11-LS1"}}).Rows.Count)
+        Assert.Equal(1, dao.querySP("LS001_SEARCH", New Dictionary(Of String, Object) From {{"@param", "i2"}}).Select("LSNO = 'T11-LS1'").Length)
+
+        f.Button2.PerformClick()
+        Assert.Contains("Loading summary posted", TestDb.Messages)
+        Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM SI_HEAD WHERE INVOICE IN ('T11-I1', 'T11-I2') AND LOADED = '1'")))
+        Assert.Equal(200D, CDbl(Value("SELECT BALANCE FROM ACC_MASTER_INVOICE WHERE INVOICE = 'T11-I2'")))
+        Assert.Equal(1, dao.querySP("LS001_LIST_POSTED").Select("LSNO = 'T11-LS1'").Length)
+
+        Dim action As New LoadingSummaryAction
+        Assert.False(action.actionDelete("T11-LS1"))
+        Assert.Contains("Unable to delete, loading summary # T11-LS1 is already posted", TestDb.Messages)
+        action.actionView("T11-LS1")
+        Dim posted = MyProject.Forms.frmLSPosted
+        Assert.Equal(2, Rows(posted.data))
+        Assert.Contains("ABC 123", posted.txtInfo.Text)
+
+        ' Reopened, the receivables go and the summary can be deleted.
+        posted.Button1.PerformClick()
+        Assert.Contains("Loading summary reopened", TestDb.Messages)
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM ACC_MASTER_INVOICE WHERE INVOICE IN ('T11-I1', 'T11-I2')")))
+        action.actionView("T11-LS1")
+        Assert.False(f.txtNo.Enabled)
+        Assert.Equal(2, Rows(f.data))
+        TestDb.Confirm = False
+        Assert.False(action.actionDelete("T11-LS1"))
+        TestDb.Confirm = True
+        Assert.True(action.actionDelete("T11-LS1"))
+        Assert.False(action.actionDelete("T11-LS1"))
+        Assert.Equal("Loading summary entry deleted.", TestDb.Messages(TestDb.Messages.Count - 2))
+        Assert.Equal("Unable to find record for loading summary number T11-LS1", TestDb.Messages.Last)
+        action.actionNew()
+        Assert.True(f.txtNo.Enabled)
+        Assert.Equal(0, Rows(f.data))
+    End Sub
+
+    <Fact>
+    Public Sub ALoadingSummaryTakesOnlyPostedInvoicesNotLoadedElsewhere()
+        Dim f = LoadingSummary("T11-LS2", "T11-I3")
+        f.Button1.PerformClick()
+        TestDb.Messages.Clear()
+        LoadingSummary("T11-LS3", "T11-I3", "T11-I5", "NONE", "T11-I4", "T11-I4")
+        Assert.Equal({"Invoice already in loading summary # T11-LS2", "Invoice not yet posted", "Invoice not found", "Invoice already in the list"}, TestDb.Messages)
+        f.Button1.PerformClick()
+        Assert.Contains("Unable to save, blank row found", TestDb.Messages)
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM LS_HEAD WHERE LSNO = 'T11-LS3'")))
+    End Sub
+
+    <Fact>
+    Public Sub AnInvoiceReturnsFromItsLoadingSummaryUnlessCollected()
+        Dim f = LoadingSummary("T11-LS4", "T11-I1", "T11-I2")
+        f.Button1.PerformClick()
+        f.Button2.PerformClick()
+        dao.executeRawSql("INSERT INTO CS (CSNO, NUM, INVOICE, CASH) VALUES ('T11-CS', 1, 'T11-I2', 10)")
+        Dim c = MyProject.Forms.frmCancelLoading
+        c.Visible = True
+        c.txtInvoice.Text = "T11-I2"
+        c.Button1.PerformClick()
+        c.txtInvoice.Text = "T11-I3"
+        c.Button1.PerformClick()
+        c.txtInvoice.Text = "t11-i1"
+        Key(c.txtInvoice, Keys.Enter)
+        Assert.Contains("LS T11-LS4", c.txtInfo.Text)
+        c.Button1.PerformClick()
+        Assert.Equal({"Unable to return, invoice has entry in collection", "Invoice not Loaded or not posted to loading summary",
+                      "Return invoice # T11-I1 from its loading summary?", "Invoice returned from loading summary"}, TestDb.Messages.Skip(TestDb.Messages.Count - 4))
+        Assert.StartsWith("Not loaded", c.txtInfo.Text)
+        Assert.Equal("0", Value("SELECT LOADED FROM SI_HEAD WHERE INVOICE = 'T11-I1'"))
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM ACC_MASTER_INVOICE WHERE INVOICE = 'T11-I1'")))
+        Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM LS_HEAD WHERE LSNO = 'T11-LS4'")))
+    End Sub
+End Class
