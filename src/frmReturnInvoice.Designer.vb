@@ -75,7 +75,6 @@ Partial Class frmReturnInvoice
         'Data
         '
         Me.Data.AllowUserToOrderColumns = True
-        Me.Data.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.Data.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.Data.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Data.Location = New System.Drawing.Point(0, 0)

@@ -17,12 +17,15 @@ Public Class ReturnTests
             "INSERT INTO DRIVER (DRIVERCODE, DRIVERNAME) SELECT 'T11D', 'DRIVER ONE' WHERE NOT EXISTS (SELECT 1 FROM DRIVER WHERE DRIVERCODE = 'T11D')",
             "INSERT INTO AGENT (SMCODE, SMNAME) SELECT 'T11A', 'AGENT ONE' WHERE NOT EXISTS (SELECT 1 FROM AGENT WHERE SMCODE = 'T11A')",
             "INSERT INTO CUSTOMER (CUSTCODE, CUSTNAME) SELECT 'T11C', 'CUSTOMER ONE' WHERE NOT EXISTS (SELECT 1 FROM CUSTOMER WHERE CUSTCODE = 'T11C')",
+            "INSERT INTO RETURN_REASON (IDNO, TEXT) SELECT 'T11R', 'Store closed' WHERE NOT EXISTS (SELECT 1 FROM RETURN_REASON WHERE IDNO = 'T11R')",
+            "UPDATE PRODUCT SET BARCODE = 'B-T11P1' WHERE PCODE = 'T11P1'",
             "UPDATE PRODUCT SET BALANCE = 1000, BOBALANCE = 100 WHERE PCODE IN ('T11P1', 'T11P2')",
             "DELETE FROM STOCKLEDGER WHERE REFERENCE LIKE 'T11-%'",
             "DELETE FROM SPOILAGE WHERE INVOICE LIKE 'T11-%'", "DELETE FROM SPOILAGE_ITEM WHERE INVOICE LIKE 'T11-%'",
             "DELETE FROM DM WHERE INVOICE LIKE 'T11-%'", "DELETE FROM DM_ITEM WHERE INVOICE LIKE 'T11-%'",
             "DELETE FROM LS_HEAD WHERE LSNO LIKE 'T11-%'", "DELETE FROM ACC_MASTER_INVOICE WHERE INVOICE LIKE 'T11-%'",
-            "DELETE FROM SI_HEAD WHERE INVOICE LIKE 'T11-%'", "DELETE FROM CS WHERE INVOICE LIKE 'T11-%'"}
+            "DELETE FROM SI_HEAD WHERE INVOICE LIKE 'T11-%'", "DELETE FROM CS WHERE INVOICE LIKE 'T11-%'",
+            "DELETE FROM RETURNS WHERE INVOICE LIKE 'T11-%'", "DELETE FROM RETURN_INVOICE WHERE IDNO LIKE 'T11-%'"}
             dao.executeRawSql(sql)
         Next
         For i As Integer = 1 To 5
@@ -65,6 +68,18 @@ Public Class ReturnTests
         Dim col As Integer = grid.Columns(column).Index
         grid.CurrentCell = grid.Rows(row).Cells(col)
         GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
+    ''' <summary>Runs the action once the form shows, as a user answers a dialog that ShowDialog waits for.</summary>
+    Private Shared Sub WhenShown(form As Form, action As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               If form.Visible Then
+                                   t.Stop()
+                                   action()
+                               End If
+                           End Sub
+        t.Start()
     End Sub
 
     Private Shared Function Rows(grid As DataGridView) As Integer
@@ -302,5 +317,196 @@ Public Class ReturnTests
         Assert.Equal("0", Value("SELECT LOADED FROM SI_HEAD WHERE INVOICE = 'T11-I1'"))
         Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM ACC_MASTER_INVOICE WHERE INVOICE = 'T11-I1'")))
         Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM LS_HEAD WHERE LSNO = 'T11-LS4'")))
+    End Sub
+
+    Private Function NewReturn(invoice As String) As frmReturn
+        Dim f = MyProject.Forms.frmReturn
+        f.Visible = True
+        f.Button5.PerformClick()
+        f.txtInvoiceNo.Text = invoice
+        Key(f.txtInvoiceNo, Keys.Enter)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub AReturnIsSavedPostedAndPutsItsQuantitiesBackInStock()
+        Dim f = NewReturn("T11-I1")
+        Assert.Equal("CUSTOMER ONE", f.txtCustName.Text)
+        Assert.Equal("T11A", f.txtSMCode.Text)
+        Assert.Equal("01/01/2026", f.txtINVdate.Text)
+        f.txtDriverCode.Text = "T11D"
+        f.txtRSNo.Text = "RS-1"
+        f.txtRMSNo.Text = "RMS-1"
+        Line(f.ReturnDataGridView, "PCODE", "t11p1", "CASE", 1, "PCS", 2)
+        Line(f.ReturnDataGridView, "PCODE", "T11P2", "TYPE", "BAD", "CASE", 1)
+        Assert.Equal("SOAP BAR", f.ReturnDataGridView.Rows(0).Cells("PNAME").Value)
+        Assert.Equal(176D, CDbl(f.ReturnDataGridView.Rows(0).Cells("TOT_PRICE").Value))
+        Assert.Equal(240D, CDbl(f.ReturnDataGridView.Rows(1).Cells("TOT_UC").Value))
+        Assert.Equal("476.00", f.txtAmount.Text)
+        f.Button1.PerformClick()
+        Assert.Contains("Record Save", TestDb.Messages)
+        Assert.False(f.txtInvoiceNo.Enabled)
+
+        ' A scanned case barcode adds a case to the line of its product; saved again, the lines are replaced.
+        f.btnScan.PerformClick()
+        f.barcodeHandlerCallBackFound("b-t11p1")
+        Assert.Equal(2D, CDbl(f.ReturnDataGridView.Rows(0).Cells("CASE").Value))
+        f.Button1.PerformClick()
+        Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM RETURNS WHERE INVOICE = 'T11-I1' AND POSTED = '0'")))
+        Assert.Equal(2D, CDbl(Value("SELECT [CASE] FROM RETURNS WHERE INVOICE = 'T11-I1' AND NUM = 1")))
+        f.Button2.PerformClick()
+        Assert.Contains("RETURNS.rpt", MyProject.Forms.frmReturnPrint.CR.ReportText)
+
+        f.Button6.PerformClick()
+        Dim post = MyProject.Forms.frmReturnPost
+        Assert.Contains("CUSTOMER ONE", post.txtInfo.Text)
+        Assert.Equal(2, Rows(post.data))
+        Assert.Contains("RETURNS_CM.rpt", MyProject.Forms.frmReturnCMPrint.CR.ReportText)
+        post.txtCheckBy.Text = "ana"
+        post.Button1.PerformClick()
+        Assert.Contains("Return posted", TestDb.Messages)
+        Assert.Equal(1026D, Stock("T11P1", "BALANCE"))
+        Assert.Equal(124D, Stock("T11P2", "BOBALANCE"))
+        Assert.Equal(24D, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE MODULE = 'RETURN' AND REFERENCE = 'T11-I1' AND STOCK_TYPE = 'BAD'")))
+        Assert.Equal("ANA", Value("SELECT MAX(CHECKBY) FROM RETURNS WHERE INVOICE = 'T11-I1' AND POSTED = '1'"))
+
+        ' Posted, the return can't change or go, and posting again moves no stock.
+        f.Button1.PerformClick()
+        Assert.Contains("Unable to save, Invoice already posted.", TestDb.Messages)
+        f.Delete()
+        post.Button1.PerformClick()
+        Assert.Contains("Return # T11-I1 is already posted", TestDb.Messages)
+        Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM RETURNS WHERE INVOICE = 'T11-I1'")))
+        Assert.Equal(1026D, Stock("T11P1", "BALANCE"))
+
+        Dim browse = MyProject.Forms.frmBrowseReturn
+        browse.Visible = True
+        browse.txtFind.Text = "T11-I1"
+        browse.dataHead.CurrentCell = browse.dataHead.Rows(0).Cells("invoice")
+        browse.Button3.PerformClick()
+        Dim posted = MyProject.Forms.frmReturnPosted
+        Assert.Equal(2, Rows(posted.data))
+        Assert.Equal("626.00", posted.txtTotal.Text)
+        Dim list = MyProject.Forms.frmReturnPostedView
+        list.Visible = True
+        list.LoadList()
+        list.txtFind.Text = "T11-I1"
+        Assert.Equal(1, Rows(list.data))
+    End Sub
+
+    <Fact>
+    Public Sub AReturnRefusesWhatItCannotSave()
+        Dim f = NewReturn("T11-I2")
+        f.txtCustCode.Text = ""
+        f.Button1.PerformClick()
+        f.txtCustCode.Text = "T11C"
+        f.txtDriverCode.Text = "T11D"
+        f.txtRSNo.Text = "RS-2"
+        f.Button1.PerformClick()
+        f.txtRMSNo.Text = "RMS-2"
+        f.Button1.PerformClick()
+        Line(f.ReturnDataGridView, "PCODE", "NOPE", "CASE", 1)
+        Line(f.ReturnDataGridView, "PCODE", "T11P1", "PS_USE", 7, "PCS", 1)
+        f.Button1.PerformClick()
+        Assert.Equal({"Customer code is Required.", "Return Merchandise slip no. is required.", "Unable to save, no item found",
+                      "Product code not found", "Price scheme must be from 1 to 5", "Unable to save Blank row found"}, TestDb.Messages)
+        Assert.Equal(13D, CDbl(f.ReturnDataGridView.Rows(1).Cells("TOT_PRICE").Value))
+        f.ReturnDataGridView.Rows(0).Cells("PCODE").Value = "NOPE"
+        f.Button1.PerformClick()
+        Assert.Contains("Unable to save, invalid product code found", TestDb.Messages)
+        f.Button6.PerformClick()
+        Assert.Contains("invoice does not exist, Please save the record first", TestDb.Messages)
+
+        ' Saved, it is listed among the unposted returns and opens from there to change.
+        f.ReturnDataGridView.Rows(0).Cells("PCODE").Value = "T11P2"
+        f.Button1.PerformClick()
+        f.Button5.PerformClick()
+        f.Button7.PerformClick()
+        Dim list = MyProject.Forms.frmRuturnView
+        list.LoadList()
+        list.txtFind.Text = "T11-I2"
+        list.Button1.PerformClick()
+        Assert.Equal("T11-I2", f.txtInvoiceNo.Text)
+        Assert.False(f.txtInvoiceNo.Enabled)
+        Assert.Equal("RMS-2", f.txtRMSNo.Text)
+        Assert.Equal(2, Rows(f.ReturnDataGridView))
+    End Sub
+
+    Private Function NewReturnInvoice(no As String) As frmReturnInvoice
+        Dim f = MyProject.Forms.frmReturnInvoice
+        f.Visible = True
+        f.Button5.PerformClick()
+        f.cbAutoPrefix.Checked = False
+        f.txtNo.Text = no
+        Key(f.txtNo, Keys.Enter)
+        f.txtDCode.Text = "t11d"
+        Key(f.txtDCode, Keys.Enter)
+        f.txtHelper.Text = "JUN"
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub AReturnInvoiceIsListedPrintedAndCancelsTheLoading()
+        LoadingSummary("T11-LS5", "T11-I1", "T11-I2").Button1.PerformClick()
+        MyProject.Forms.frmLSPost.Button2.PerformClick()
+        Dim f = NewReturnInvoice("T11-RI1")
+        Assert.Equal("DRIVER ONE", f.txtDName.Text)
+        Line(f.Data, "invoice", "T11-I1", "r_code", "T11R")
+        Line(f.Data, "invoice", "T11-I2")
+        f.Data.CurrentCell = f.Data.Rows(1).Cells("r_code")
+        WhenShown(MyProject.Forms.frmCancelReturnSearch, Sub()
+                                                              Dim s = MyProject.Forms.frmCancelReturnSearch
+                                                              s.txtFind.Text = "T11R"
+                                                              s.Button1.PerformClick()
+                                                          End Sub)
+        Key(f.Data, Keys.F1)
+        Assert.Equal("CUSTOMER ONE", f.Data.Rows(0).Cells("custname").Value)
+        Assert.Equal("STORE CLOSED", f.Data.Rows(1).Cells("reason").Value)
+        f.Button1.PerformClick()
+        Assert.Contains("Record save", TestDb.Messages)
+        Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM RETURN_INVOICE WHERE IDNO = 'T11-RI1' AND REASON = 'T11R' AND DRIVERCODE = 'T11D'")))
+
+        f.Button5.PerformClick()
+        f.Button6.PerformClick()
+        Dim list = MyProject.Forms.frmReturnInvoiceList
+        list.LoadList()
+        list.txtFind.Text = "T11-RI1"
+        Assert.Equal(1, Rows(list.data))
+        list.Button1.PerformClick()
+        Assert.False(f.txtNo.Enabled)
+        Assert.Equal("JUN", f.txtHelper.Text)
+        Assert.Equal(2, Rows(f.Data))
+        f.Button2.PerformClick()
+        Assert.Contains("IDNO = T11-RI1", MyProject.Forms.frmReturnInvoicePrint.CR.ReportText)
+
+        ' Posted, the invoices leave their loading summary and receivable and wait as pending.
+        WhenShown(MyProject.Forms.frmPostPrint, Sub() MyProject.Forms.frmPostPrint.Button1.PerformClick())
+        f.Button7.PerformClick()
+        Assert.Contains("Return invoice posted", TestDb.Messages)
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM LS_HEAD WHERE INVOICE IN ('T11-I1', 'T11-I2')")))
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM ACC_MASTER_INVOICE WHERE INVOICE IN ('T11-I1', 'T11-I2')")))
+        Assert.Equal("0", Value("SELECT LOADED FROM SI_HEAD WHERE INVOICE = 'T11-I2'"))
+        list.LoadList()
+        Assert.Equal("PENDING", list.data.Rows(0).Cells("STATUS").Value)
+        f.txtNo.Text = "T11-RI1"
+        f.Button7.PerformClick()
+        Assert.Contains("Reference no is already posted", TestDb.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AReturnInvoiceTakesOnlyLoadedInvoicesNotCollected()
+        LoadingSummary("T11-LS6", "T11-I3", "T11-I4").Button1.PerformClick()
+        MyProject.Forms.frmLSPost.Button2.PerformClick()
+        dao.executeRawSql("INSERT INTO CS (CSNO, NUM, INVOICE, CASH) VALUES ('T11-CS', 1, 'T11-I4', 10)")
+        TestDb.Messages.Clear()
+        Dim f = NewReturnInvoice("T11-RI2")
+        Line(f.Data, "invoice", "NONE")
+        Line(f.Data, "invoice", "T11-I1")
+        Line(f.Data, "invoice", "T11-I4")
+        Line(f.Data, "invoice", "T11-I3")
+        Line(f.Data, "invoice", "T11-I3")
+        f.Button1.PerformClick()
+        Assert.Equal({"Invoice not found", "Invoice not Loaded or not posted to loading summary", "Invoice already in Collection list",
+                      "Invoice already in the list", "Unable to save Black item found"}, TestDb.Messages)
     End Sub
 End Class
