@@ -343,7 +343,7 @@ Partial Public Class frmOrder
         End Try
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Try
             Dim toupdate As String
             ' mode is captured before setMode and written back afterwards, so its value survives
