@@ -60,8 +60,8 @@ Partial Class frmInvSummary
         '
         'Panel2
         '
-        Me.Panel2.Controls.Add(Me.Button2)
         Me.Panel2.Controls.Add(Me.Button1)
+        Me.Panel2.Controls.Add(Me.Button2)
         Me.Panel2.Controls.Add(Me.Label3)
         Me.Panel2.Controls.Add(Me.txtTotal)
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
