@@ -1,7 +1,3 @@
-#If CASHIER_DEPOSIT Then
-' frmDeposit, DepositListAction and CheckSearch wait for ViewFactory (frmDeposit's List button);
-' these tests come into the build with them: remove the #If and its #End If.
-
 ''' <summary>
 ''' The deposit list's action and the check search, with frmDeposit, against the stand-in.
 ''' </summary>
@@ -95,4 +91,3 @@ Public Class CashierDepositTests
         Assert.Contains("Unable to find record for deposit reference DP6999", TestDb.Messages)
     End Sub
 End Class
-#End If

@@ -29,7 +29,7 @@ Public Class GenericListTests
     End Function
 
     ''' <summary>The user comes back to the list from another window: it is activated and reads its table again.</summary>
-    Private Function Keys(ByVal v As GenericListView, ByVal column As String) As List(Of String)
+    Private Function Keys(ByVal v As GenericListView, ByVal column As String, Optional ByVal prefix As String = "") As List(Of String)
         ' Under Mono a BringToFront makes a window active without raising Activated, so the list is
         ' activated, the other window, then the list again, as a user clicking between them.
         Dim other As Form = v.MdiParent.MdiChildren.FirstOrDefault(Function(c) c IsNot v AndAlso c.Visible)
@@ -39,7 +39,8 @@ Public Class GenericListTests
         End If
         v.Activate()
         Application.DoEvents()
-        Return v.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString).ToList()
+        ' Other tests share the database, so only this test's own keys are compared.
+        Return v.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString).Where(Function(k) k.StartsWith(prefix)).ToList()
     End Function
 
     Private Sub SelectRow(ByVal v As GenericListView, ByVal column As String, ByVal key As String)
@@ -78,7 +79,7 @@ Public Class GenericListTests
         Assert.Contains("Chart of Account 1001 saved.", TestDb.Messages)
         Assert.Equal("ADMIN", f.txtCreateUserID.Text)
         ' Ordered by SORT_INDEX, which the list does not show.
-        Assert.Equal({"1002", "1001"}, Keys(list, "ID"))
+        Assert.Equal({"1002", "1001"}, Keys(list, "ID", "100"))
 
         SelectRow(list, "ID", "1001")
         list.Button2.PerformClick()
@@ -96,7 +97,7 @@ Public Class GenericListTests
         TestDb.Messages.Clear()
         list.Button5.PerformClick()
         Assert.Equal({"Are you sure to archive Chart of Account # : 1001?", "Chart of Account 1001 archived."}, TestDb.Messages)
-        Assert.Equal({"1002"}, Keys(list, "ID"))
+        Assert.Equal({"1002"}, Keys(list, "ID", "100"))
         Assert.False(IsDBNull(Query("SELECT DELETED FROM GL_CHART_ACCOUNT WHERE ID = '1001'").Rows(0)(0)))
         Assert.True(f.lblArchive.Visible)
 
@@ -199,20 +200,20 @@ Public Class GenericListTests
         Assert.Equal({"S1", "COD", "5000"}, {row(0).ToString, row(1).ToString, CDbl(row(2)).ToString})
 
         ' Sorted by area code; the search looks in code, name, area and channel.
-        Assert.Equal({"CU2", "CU1"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"CU2", "CU1"}, Keys(list, "CUSTCODE", "CU"))
         list.txtFind.Text = "alpha"
-        Assert.Equal({"CU1"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"CU1"}, Keys(list, "CUSTCODE", "CU"))
         list.txtFind.Text = "A1"
-        Assert.Equal({"CU2"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"CU2"}, Keys(list, "CUSTCODE", "CU"))
         list.txtFind.Text = "nothing like it"
-        Assert.Empty(Keys(list, "CUSTCODE"))
+        Assert.Empty(Keys(list, "CUSTCODE", "CU"))
         Assert.Equal("No record found", list.lblCount.Text)
 
         list.txtFind.Text = ""
         SelectRow(list, "CUSTCODE", "CU1")
         list.Button5.PerformClick()
         Assert.Contains("Customer entry deleted.", TestDb.Messages)
-        Assert.Equal({"CU2"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"CU2"}, Keys(list, "CUSTCODE", "CU"))
         f.Close()
         list.Close()
     End Sub
@@ -242,7 +243,7 @@ Public Class GenericListTests
         Assert.Equal("DAVAO CITY, DAVAO", f.txtCity.Text)
         Assert.Equal("Lito Santos", f.txtSmName.Text)
 
-        Assert.Equal({"R-1"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"R-1"}, Keys(list, "CUSTCODE", "R-"))
         f.Button13.PerformClick()
         SelectRow(list, "CUSTCODE", "R-1")
         list.Button2.PerformClick()
@@ -256,7 +257,7 @@ Public Class GenericListTests
         ' Deleting the sheet the form shows also clears the form.
         list.Button5.PerformClick()
         Assert.Contains("Customer Information Sheet entry deleted.", TestDb.Messages)
-        Assert.Empty(Keys(list, "CUSTCODE"))
+        Assert.Empty(Keys(list, "CUSTCODE", "CU"))
         Assert.Equal("", f.txtBussName.Text)
         f.Close()
         list.Close()
