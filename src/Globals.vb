@@ -86,6 +86,13 @@ Public Module Globals
         End Try
     End Function
 
+    ''' <summary>
+    ''' True when the product is marked active (LOCKNA '1', frmProduct's "Activate Product").
+    ''' </summary>
+    Public Function isProductActive(ByVal pcode As String) As Boolean
+        Return countRows("PRODUCT", "PCODE = @p0 AND LOCKNA = @p1", {pcode, "1"}) > 0
+    End Function
+
     Public Sub FormatViewer(ByVal viewer As CrystalReportViewer)
         ReportUtil.FormatViewer(viewer)
     End Sub

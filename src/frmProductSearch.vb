@@ -79,6 +79,13 @@ Public Class frmProductSearch
         If Data.CurrentRow Is Nothing Then Exit Sub
         Dim code As String = Data("PCODE", Data.CurrentRow.Index).Value.ToString.ToUpper.Trim
         Select Case txtModule.Text
+            Case "PRODUCT"
+                ' As an existing code typed into the product box: load it and lock the code.
+                With frmProduct
+                    .txtPCode.Text = code
+                    .LoadUpdate()
+                    .txtPCode.Enabled = False
+                End With
             Case "PURCHASING"
                 frmPurchase.loadPcodeFromList(code)
         End Select

@@ -28,6 +28,9 @@ Public Class frmPurchase
     End Sub
 
     Private Sub frmPurchase_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Sizing stays off: Mono's grid sizes each new column over the new-row line before that line
+        ' has the column's cell, and throws, each time it binds (its handle is made after this too).
+        Data.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         Me.MdiParent = frmMain
         loadTerms()
         loadCompany()
@@ -303,11 +306,11 @@ Public Class frmPurchase
                     Else
                         ' A blank case count becomes 0, and the piece count is raised to at least
                         ' 1 so the line keeps a quantity.
-                        If Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
+                        If Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
                             Data.CurrentCell.Value = 0
-                            If Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
-                                Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value = 1
-                            ElseIf Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value < 1 Then
+                            If Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
+                                Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value = 1
+                            ElseIf Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value < 1 Then
                                 Data.CurrentCell.Value = 1
                             End If
                             If Not Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
@@ -319,11 +322,11 @@ Public Class frmPurchase
                                 totPrice
                                 AmtDisc
                             End If
-                        ElseIf Val(Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value) < 1 Then
-                            If Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
-                                Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value = 1
-                            ElseIf Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value < 1 Then
-                                Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value = 1
+                        ElseIf Val(Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value) < 1 Then
+                            If Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
+                                Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value = 1
+                            ElseIf Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value < 1 Then
+                                Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value = 1
                             End If
                             If Not Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
                                 umUsed
@@ -331,11 +334,11 @@ Public Class frmPurchase
                                 totPrice
                                 AmtDisc
                             End If
-                        ElseIf Val(Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value) > 0 Then
+                        ElseIf Val(Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value) > 0 Then
                             ' CASE and PCS exclude each other on a line: a positive case count
                             ' zeroes the piece count. A line is therefore ordered either in full
                             ' units or in loose pieces, never both.
-                            Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value = 0
+                            Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value = 0
                             If Not Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
                                 umUsed
                                 costUsed
@@ -360,11 +363,11 @@ Public Class frmPurchase
                         blankItem
                         txtNo.Focus
                     Else
-                        If Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
+                        If Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
                             Data.CurrentCell.Value = 0
-                            If Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
-                                Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value = 1
-                            ElseIf Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value < 1 Then
+                            If Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
+                                Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value = 1
+                            ElseIf Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value < 1 Then
                                 Data.CurrentCell.Value = 1
                             End If
                             If Not Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
@@ -373,11 +376,11 @@ Public Class frmPurchase
                                 totPrice
                                 AmtDisc
                             End If
-                        ElseIf Val(Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value) < 1 Then
-                            If Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
-                                Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value = 1
-                            ElseIf Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value < 1 Then
-                                Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value = 1
+                        ElseIf Val(Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value) < 1 Then
+                            If Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim = "" Then
+                                Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value = 1
+                            ElseIf Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value < 1 Then
+                                Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value = 1
                             End If
                             If Not Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
                                 umUsed
@@ -406,7 +409,7 @@ Public Class frmPurchase
                         End If
                     End If
 
-                Case Data.Columns("pcode").Index
+                Case Data.Columns("PCODE").Index
                     If txtNo.Text = "" Then
                         MsgBox("Invoice no. is required", MsgBoxStyle.Exclamation)
                         Data.CurrentCell.Value = ""
@@ -414,10 +417,10 @@ Public Class frmPurchase
                         txtNo.Focus
                     Else
                         ' A quantity must be present before a product code is accepted.
-                        If Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value.ToString = "" or Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
+                        If Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" or Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
                             MsgBox("Quantity is required first", MsgBoxStyle.Exclamation)
                             blankItem
-                        ElseIf Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value.ToString = "" or Data.Item(Data.Columns("pCODE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
+                        ElseIf Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" or Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
                             MsgBox("Product code is required", MsgBoxStyle.Exclamation)
                             blankItem
                             SearchForProduct("")
@@ -457,7 +460,7 @@ Public Class frmPurchase
 
                     End If
                 Case Data.Columns("DISCOUNT1").Index
-                    If recordexist(Data.Item(Data.Columns("pcode").Index, Data.CurrentCell.RowIndex).Value.ToString,"PRODUCT","pcode") Then
+                    If recordexist(Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString,"PRODUCT","pcode") Then
                         ' The line discount may not exceed the cap loaded in setDiscount. A larger
                         ' value is reset to 0.00. Lines whose product code is not in PRODUCT are
                         ' not checked.
@@ -470,7 +473,7 @@ Public Class frmPurchase
                         End IF
                     End If
                 Case Data.Columns("DISCOUNT2").Index
-                    If recordexist(Data.Item(Data.Columns("pcode").Index, Data.CurrentCell.RowIndex).Value.ToString,"PRODUCT","pcode") Then
+                    If recordexist(Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString,"PRODUCT","pcode") Then
                         If discount2 >= CDbl(Data.Item(Data.Columns("DISCOUNT2").Index, Data.CurrentCell.RowIndex).Value) Then
                             totPrice
                             AmtDisc
@@ -480,7 +483,7 @@ Public Class frmPurchase
                         End IF
                     End If
                 Case Data.Columns("DISCOUNT3").Index
-                    If recordexist(Data.Item(Data.Columns("pcode").Index, Data.CurrentCell.RowIndex).Value.ToString,"PRODUCT","pcode") Then
+                    If recordexist(Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString,"PRODUCT","pcode") Then
                         If discount3 >= CDbl(Data.Item(Data.Columns("DISCOUNT3").Index, Data.CurrentCell.RowIndex).Value) Then
                             totPrice
                             AmtDisc
@@ -544,13 +547,13 @@ Public Class frmPurchase
     End Sub
     private Sub umUsed()
         Try
-            If recordexist(Data.Item(Data.Columns("pcode").Index, Data.CurrentCell.RowIndex).Value.ToString,"product","pcode") Then
+            If recordexist(Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString,"product","pcode") Then
                 ' A case count of 0 means the line is in pieces, so the loose unit M_LS is used.
                 ' When both counts are 0, this check comes first, so the loose unit wins.
                 If Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value = 0 Then
-                    Data.Item(Data.Columns("UNIT").Index, Data.CurrentCell.RowIndex).Value = Data.Item(Data.Columns("m_ls").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper
+                    Data.Item(Data.Columns("UNIT").Index, Data.CurrentCell.RowIndex).Value = Data.Item(Data.Columns("M_LS").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper
                 ElseIf Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value = 0 Then
-                    Data.Item(Data.Columns("UNIT").Index, Data.CurrentCell.RowIndex).Value = Data.Item(Data.Columns("m_fl").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper
+                    Data.Item(Data.Columns("UNIT").Index, Data.CurrentCell.RowIndex).Value = Data.Item(Data.Columns("M_FL").Index, Data.CurrentCell.RowIndex).Value.ToString.ToUpper
                 End If
 
             End If
@@ -593,7 +596,7 @@ Public Class frmPurchase
 
     Public Sub AmtDisc()
         Try
-            If recordexist(Data.Item(Data.Columns("pcode").Index, Data.CurrentCell.RowIndex).Value.ToString,"product","pcode") Then
+            If recordexist(Data.Item(Data.Columns("PCODE").Index, Data.CurrentCell.RowIndex).Value.ToString,"product","pcode") Then
                 Dim disc1Amount As Double = 0.0
                 Dim disc2Amount As Double = 0.0
                 Dim disc3Amount As Double = 0.0
@@ -725,10 +728,10 @@ Public Class frmPurchase
             ' Up from the first row returns to the header.
             If Data.CurrentCell.RowIndex = 0 then  txtNo.Focus
         ElseIf e.KeyCode = Keys.F1 Then
-            If Data.CurrentCell.ColumnIndex = Data.Columns("pcode").Index Then
+            If Data.CurrentCell.ColumnIndex = Data.Columns("PCODE").Index Then
                 ' The product search is offered only when the line already has a case or piece
                 ' count.
-                If Data.Item(Data.Columns("case").Index, Data.CurrentCell.RowIndex).Value.ToString = "" and Data.Item(Data.Columns("pcs").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
+                If Data.Item(Data.Columns("CASE").Index, Data.CurrentCell.RowIndex).Value.ToString = "" and Data.Item(Data.Columns("PCS").Index, Data.CurrentCell.RowIndex).Value.ToString = "" Then
                     MsgBox("Case or pcs is required", MsgBoxStyle.Exclamation)
                 Else
                     SearchForProduct("")
@@ -788,11 +791,11 @@ Public Class frmPurchase
         ' new-row placeholder. With no data rows the loop never runs and the result stays False,
         ' so the row-count check that follows catches the empty order.
         For x = 1 To Data.Rows.Count - 1
-            If not recordexist(Data.Item(Data.Columns("pcode").Index, x - 1).Value.ToString.ToUpper.Trim,"product","pcode") then
+            If not recordexist(Data.Item(Data.Columns("PCODE").Index, x - 1).Value.ToString.ToUpper.Trim,"product","pcode") then
                 haveBlankItem=true : Exit For
-            ElseIf Data.Item(Data.Columns("description").Index, x - 1).Value.ToString = "" then
+            ElseIf Data.Item(Data.Columns("DESCRIPTION").Index, x - 1).Value.ToString = "" then
                 haveBlankItem = true : Exit For
-            ElseIf Val(Data.Item(Data.Columns("case").Index, x - 1).Value) = 0 And Val(Data.Item(Data.Columns("pcs").Index, x - 1).Value) = 0 then
+            ElseIf Val(Data.Item(Data.Columns("CASE").Index, x - 1).Value) = 0 And Val(Data.Item(Data.Columns("PCS").Index, x - 1).Value) = 0 then
                 haveBlankItem = true : Exit For
             Else
                 haveBlankItem = false

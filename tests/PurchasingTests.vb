@@ -1,0 +1,142 @@
+Imports System.Reflection
+Imports CrystalDecisions.CrystalReports.Engine
+
+Public Class PurchasingTests
+    Private dao As New BaseDao
+
+    Public Sub New()
+        TestDb.Init()
+        MyProject.Forms.frmMain.Show()
+        ' A supplier with two active products and one inactive, caps of 20% on the order discounts.
+        For Each s As String In {"DELETE FROM PRODUCT WHERE SPCODE = 'TPO'", "DELETE FROM SUPPLIER WHERE SPCODE = 'TPO'",
+                         "INSERT INTO SUPPLIER (SPCODE, SPNAME, CONTACT, TERMS) VALUES ('TPO', 'TPO TRADING', 'JUAN', 'COD')",
+                         "INSERT INTO PRODUCT (PCODE, PNAME, SPCODE, M_FL, M_LS, QTYLOOSE, SCHEME1, LSCH1, LOCKNA, BUFFER_CASE) VALUES ('TPO001', 'SOAP', 'TPO', 'CS', 'PC', 24, 100, 5, '1', 10)",
+                         "INSERT INTO PRODUCT (PCODE, PNAME, SPCODE, M_FL, M_LS, QTYLOOSE, SCHEME1, LSCH1, LOCKNA, BUFFER_CASE) VALUES ('TPO002', 'SHAMPOO', 'TPO', 'CS', 'PC', 12, 240, 25, '1', 4)",
+                         "INSERT INTO PRODUCT (PCODE, PNAME, SPCODE, M_FL, M_LS, QTYLOOSE, SCHEME1, LSCH1, LOCKNA, BUFFER_CASE) VALUES ('TPO003', 'OLD SOAP', 'TPO', 'CS', 'PC', 24, 90, 4, '0', 0)",
+                         "DELETE FROM MAX_DISCOUNT WHERE MODULE = 2",
+                         "INSERT INTO MAX_DISCOUNT (MODULE, DISC_LEVEL, RATE) VALUES (2, 1, 20)",
+                         "INSERT INTO MAX_DISCOUNT (MODULE, DISC_LEVEL, RATE) VALUES (2, 2, 20)",
+                         "INSERT INTO MAX_DISCOUNT (MODULE, DISC_LEVEL, RATE) VALUES (2, 3, 20)"}
+            dao.executeRawSql(s)
+        Next
+    End Sub
+
+    Private Shared Sub Key(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ''' <summary>
+    ''' Types a value into a grid cell as a user would: edit, then leave the cell. A missing line is
+    ''' added to the bound table and the grid bound again (Mono's grid adds blank rows for a row added
+    ''' to its bound table, and entering its new-row line does the same).
+    ''' </summary>
+    Private Shared Sub Edit(g As DataGridView, row As Integer, column As String, value As Object)
+        Dim t As DataTable = g.DataSource
+        If t.Rows.Count <= row Then
+            t.Rows.Add()
+            g.DataSource = Nothing
+            g.DataSource = t
+        End If
+        Application.DoEvents()
+        g.CurrentCell = g(column, row)
+        g.BeginEdit(True)
+        g.EditingControl.Text = value.ToString
+        g.EndEdit()
+    End Sub
+
+    Private Function Value(q As String) As Object
+        Return dao.queryRawSql(q).Rows(0)(0)
+    End Function
+
+    ''' <summary>A new order for TPO: its number, supplier, deliver-to and order discounts 10/5/2.</summary>
+    Private Function NewOrder() As frmPurchase
+        Dim f = MyProject.Forms.frmPurchase
+        f.Show()
+        f.newPurchases()
+        Key(f.txtNo, Keys.Enter)
+        f.txtSpcode.Text = "tpo"
+        Key(f.txtSpcode, Keys.Enter)
+        f.cboCompany.Text = "01"
+        f.txtDisc1.Text = "10" : f.txtDisc2.Text = "5" : f.txtDisc3.Text = "2"
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub PurchaseOrderTotalsWithDiscountsSavesListsAndPrints()
+        Dim f = NewOrder()
+        Dim no As String = f.txtNo.Text
+        Assert.StartsWith("PO", no)
+        Assert.Equal("TPO TRADING", f.txtSpname.Text)
+        Assert.Equal("COD", f.cboTerms.Text)
+        ' A code before a quantity is refused; then 10 cases of soap and 4 pieces of shampoo.
+        Edit(f.Data, 0, "PCODE", "TPO001")
+        Assert.Equal("Quantity is required first", TestDb.Messages.Last)
+        Edit(f.Data, 0, "CASE", 10)
+        Edit(f.Data, 0, "PCODE", "tpo001")
+        Edit(f.Data, 1, "PCS", 4)
+        Edit(f.Data, 1, "PCODE", "TPO002")
+        Assert.Equal("CS", f.Data("UNIT", 0).Value)
+        Assert.Equal(837.9, CDbl(f.Data("NET", 0).Value), 2)
+        Assert.Equal("PC", f.Data("UNIT", 1).Value)
+        Assert.Equal(100.0, CDbl(f.Data("TOTAL", 1).Value), 2)
+        f.Button1.PerformClick()
+        Assert.Equal("Purchase saved!", TestDb.Messages.Last)
+        Assert.Equal("1,100.00", f.txtTotal.Text)
+        Assert.Equal("178.31", f.txtDiscount.Text)
+        Assert.Equal("921.69", f.txtNet.Text)
+        Assert.Equal("2", f.txtCount.Text)
+        Assert.Equal(921.69, CDbl(Value("SELECT SUM(NET) FROM PURCHASES_ITEM WHERE INVOICE = '" & no & "'")), 2)
+
+        ' The open list holds it; picking it reloads the order.
+        f.newPurchases()
+        Dim list = MyProject.Forms.frmPurchaseList
+        list.setPostMode(False)
+        list.Visible = True
+        Dim row = list.Data.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("INVOICE").Value.ToString = no)
+        list.GetType().GetMethod("Data_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {list.Data, New DataGridViewCellEventArgs(0, row.Index)})
+        Assert.Equal(no, f.txtNo.Text)
+        Assert.Equal("921.69", f.txtNet.Text)
+
+        f.Button2.PerformClick()
+        Dim doc As ReportDocument = MyProject.Forms.frmPurchasePrint.CR.ReportSource
+        Assert.EndsWith("PURCHASE_ORDER.rpt", doc.FileName)
+        list.Hide()
+        MyProject.Forms.frmPurchasePrint.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub PostingRefusesInactiveProductThenPostsAndReopens()
+        Dim f = NewOrder()
+        Dim no As String = f.txtNo.Text
+        Edit(f.Data, 0, "CASE", 2)
+        Edit(f.Data, 0, "PCODE", "TPO003")
+        Assert.Equal("Inactive product, sure to proceed?", TestDb.Messages.Last)
+        Edit(f.Data, 1, "CASE", 1)
+        Edit(f.Data, 1, "PCODE", "TPO001")
+        f.Button1.PerformClick()
+        Assert.Equal("Purchase saved!", TestDb.Messages.Last)
+        f.Button6.PerformClick()
+        Dim post = MyProject.Forms.frmPurchasePost
+        post.Button2.PerformClick()
+        Assert.Equal("Unable to post, inactive product TPO003 found.", TestDb.Messages.Last)
+        Assert.False(CBool(Value("SELECT POSTED FROM PURCHASES WHERE INVOICE = '" & no & "'")))
+
+        dao.executeRawSql("UPDATE PRODUCT SET LOCKNA = '1' WHERE PCODE = 'TPO003'")
+        post.txtRemarks.Text = "ok"
+        post.Button2.PerformClick()
+        Assert.Equal("Purchase Order posted!", TestDb.Messages.Last)
+        Assert.Equal("MANAGER", Value("SELECT APPROVED_BY FROM PURCHASES WHERE INVOICE = '" & no & "'"))
+        Assert.False(f.Button1.Visible)
+        Assert.True(f.Button8.Visible)
+        Dim list = MyProject.Forms.frmPurchaseList
+        list.setPostMode(True)
+        Assert.Contains(no, list.Data.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("INVOICE").Value.ToString))
+        list.Hide()
+
+        f.Button8.PerformClick()
+        Assert.False(CBool(Value("SELECT POSTED FROM PURCHASES WHERE INVOICE = '" & no & "'")))
+        f.loadFromList(no)
+        f.Button10.PerformClick()
+        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM PURCHASES WHERE INVOICE = '" & no & "'")))
+    End Sub
+End Class
