@@ -137,6 +137,28 @@ Public Class PurchasingTests
         Assert.False(CBool(Value("SELECT POSTED FROM PURCHASES WHERE INVOICE = '" & no & "'")))
         f.loadFromList(no)
         f.Button10.PerformClick()
+        Assert.Equal("Sure to delete Purchase Order?", TestDb.Messages.Last)
         Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM PURCHASES WHERE INVOICE = '" & no & "'")))
+    End Sub
+    <Fact>
+    Public Sub DeliveryDateUpdatesEveryEntryOfTheSupplierInvoice()
+        dao.executeRawSql("DELETE FROM PURCHASE_BOOK WHERE SP_INVOICE = 'TSI-1'")
+        dao.executeRawSql("INSERT INTO PURCHASE_BOOK (REFERENCE_NO, SPCODE, SP_INVOICE, RECEIVING_DATE) VALUES ('TPB-1', 'TPO', 'TSI-1', '2024-01-05')")
+        dao.executeRawSql("INSERT INTO PURCHASE_BOOK (REFERENCE_NO, SPCODE, SP_INVOICE, RECEIVING_DATE) VALUES ('TPB-2', 'TPO', 'TSI-1', '2024-01-05')")
+        Dim f = MyProject.Forms.frmUpdateReceivingDate
+        f.Show()
+        f.txtInvoice.Text = "TSI-9"
+        f.btnUpdate.PerformClick()
+        Assert.Equal({"Supplier invoice not found."}, TestDb.Messages)
+        f.txtInvoice.Text = "tsi-1"
+        f.btnFind.PerformClick()
+        Assert.Equal(New Date(2024, 1, 5), f.dtDate.Value.Date)
+        f.dtDate.Value = New Date(2024, 2, 10)
+        f.btnUpdate.PerformClick()
+        Assert.Equal("Delivery date updated.", TestDb.Messages.Last)
+        For Each r As DataRow In New PurchaseBookDao().getPurchaseBookWithSPInvoice("TSI-1").Rows
+            Assert.Equal(New Date(2024, 2, 10), CDate(r("RECEIVING_DATE")).Date)
+        Next
+        f.Hide()
     End Sub
 End Class
