@@ -12,6 +12,12 @@ Public Class frmPostPrint
                 ElseIf RPostPrint.Checked Then
                     frmReturnInvoice.PostPrint()
                 End If
+            Case "SUPPLIER_ADJUSTMENTS"
+                If RPost.Checked Then
+                    frmSupplierAdjustment.post()
+                ElseIf RPostPrint.Checked Then
+                    frmSupplierAdjustment.postPrint()
+                End If
         End Select
     End Sub
 
