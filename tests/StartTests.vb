@@ -5,7 +5,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub LoadShowsTheMenusOfTheSignedInUserAndAButtonShowsItsTree()
-        Dim main As New frmMain()
+        Dim main = SyvaNex.My.MyProject.Forms.frmMain
         main.Show()
         Application.DoEvents()
         Assert.Equal("ADMIN", main.txtuserid.Text)
@@ -17,7 +17,6 @@ Public Class StartTests
         main.Button3.PerformClick()
         Assert.True(main.tree1.Visible)
         Assert.False(main.Tree4.Visible)
-        main.Dispose()
     End Sub
 
     <Fact>
