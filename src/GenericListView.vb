@@ -59,6 +59,7 @@ Public Class GenericListView
             conn.Close()
         End Try
         grid.DataSource = dt
+        grid.AutoResizeColumns()
         If grid.RowCount > 0 Then
             Dim row As DataGridViewRow = grid.Rows(0)
             If selectedKey IsNot Nothing Then
