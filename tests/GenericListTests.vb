@@ -28,7 +28,10 @@ Public Class GenericListTests
         Return v
     End Function
 
-    ''' <summary>The user comes back to the list from another window: it is activated and reads its table again.</summary>
+    ''' <summary>
+    ''' The user comes back to the list from another window: it is activated and reads its table
+    ''' again. Returns the keys of this class's rows (all start with T7), as other tests share the tables.
+    ''' </summary>
     Private Function Keys(ByVal v As GenericListView, ByVal column As String) As List(Of String)
         ' Under Mono a BringToFront makes a window active without raising Activated, so the list is
         ' activated, the other window, then the list again, as a user clicking between them.
@@ -39,7 +42,7 @@ Public Class GenericListTests
         End If
         v.Activate()
         Application.DoEvents()
-        Return v.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString).ToList()
+        Return v.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString).Where(Function(k) k.StartsWith("T7")).ToList()
     End Function
 
     Private Sub SelectRow(ByVal v As GenericListView, ByVal column As String, ByVal key As String)
@@ -60,27 +63,27 @@ Public Class GenericListTests
     <Fact>
     Public Sub ChartAccountIsAddedViewedChangedArchivedAndDeletedThroughTheList()
         TestDb.Init()
-        Exec("INSERT INTO GL_CHART_ACCOUNT_TYPE (ID, NAME) VALUES ('T1', 'Asset')")
-        Exec("INSERT INTO GL_CHART_ACCOUNT_CLASS (ID, NAME) VALUES ('K1', 'Current')")
+        Exec("INSERT INTO GL_CHART_ACCOUNT_TYPE (ID, NAME) VALUES ('T7T', 'Asset')")
+        Exec("INSERT INTO GL_CHART_ACCOUNT_CLASS (ID, NAME) VALUES ('T7K', 'Current')")
         Dim list As GenericListView = OpenList(New ChartAccountList, "CHART_ACCOUNT")
         Assert.Equal("Chart of Accounts", list.Text)
         Dim f As frmChartAccount = Forms.frmChartAccount
-        For Each a In {New String() {"1001", "Cash on hand", "2"}, New String() {"1002", "Petty cash", "1"}}
+        For Each a In {New String() {"T7-1001", "Cash on hand", "2"}, New String() {"T7-1002", "Petty cash", "1"}}
             list.Button4.PerformClick()
             f.txtno.Text = a(0)
             f.txtName.Text = a(1)
-            f.cboType.SelectedValue = "T1"
-            f.cboClass.SelectedValue = "K1"
+            f.cboType.SelectedValue = "T7T"
+            f.cboClass.SelectedValue = "T7K"
             f.txtSort.Text = a(2)
             f.checkActive.Checked = True
             f.Button1.PerformClick()
         Next
-        Assert.Contains("Chart of Account 1001 saved.", TestDb.Messages)
+        Assert.Contains("Chart of Account T7-1001 saved.", TestDb.Messages)
         Assert.Equal("ADMIN", f.txtCreateUserID.Text)
         ' Ordered by SORT_INDEX, which the list does not show.
-        Assert.Equal({"1002", "1001"}, Keys(list, "ID"))
+        Assert.Equal({"T7-1002", "T7-1001"}, Keys(list, "ID"))
 
-        SelectRow(list, "ID", "1001")
+        SelectRow(list, "ID", "T7-1001")
         list.Button2.PerformClick()
         Assert.Equal("Cash on hand", f.txtName.Text)
         Assert.Equal("Asset", f.cboType.Text)
@@ -90,20 +93,20 @@ Public Class GenericListTests
         f.txtName.Text = "Cash in bank"
         f.Button1.PerformClick()
         Assert.Equal("ADMIN", f.txtUpdateuserID.Text)
-        SelectRow(list, "ID", "1001")
+        SelectRow(list, "ID", "T7-1001")
         Assert.Equal("Cash in bank", list.grid("NAME", list.grid.CurrentRow.Index).Value)
 
         TestDb.Messages.Clear()
         list.Button5.PerformClick()
-        Assert.Equal({"Are you sure to archive Chart of Account # : 1001?", "Chart of Account 1001 archived."}, TestDb.Messages)
-        Assert.Equal({"1002"}, Keys(list, "ID"))
-        Assert.False(IsDBNull(Query("SELECT DELETED FROM GL_CHART_ACCOUNT WHERE ID = '1001'").Rows(0)(0)))
+        Assert.Equal({"Are you sure to archive Chart of Account # : T7-1001?", "Chart of Account T7-1001 archived."}, TestDb.Messages)
+        Assert.Equal({"T7-1002"}, Keys(list, "ID"))
+        Assert.False(IsDBNull(Query("SELECT DELETED FROM GL_CHART_ACCOUNT WHERE ID = 'T7-1001'").Rows(0)(0)))
         Assert.True(f.lblArchive.Visible)
 
         ' Deleting the archived account on its form removes it.
         f.Button2.PerformClick()
         Assert.Contains("Chart of Account entry deleted.", TestDb.Messages)
-        Assert.Equal(0, Query("SELECT ID FROM GL_CHART_ACCOUNT WHERE ID = '1001'").Rows.Count)
+        Assert.Equal(0, Query("SELECT ID FROM GL_CHART_ACCOUNT WHERE ID = 'T7-1001'").Rows.Count)
         Assert.Equal("", f.txtno.Text)
         f.Close()
         list.Close()
@@ -115,30 +118,30 @@ Public Class GenericListTests
         Dim list As GenericListView = OpenList(New ChartAccountClassList, "CHART_ACCOUNT_CLASS")
         list.Button4.PerformClick()
         Dim f As frmChartAccountClass = Forms.frmChartAccountClass
-        f.txtno.Text = "C9"
+        f.txtno.Text = "T7-C9"
         f.txtDescription.Text = "Current assets"
         f.Button1.PerformClick()
         f.txtName.Text = "Current"
         f.txtSort.Text = "x1"
         f.Button1.PerformClick()
         Assert.Equal({"Name is required", "Sort Index must be a number"}, TestDb.Messages)
-        Assert.Equal(0, Query("SELECT ID FROM GL_CHART_ACCOUNT_CLASS WHERE ID = 'C9'").Rows.Count)
+        Assert.Equal(0, Query("SELECT ID FROM GL_CHART_ACCOUNT_CLASS WHERE ID = 'T7-C9'").Rows.Count)
         f.txtSort.Text = "2"
         f.Button1.PerformClick()
 
         TestDb.Messages.Clear()
         f.Button3.PerformClick()
-        f.txtno.Text = "C9"
+        f.txtno.Text = "T7-C9"
         f.txtName.Text = "Other"
         f.txtDescription.Text = "Other"
         f.Button1.PerformClick()
-        Assert.Equal({"ID C9 already exists"}, TestDb.Messages)
-        Assert.Equal("Current", Query("SELECT NAME FROM GL_CHART_ACCOUNT_CLASS WHERE ID = 'C9'").Rows(0)(0))
+        Assert.Equal({"ID T7-C9 already exists"}, TestDb.Messages)
+        Assert.Equal("Current", Query("SELECT NAME FROM GL_CHART_ACCOUNT_CLASS WHERE ID = 'T7-C9'").Rows(0)(0))
 
         TestDb.Confirm = False
-        SelectRow(list, "ID", "C9")
+        SelectRow(list, "ID", "T7-C9")
         list.Button5.PerformClick()
-        Assert.Contains("C9", Keys(list, "ID"))
+        Assert.Contains("T7-C9", Keys(list, "ID"))
         f.Close()
         list.Close()
     End Sub
@@ -149,13 +152,13 @@ Public Class GenericListTests
         Dim list As GenericListView = OpenList(New PersonnelList, "WAREHOUSE_PERSONNEL")
         list.Button4.PerformClick()
         Dim f As frmWarehousePersonnel = Forms.frmWarehousePersonnel
-        f.txtno.Text = "P1"
+        f.txtno.Text = "T7-P1"
         f.txtFirstName.Text = "Ana"
         f.txtLastName.Text = "Cruz"
         f.cboType.SelectedValue = "CHECKER"
         f.Button1.PerformClick()
 
-        SelectRow(list, "CODE", "P1")
+        SelectRow(list, "CODE", "T7-P1")
         Assert.Equal("CHECKER", list.grid("TYPE", list.grid.CurrentRow.Index).Value)
         list.Button2.PerformClick()
         Assert.Equal("Checker", f.cboType.Text)
@@ -163,56 +166,56 @@ Public Class GenericListTests
         ' Under Mono, closing the entry form also closes the list, so the list is opened again.
         f.Close()
         list = OpenList(New PersonnelList, "WAREHOUSE_PERSONNEL")
-        SelectRow(list, "CODE", "P1")
+        SelectRow(list, "CODE", "T7-P1")
         list.Button5.PerformClick()
         Assert.False(Forms.frmWarehousePersonnel.Visible)
-        Assert.Contains("Warehouse Personnel P1 archived.", TestDb.Messages)
-        Assert.DoesNotContain("P1", Keys(list, "CODE"))
+        Assert.Contains("Warehouse Personnel T7-P1 archived.", TestDb.Messages)
+        Assert.DoesNotContain("T7-P1", Keys(list, "CODE"))
         list.Close()
     End Sub
 
     <Fact>
     Public Sub CustomersAreAddedSearchedAndDeletedThroughTheList()
         TestDb.Init()
-        Exec("INSERT INTO AREACODE (AREACODE, CITY, PROVINCE) VALUES ('A1', 'MAKATI', 'METRO MANILA'), ('B2', 'CEBU CITY', 'CEBU')")
-        Exec("INSERT INTO CHANNEL (CHNCODE, CHNNAME) VALUES ('GR', 'Grocery')")
-        Exec("INSERT INTO AGENT (SMCODE, SMNAME) VALUES ('S1', 'Ben Reyes')")
+        Exec("INSERT INTO AREACODE (AREACODE, CITY, PROVINCE) VALUES ('T7A', 'MAKATI', 'METRO MANILA'), ('T7B', 'CEBU CITY', 'CEBU')")
+        Exec("INSERT INTO CHANNEL (CHNCODE, CHNNAME) VALUES ('T7G', 'Grocery')")
+        Exec("INSERT INTO AGENT (SMCODE, SMNAME) VALUES ('T7S', 'Ben Reyes')")
         Dim list As GenericListView = OpenList(New CutomerPartialList, "CUSTOMER")
         Dim f As frmCustomer = Forms.frmCustomer
-        For Each c In {New String() {"CU1", "Alpha Store", "B2"}, New String() {"CU2", "Beta Mart", "A1"}}
+        For Each c In {New String() {"T7-CU1", "T7 Alpha Store", "T7B"}, New String() {"T7-CU2", "T7 Beta Mart", "T7A"}}
             list.Button4.PerformClick()
             f.txtCustCode.Text = c(0)
             f.txtCustName.Text = c(1)
-            f.txtAreaCode.Text = "ZZ"
-            f.txtChannel.Text = "GR"
-            f.cboAgent.SelectedValue = "S1"
+            f.txtAreaCode.Text = "T7Z"
+            f.txtChannel.Text = "T7G"
+            f.cboAgent.SelectedValue = "T7S"
             f.cboTerms.SelectedValue = "COD"
             f.txtCreditLine.Text = "5000"
             f.Button1.PerformClick()
             f.txtAreaCode.Text = c(2)
             f.Button1.PerformClick()
         Next
-        Assert.Equal({"Area code ZZ not found", "Customer CU1 saved.", "Area code ZZ not found", "Customer CU2 saved."}, TestDb.Messages)
+        Assert.Equal({"Area code T7Z not found", "Customer T7-CU1 saved.", "Area code T7Z not found", "Customer T7-CU2 saved."}, TestDb.Messages)
         Assert.Equal("MAKATI, METRO MANILA", f.txtCity.Text)
         Assert.Equal("Grocery", f.txtChannelName.Text)
-        Dim row As DataRow = Query("SELECT SMCODE, TERMS, CREDITLINE FROM CUSTOMER WHERE CUSTCODE = 'CU2'").Rows(0)
-        Assert.Equal({"S1", "COD", "5000"}, {row(0).ToString, row(1).ToString, CDbl(row(2)).ToString})
+        Dim row As DataRow = Query("SELECT SMCODE, TERMS, CREDITLINE FROM CUSTOMER WHERE CUSTCODE = 'T7-CU2'").Rows(0)
+        Assert.Equal({"T7S", "COD", "5000"}, {row(0).ToString, row(1).ToString, CDbl(row(2)).ToString})
 
         ' Sorted by area code; the search looks in code, name, area and channel.
-        Assert.Equal({"CU2", "CU1"}, Keys(list, "CUSTCODE"))
-        list.txtFind.Text = "alpha"
-        Assert.Equal({"CU1"}, Keys(list, "CUSTCODE"))
-        list.txtFind.Text = "A1"
-        Assert.Equal({"CU2"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"T7-CU2", "T7-CU1"}, Keys(list, "CUSTCODE"))
+        list.txtFind.Text = "t7 alpha"
+        Assert.Equal({"T7-CU1"}, Keys(list, "CUSTCODE"))
+        list.txtFind.Text = "T7A"
+        Assert.Equal({"T7-CU2"}, Keys(list, "CUSTCODE"))
         list.txtFind.Text = "nothing like it"
         Assert.Empty(Keys(list, "CUSTCODE"))
         Assert.Equal("No record found", list.lblCount.Text)
 
         list.txtFind.Text = ""
-        SelectRow(list, "CUSTCODE", "CU1")
+        SelectRow(list, "CUSTCODE", "T7-CU1")
         list.Button5.PerformClick()
         Assert.Contains("Customer entry deleted.", TestDb.Messages)
-        Assert.Equal({"CU2"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"T7-CU2"}, Keys(list, "CUSTCODE"))
         f.Close()
         list.Close()
     End Sub
@@ -220,17 +223,17 @@ Public Class GenericListTests
     <Fact>
     Public Sub CustomerInformationSheetIsAddedViewedAndDeletedThroughTheList()
         TestDb.Init()
-        Exec("INSERT INTO AREACODE (AREACODE, CITY, PROVINCE) VALUES ('C3', 'DAVAO CITY', 'DAVAO')")
-        Exec("INSERT INTO AGENT (SMCODE, SMNAME) VALUES ('S3', 'Lito Santos')")
+        Exec("INSERT INTO AREACODE (AREACODE, CITY, PROVINCE) VALUES ('T7C', 'DAVAO CITY', 'DAVAO')")
+        Exec("INSERT INTO AGENT (SMCODE, SMNAME) VALUES ('T7S3', 'Lito Santos')")
         Dim list As GenericListView = OpenList(New CustomerInfoList, "CUSTOMER_INFORMATION")
         Dim f As frmCIS = Forms.frmCIS
-        For Each c In {New String() {"R-1", "CX1", "Gamma Store"}, New String() {"R-2", "CX1", "Delta Shop"}}
+        For Each c In {New String() {"T7-R1", "T7X", "Gamma Store"}, New String() {"T7-R2", "T7X", "Delta Shop"}}
             list.Button4.PerformClick()
             f.txtNo.Text = c(0)
             f.txtMulti.Text = c(1)
             f.txtBussName.Text = c(2)
-            f.txtAreaCode.Text = "C3"
-            f.txtSmCode.Text = "S3"
+            f.txtAreaCode.Text = "T7C"
+            f.txtSmCode.Text = "T7S3"
             f.cboType.Text = "Sole proprietor"
             f.txtrCL.Text = "10000"
             f.txtKname1.Text = "Rosa Lim"
@@ -238,13 +241,13 @@ Public Class GenericListTests
             f.cNABdate.Checked = True
             f.Button10.PerformClick()
         Next
-        Assert.Equal({"Customer Information Sheet R-1 saved.", "Customer code CX1 already has Customer Information Sheet # R-1"}, TestDb.Messages)
+        Assert.Equal({"Customer Information Sheet T7-R1 saved.", "Customer code T7X already has Customer Information Sheet # T7-R1"}, TestDb.Messages)
         Assert.Equal("DAVAO CITY, DAVAO", f.txtCity.Text)
         Assert.Equal("Lito Santos", f.txtSmName.Text)
 
-        Assert.Equal({"R-1"}, Keys(list, "CUSTCODE"))
+        Assert.Equal({"T7-R1"}, Keys(list, "CUSTCODE"))
         f.Button13.PerformClick()
-        SelectRow(list, "CUSTCODE", "R-1")
+        SelectRow(list, "CUSTCODE", "T7-R1")
         list.Button2.PerformClick()
         Assert.Equal("Gamma Store", f.txtBussName.Text)
         Assert.Equal("Rosa Lim", f.txtKname1.Text)
@@ -265,16 +268,16 @@ Public Class GenericListTests
     <Fact>
     Public Sub InventoryMonitorIsReadOnlyAndSearchesCodeAndName()
         TestDb.Init()
-        Exec("INSERT INTO PRODUCT (PCODE, PNAME, BALANCE, BOBALANCE) VALUES ('M01', 'Milk 1L', 40, 2), ('M02', 'Soap bar', 10, 0)")
-        Exec("INSERT INTO STOCKLEDGER (PCODE, MODULE, STOCK_TYPE, QTY) VALUES ('M01', 'RECEIVING', 'GOOD', 12), ('M01', 'RETURN', 'BAD', 3)")
+        Exec("INSERT INTO PRODUCT (PCODE, PNAME, BALANCE, BOBALANCE) VALUES ('T7M01', 'T7 Milk 1L', 40, 2), ('T7M02', 'T7 Soap bar', 10, 0)")
+        Exec("INSERT INTO STOCKLEDGER (PCODE, MODULE, STOCK_TYPE, QTY) VALUES ('T7M01', 'RECEIVING', 'GOOD', 12), ('T7M01', 'RETURN', 'BAD', 3)")
         Dim list As GenericListView = OpenList(New InventoryMonitorList, "INVENTORY_MONITOR")
         Assert.False(list.Button4.Visible OrElse list.Button2.Visible OrElse list.Button5.Visible)
-        list.txtFind.Text = "milk"
-        Assert.Equal({"M01"}, Keys(list, "PCODE"))
+        list.txtFind.Text = "t7 milk"
+        Assert.Equal({"T7M01"}, Keys(list, "PCODE"))
         Dim cells As DataGridViewCellCollection = list.grid.Rows(0).Cells
         Assert.Equal({40.0, 2.0, 12.0, 3.0, 0.0}, {cells("GOOD STOCK").Value, cells("BAD STOCK").Value, cells("RECEIVING").Value, cells("RETURN BAD").Value, cells("RETURN GOOD").Value}.Select(Function(o) CDbl(o)))
-        list.txtFind.Text = "M0"
-        Assert.Equal({"M01", "M02"}, Keys(list, "PCODE"))
+        list.txtFind.Text = "T7M0"
+        Assert.Equal({"T7M01", "T7M02"}, Keys(list, "PCODE"))
         list.Close()
     End Sub
 End Class
