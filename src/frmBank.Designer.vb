@@ -310,7 +310,7 @@ Partial Class frmBank
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(615, 420)
+        Me.ClientSize = New System.Drawing.Size(615, 600)
         Me.Controls.Add(Me.Data)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)

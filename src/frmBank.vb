@@ -32,6 +32,8 @@ Public Class frmBank
             For Each t As TextBox In {txtCode, txtName, txtBranch, txtAddress, txtAccountNumber, txtAccountName, txtDepositForm, txtDepositForm2, txtDepositForm3}
                 t.Text = ""
             Next
+            ' A bound list keeps a chosen item on the first reset; the second one clears it.
+            cboAccount.SelectedIndex = -1
             cboAccount.SelectedIndex = -1
             chkCustomerBank.Checked = False
             txtCode.Focus()

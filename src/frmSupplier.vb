@@ -113,6 +113,8 @@ Public Class frmSupplier
         txtCode.Text = ""
         txtName.Text = ""
         txtContact.Text = ""
+        ' A bound list keeps a chosen item on the first reset; the second one clears it.
+        cboTerms.SelectedIndex = -1
         cboTerms.SelectedIndex = -1
         txtCode.Focus()
     End Sub

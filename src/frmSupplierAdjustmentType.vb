@@ -106,6 +106,8 @@ Public Class frmSupplierAdjustmentType
         txtCode.Enabled = True
         txtCode.Text = ""
         txtName.Text = ""
+        ' A bound list keeps a chosen item on the first reset; the second one clears it.
+        cboCategory.SelectedIndex = -1
         cboCategory.SelectedIndex = -1
         txtCode.Focus()
     End Sub
