@@ -3,6 +3,8 @@ Public Class frmPurchaseAdjustment
     Dim postedMode As Boolean
     Dim table As DataTable
     Private Sub frmPurchaseAdjustment_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Sizing stays off: Mono's grid throws sizing new columns over the new-row line as it binds.
+        data.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         Me.MdiParent = frmMain
         initUI()
         loadTerms()

@@ -24,6 +24,8 @@ Public Class frmPurchaseAdjustmentSummary
     Private Sub frmPurchaseAdjustmentSummary_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' initUI runs before the suppliers are bound so that controls already reflect postMode.
         Me.MdiParent = frmMain
+        ' Sizing stays off: Mono's grid throws sizing new columns as it binds.
+        Data.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         initUI()
         ReportUtil.FormatViewer(cr)
         loadSupplier()

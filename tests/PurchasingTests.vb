@@ -161,4 +161,73 @@ Public Class PurchasingTests
         Next
         f.Hide()
     End Sub
+
+    ''' <summary>
+    ''' A purchase book entry from a posted receiving with a 5% discount line, posted with its
+    ''' supplier and date group: once; a batch already posted for the group is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseBookPostsOnce()
+        For Each q As String In {"DELETE FROM RECEIVING WHERE INVOICE LIKE 'TRC-%'", "DELETE FROM PURCHASE_BOOK WHERE SPCODE = 'TPO'",
+                         "DELETE FROM DISCOUNT WHERE CODE = 'TDS'",
+                         "INSERT INTO DISCOUNT (CODE, DESCRIPTION, DEFAULT_RATE, DEFAULT_AMOUNT) VALUES ('TDS', 'VOLUME', 5, 0)",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED) VALUES ('TRC-1', 1, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO001', 6000, '1')",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED) VALUES ('TRC-1', 2, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO002', 4000, '1')",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, SPCODE, TOT_COST, POSTED) VALUES ('TRC-2', 1, 'TPO', 100, '0')"}
+            dao.executeRawSql(q)
+        Next
+        Dim f = MyProject.Forms.frmPurchaseAdjustment
+        f.setPostMode(False)
+        f.Show()
+        f.newUpdate()
+        Key(f.txtRef, Keys.Enter)
+        Dim ref As String = f.txtRef.Text
+        f.txtReceiving.Text = "TRC-2"
+        Key(f.txtReceiving, Keys.Enter)
+        Assert.Equal("Receiving number not found. Or record is not posted", TestDb.Messages.Last)
+        f.txtReceiving.Text = "TRC-1"
+        Key(f.txtReceiving, Keys.Enter)
+        Assert.Equal({"TPO", "TSI-2", "10,000.00"}, {f.txtSupplierCode.Text, f.txtSpInvoice.Text, f.txtTotal.Text})
+        f.cboTerm.SelectedIndex = 0
+        Edit(f.data, 0, "CODE", "tds")
+        Assert.Equal("500.00", f.data("AMOUNT", 0).Value.ToString)
+        ' Mono's grid leaves blank rows in the bound table (a user's grid holds only the typed line).
+        For Each r As DataRow In CType(f.data.DataSource, DataTable).Select("CODE IS NULL")
+            r.Delete()
+        Next
+        f.btnSave.PerformClick()
+        Assert.Equal("Record save", TestDb.Messages.Last)
+        Assert.Equal({"9500.00", "PO-7", "1"}, {Value("SELECT PAYABLE FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString,
+                     Value("SELECT PONO FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString,
+                     Value("SELECT COUNT(*) FROM PURCHASE_BOOK_DISCOUNT WHERE REFERENCE_NO = '" & ref & "'").ToString})
+
+        f.btnPost.PerformClick()
+        Dim s = MyProject.Forms.frmPurchaseAdjustmentSummary
+        Dim batch As String = s.txtBatch.Text
+        Assert.Equal(1, s.Data.Rows.Count)
+        s.Button5.PerformClick()
+        Assert.Equal("Purchase book entries posted!", TestDb.Messages.Last)
+        Assert.Equal(batch, Value("SELECT POST_BATCH FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "' AND POSTED = 1"))
+        s.Button5.PerformClick()
+        Assert.Equal("No data to post", TestDb.Messages.Last)
+        ' A later entry of the same group, offered under the batch already posted.
+        dao.executeRawSql("INSERT INTO PURCHASE_BOOK (REFERENCE_NO, INVDATE, SPCODE, SP_INVOICE, AMOUNT, PAYABLE) SELECT 'TPB-9', INVDATE, 'TPO', 'TSI-8', 50, 50 FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'")
+        s.Button1.PerformClick()
+        Assert.NotEqual(batch, s.txtBatch.Text)
+        s.txtBatch.Text = batch
+        s.Button5.PerformClick()
+        Assert.Equal("Purchase book entries are already posted", TestDb.Messages.Last)
+        Assert.Equal(0, CInt(Value("SELECT POSTED FROM PURCHASE_BOOK WHERE REFERENCE_NO = 'TPB-9'")))
+
+        ' The posted batch is listed and opens in the summary in post mode.
+        Dim p = MyProject.Forms.frmPurchaseAdjustmentPosted
+        p.Show()
+        Application.DoEvents()
+        Dim rows = CType(p.Data.DataSource, DataTable).Rows
+        Dim row = rows.IndexOf(rows.Cast(Of DataRow).First(Function(r) r("POST_BATCH").ToString = batch))
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.Data, {New DataGridViewCellEventArgs(0, row)})
+        Assert.Equal({batch, "1", "10,000.00", "9,500.00"}, {s.txtBatch.Text, s.Data.Rows.Count.ToString, s.txtTotal.Text, s.txtPayable.Text})
+        Assert.False(s.Button5.Visible)
+        p.Hide() : s.Hide() : f.Hide()
+    End Sub
 End Class
