@@ -230,4 +230,40 @@ Public Class PurchasingTests
         Assert.False(s.Button5.Visible)
         p.Hide() : s.Hide() : f.Hide()
     End Sub
+
+    ''' <summary>
+    ''' April's offtake of TPO's two active products (cases invoiced, plus a transfer) less their stock
+    ''' on hand gives the suggested order; a May invoice lies outside the range.
+    ''' </summary>
+    <Fact>
+    Public Sub ReplenishmentSuggestsFromTwoProductsOfftake()
+        For Each q As String In {"DELETE FROM SI_ITEM WHERE INVOICE LIKE 'TSR-%'", "DELETE FROM SI_HEAD WHERE INVOICE LIKE 'TSR-%'",
+                         "DELETE FROM STOCK_TRANSFER_ITEM WHERE REFERENCE = 'TST-1'", "DELETE FROM STOCK_TRANSFER WHERE REFERENCE = 'TST-1'",
+                         "DELETE FROM STOCKLEDGER WHERE PCODE LIKE 'TPO%'",
+                         "INSERT INTO SI_HEAD (INVOICE, INVDATE) VALUES ('TSR-1', '2024-04-10')", "INSERT INTO SI_HEAD (INVOICE, INVDATE) VALUES ('TSR-2', '2024-05-02')",
+                         "INSERT INTO SI_ITEM (INVOICE, NUM, [CASE], PCS, PCODE) VALUES ('TSR-1', 1, 10, 0, 'TPO001')",
+                         "INSERT INTO SI_ITEM (INVOICE, NUM, [CASE], PCS, PCODE) VALUES ('TSR-1', 2, 3, 12, 'TPO002')",
+                         "INSERT INTO SI_ITEM (INVOICE, NUM, [CASE], PCS, PCODE) VALUES ('TSR-2', 1, 50, 0, 'TPO001')",
+                         "INSERT INTO STOCK_TRANSFER (REFERENCE, TRANSFER_DATE) VALUES ('TST-1', '2024-04-15')",
+                         "INSERT INTO STOCK_TRANSFER_ITEM (REFERENCE, NUM, PCODE, [CASE], PCS) VALUES ('TST-1', 1, 'TPO002', 2, 0)",
+                         "INSERT INTO STOCKLEDGER (PCODE, STOCK_TYPE, QTY) VALUES ('TPO001', 'GOOD', 72)"}
+            dao.executeRawSql(q)
+        Next
+        Dim f = MyProject.Forms.frmReplenishment
+        f.setUpdateMode(False)
+        f.Show()
+        f.cboSupplier.SelectedValue = "TPO"
+        f.cboBase.SelectedIndex = 1
+        f.dtFrom.Value = New Date(2024, 4, 1) : f.dtTo.Value = New Date(2024, 4, 30)
+        f.btnGenerate.PerformClick()
+        Dim rows = CType(f.Data.DataSource, DataTable).Rows
+        Assert.Equal({"TPO001:10:3.00:7", "TPO002:6:0.00:6"}, rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r("CODE"), r("BUFFER"), r("INVENTORY"), r("SUGGESTED PO"))))
+        f.btnSave.PerformClick()
+        Assert.Equal("Name is required", TestDb.Messages.Last)
+        f.txtName.Text = "april"
+        f.btnSave.PerformClick()
+        Assert.Equal("Replenishment saved", TestDb.Messages.Last)
+        Assert.Equal("13", Value("SELECT SUM(I.SUGGESTED_PO) FROM REPLENISHMENT_ITEM I JOIN REPLENISHMENT R ON R.ID = I.REPLENISHMENT_ID WHERE R.ID = (SELECT MAX(ID) FROM REPLENISHMENT WHERE NAME = 'APRIL')").ToString)
+        f.Hide()
+    End Sub
 End Class
