@@ -266,4 +266,25 @@ Public Class PurchasingTests
         Assert.Equal("13", Value("SELECT SUM(I.SUGGESTED_PO) FROM REPLENISHMENT_ITEM I JOIN REPLENISHMENT R ON R.ID = I.REPLENISHMENT_ID WHERE R.ID = (SELECT MAX(ID) FROM REPLENISHMENT WHERE NAME = 'APRIL')").ToString)
         f.Hide()
     End Sub
+
+    ''' <summary>The purchase summary and detail reports for a date range, previewed and printed.</summary>
+    <Fact>
+    Public Sub PurchaseSummaryAndDetailReportsForADateRange()
+        Dim run = Sub(f As Form, d1 As DateTimePicker, d2 As DateTimePicker, gen As Button, cr As CrystalDecisions.Windows.Forms.CrystalReportViewer, print As Button, template As String)
+                      f.Show()
+                      d1.Value = New Date(2024, 4, 1) : d2.Value = New Date(2024, 4, 30)
+                      gen.PerformClick()
+                      Dim doc As ReportDocument = cr.ReportSource
+                      Assert.EndsWith(template, doc.FileName)
+                      print.PerformClick()
+                      Assert.Equal({"Data has been send to printer", "1"}, {TestDb.Messages.Last, doc.PrintCount.ToString})
+                      f.Hide()
+                  End Sub
+        With MyProject.Forms.frmPurchaseSummary
+            run(MyProject.Forms.frmPurchaseSummary, .Date1, .Date2, .Button2, .CR, .btnPrint, "PURCHASE_SUMMARY.rpt")
+        End With
+        With MyProject.Forms.frmPurchaseDetail
+            run(MyProject.Forms.frmPurchaseDetail, .Date1, .Date2, .Button2, .CR, .btnPrint, "PURCHASE_DETAIL.rpt")
+        End With
+    End Sub
 End Class
