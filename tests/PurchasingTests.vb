@@ -161,4 +161,130 @@ Public Class PurchasingTests
         Next
         f.Hide()
     End Sub
+
+    ''' <summary>
+    ''' A purchase book entry from a posted receiving with a 5% discount line, posted with its
+    ''' supplier and date group: once; a batch already posted for the group is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseBookPostsOnce()
+        For Each q As String In {"DELETE FROM RECEIVING WHERE INVOICE LIKE 'TRC-%'", "DELETE FROM PURCHASE_BOOK WHERE SPCODE = 'TPO'",
+                         "DELETE FROM DISCOUNT WHERE CODE = 'TDS'",
+                         "INSERT INTO DISCOUNT (CODE, DESCRIPTION, DEFAULT_RATE, DEFAULT_AMOUNT) VALUES ('TDS', 'VOLUME', 5, 0)",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED) VALUES ('TRC-1', 1, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO001', 6000, '1')",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED) VALUES ('TRC-1', 2, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO002', 4000, '1')",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, SPCODE, TOT_COST, POSTED) VALUES ('TRC-2', 1, 'TPO', 100, '0')"}
+            dao.executeRawSql(q)
+        Next
+        Dim f = MyProject.Forms.frmPurchaseAdjustment
+        f.setPostMode(False)
+        f.Show()
+        f.newUpdate()
+        Key(f.txtRef, Keys.Enter)
+        Dim ref As String = f.txtRef.Text
+        f.txtReceiving.Text = "TRC-2"
+        Key(f.txtReceiving, Keys.Enter)
+        Assert.Equal("Receiving number not found. Or record is not posted", TestDb.Messages.Last)
+        f.txtReceiving.Text = "TRC-1"
+        Key(f.txtReceiving, Keys.Enter)
+        Assert.Equal({"TPO", "TSI-2", "10,000.00"}, {f.txtSupplierCode.Text, f.txtSpInvoice.Text, f.txtTotal.Text})
+        f.cboTerm.SelectedIndex = 0
+        Edit(f.data, 0, "CODE", "tds")
+        Assert.Equal("500.00", f.data("AMOUNT", 0).Value.ToString)
+        ' Mono's grid leaves blank rows in the bound table (a user's grid holds only the typed line).
+        For Each r As DataRow In CType(f.data.DataSource, DataTable).Select("CODE IS NULL")
+            r.Delete()
+        Next
+        f.btnSave.PerformClick()
+        Assert.Equal("Record save", TestDb.Messages.Last)
+        Assert.Equal({"9500.00", "PO-7", "1"}, {Value("SELECT PAYABLE FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString,
+                     Value("SELECT PONO FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString,
+                     Value("SELECT COUNT(*) FROM PURCHASE_BOOK_DISCOUNT WHERE REFERENCE_NO = '" & ref & "'").ToString})
+
+        f.btnPost.PerformClick()
+        Dim s = MyProject.Forms.frmPurchaseAdjustmentSummary
+        Dim batch As String = s.txtBatch.Text
+        Assert.Equal(1, s.Data.Rows.Count)
+        s.Button5.PerformClick()
+        Assert.Equal("Purchase book entries posted!", TestDb.Messages.Last)
+        Assert.Equal(batch, Value("SELECT POST_BATCH FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "' AND POSTED = 1"))
+        s.Button5.PerformClick()
+        Assert.Equal("No data to post", TestDb.Messages.Last)
+        ' A later entry of the same group, offered under the batch already posted.
+        dao.executeRawSql("INSERT INTO PURCHASE_BOOK (REFERENCE_NO, INVDATE, SPCODE, SP_INVOICE, AMOUNT, PAYABLE) SELECT 'TPB-9', INVDATE, 'TPO', 'TSI-8', 50, 50 FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'")
+        s.Button1.PerformClick()
+        Assert.NotEqual(batch, s.txtBatch.Text)
+        s.txtBatch.Text = batch
+        s.Button5.PerformClick()
+        Assert.Equal("Purchase book entries are already posted", TestDb.Messages.Last)
+        Assert.Equal(0, CInt(Value("SELECT POSTED FROM PURCHASE_BOOK WHERE REFERENCE_NO = 'TPB-9'")))
+
+        ' The posted batch is listed and opens in the summary in post mode.
+        Dim p = MyProject.Forms.frmPurchaseAdjustmentPosted
+        p.Show()
+        Application.DoEvents()
+        Dim rows = CType(p.Data.DataSource, DataTable).Rows
+        Dim row = rows.IndexOf(rows.Cast(Of DataRow).First(Function(r) r("POST_BATCH").ToString = batch))
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.Data, {New DataGridViewCellEventArgs(0, row)})
+        Assert.Equal({batch, "1", "10,000.00", "9,500.00"}, {s.txtBatch.Text, s.Data.Rows.Count.ToString, s.txtTotal.Text, s.txtPayable.Text})
+        Assert.False(s.Button5.Visible)
+        p.Hide() : s.Hide() : f.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' April's offtake of TPO's two active products (cases invoiced, plus a transfer) less their stock
+    ''' on hand gives the suggested order; a May invoice lies outside the range.
+    ''' </summary>
+    <Fact>
+    Public Sub ReplenishmentSuggestsFromTwoProductsOfftake()
+        For Each q As String In {"DELETE FROM SI_ITEM WHERE INVOICE LIKE 'TSR-%'", "DELETE FROM SI_HEAD WHERE INVOICE LIKE 'TSR-%'",
+                         "DELETE FROM STOCK_TRANSFER_ITEM WHERE REFERENCE = 'TST-1'", "DELETE FROM STOCK_TRANSFER WHERE REFERENCE = 'TST-1'",
+                         "DELETE FROM STOCKLEDGER WHERE PCODE LIKE 'TPO%'",
+                         "INSERT INTO SI_HEAD (INVOICE, INVDATE) VALUES ('TSR-1', '2024-04-10')", "INSERT INTO SI_HEAD (INVOICE, INVDATE) VALUES ('TSR-2', '2024-05-02')",
+                         "INSERT INTO SI_ITEM (INVOICE, NUM, [CASE], PCS, PCODE) VALUES ('TSR-1', 1, 10, 0, 'TPO001')",
+                         "INSERT INTO SI_ITEM (INVOICE, NUM, [CASE], PCS, PCODE) VALUES ('TSR-1', 2, 3, 12, 'TPO002')",
+                         "INSERT INTO SI_ITEM (INVOICE, NUM, [CASE], PCS, PCODE) VALUES ('TSR-2', 1, 50, 0, 'TPO001')",
+                         "INSERT INTO STOCK_TRANSFER (REFERENCE, TRANSFER_DATE) VALUES ('TST-1', '2024-04-15')",
+                         "INSERT INTO STOCK_TRANSFER_ITEM (REFERENCE, NUM, PCODE, [CASE], PCS) VALUES ('TST-1', 1, 'TPO002', 2, 0)",
+                         "INSERT INTO STOCKLEDGER (PCODE, STOCK_TYPE, QTY) VALUES ('TPO001', 'GOOD', 72)"}
+            dao.executeRawSql(q)
+        Next
+        Dim f = MyProject.Forms.frmReplenishment
+        f.setUpdateMode(False)
+        f.Show()
+        f.cboSupplier.SelectedValue = "TPO"
+        f.cboBase.SelectedIndex = 1
+        f.dtFrom.Value = New Date(2024, 4, 1) : f.dtTo.Value = New Date(2024, 4, 30)
+        f.btnGenerate.PerformClick()
+        Dim rows = CType(f.Data.DataSource, DataTable).Rows
+        Assert.Equal({"TPO001:10:3.00:7", "TPO002:6:0.00:6"}, rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r("CODE"), r("BUFFER"), r("INVENTORY"), r("SUGGESTED PO"))))
+        f.btnSave.PerformClick()
+        Assert.Equal("Name is required", TestDb.Messages.Last)
+        f.txtName.Text = "april"
+        f.btnSave.PerformClick()
+        Assert.Equal("Replenishment saved", TestDb.Messages.Last)
+        Assert.Equal("13", Value("SELECT SUM(I.SUGGESTED_PO) FROM REPLENISHMENT_ITEM I JOIN REPLENISHMENT R ON R.ID = I.REPLENISHMENT_ID WHERE R.ID = (SELECT MAX(ID) FROM REPLENISHMENT WHERE NAME = 'APRIL')").ToString)
+        f.Hide()
+    End Sub
+
+    ''' <summary>The purchase summary and detail reports for a date range, previewed and printed.</summary>
+    <Fact>
+    Public Sub PurchaseSummaryAndDetailReportsForADateRange()
+        Dim run = Sub(f As Form, d1 As DateTimePicker, d2 As DateTimePicker, gen As Button, cr As CrystalDecisions.Windows.Forms.CrystalReportViewer, print As Button, template As String)
+                      f.Show()
+                      d1.Value = New Date(2024, 4, 1) : d2.Value = New Date(2024, 4, 30)
+                      gen.PerformClick()
+                      Dim doc As ReportDocument = cr.ReportSource
+                      Assert.EndsWith(template, doc.FileName)
+                      print.PerformClick()
+                      Assert.Equal({"Data has been send to printer", "1"}, {TestDb.Messages.Last, doc.PrintCount.ToString})
+                      f.Hide()
+                  End Sub
+        With MyProject.Forms.frmPurchaseSummary
+            run(MyProject.Forms.frmPurchaseSummary, .Date1, .Date2, .Button2, .CR, .btnPrint, "PURCHASE_SUMMARY.rpt")
+        End With
+        With MyProject.Forms.frmPurchaseDetail
+            run(MyProject.Forms.frmPurchaseDetail, .Date1, .Date2, .Button2, .CR, .btnPrint, "PURCHASE_DETAIL.rpt")
+        End With
+    End Sub
 End Class
