@@ -43,7 +43,7 @@ Public Class WarehouseTests
         Return Val(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE PCODE = '" & pcode & "' AND LOCATION = '" & location & "' AND STOCK_TYPE = '" & type & "'").ToString)
     End Function
 
-    ''' <summary>Products of 12 pieces a case (120 a case, 10 a piece), no stock; two locations.</summary>
+    ''' <summary>Products of 12 pieces a case (120 a case, 10 a piece), no stock; two locations. Stock counts cases.</summary>
     Private Shared Sub Products(ByVal ParamArray codes() As String)
         For Each c In codes
             Exec("DELETE FROM PRODUCT WHERE PCODE = '" & c & "'", "DELETE FROM STOCKLEDGER WHERE PCODE = '" & c & "'", "DELETE FROM INVENTORY_ADJUSTMENT WHERE PCODE = '" & c & "'",
@@ -97,14 +97,14 @@ Public Class WarehouseTests
             TypeIn(.data, 0, "CASE", "1")
             TypeIn(.data, 0, "PCS", "3")
             TypeIn(.data, 1, "PCODE", "P12B")
-            TypeIn(.data, 1, "PCS", "5")
+            TypeIn(.data, 1, "PCS", "6")
             Assert.Equal("ITEM P12A", .data("PNAME", 0).Value)
-            Assert.Equal("200.00", .txtTotal.Text)
+            Assert.Equal("210.00", .txtTotal.Text)
             .btnScan.PerformClick()
             .txtBarcodeInput.Text = "C12A"
             Key(.txtBarcodeInput, Keys.Enter)
             Assert.Equal(2.0, CDbl(.data("CASE", 0).Value))
-            Assert.Equal("320.00", .txtTotal.Text)
+            Assert.Equal("330.00", .txtTotal.Text)
             .Button2.PerformClick()
             Assert.Contains("Supplier code not found", TestDb.Messages)
             .txtSupplierCode.Text = "sp12"
@@ -124,7 +124,7 @@ Public Class WarehouseTests
             Assert.Equal({"P12A", "P12B"}, Column(.data, "PCODE"))
             Assert.Equal("SP12 SUPPLIER 12", .txtSupplier.Text)
             Assert.Equal("WH12A", .txtLocation.Text)
-            Assert.Equal("320.00", .txtTotal.Text)
+            Assert.Equal("330.00", .txtTotal.Text)
 
             TestDb.Confirm = False
             .Button1.PerformClick()
@@ -132,9 +132,9 @@ Public Class WarehouseTests
             TestDb.Confirm = True
             .Button1.PerformClick()
             Assert.Contains("Receiving posted", TestDb.Messages)
-            Assert.Equal({27.0, 0.0}, Stock("P12A"))
-            Assert.Equal({5.0, 0.0}, Stock("P12B"))
-            Assert.Equal(27.0, AtLocation("P12A", "WH12A", "GOOD"))
+            Assert.Equal({2.25, 0.0}, Stock("P12A"))
+            Assert.Equal({0.5, 0.0}, Stock("P12B"))
+            Assert.Equal(2.25, AtLocation("P12A", "WH12A", "GOOD"))
 
             .txtNO.Text = "RC12001"
             .Button1.PerformClick()
@@ -142,12 +142,12 @@ Public Class WarehouseTests
             .txtNO.Text = "RC12002"
             .LoadReceiving()
             Assert.Contains("Receiving # RC12002 not found", TestDb.Messages)
-            Assert.Equal({27.0, 0.0}, Stock("P12A"))
+            Assert.Equal({2.25, 0.0}, Stock("P12A"))
         End With
 
         Dim book = New ReceivingDao().getReceivingPurchaseBook("RC12001", "RC12001")
         Assert.Equal({"PO12", "SP12", "SO12", "COD"}, {"PONO", "SPCODE", "SONO", "TERM"}.Select(Function(c) book.Rows(0)(c).ToString).ToArray())
-        Assert.Equal(320.0, CDbl(book.Rows(0)("TOTAL_AMOUNT")))
+        Assert.Equal(330.0, CDbl(book.Rows(0)("TOTAL_AMOUNT")))
         With F.frmReceivingPostView
             .Visible = True
             .refreshList()
@@ -156,8 +156,8 @@ Public Class WarehouseTests
             .Button2.PerformClick()
         End With
         Assert.Equal("RC12001", F.frmReceivingPosted.txtNo.Text)
-        Assert.Equal({"3", "5"}, Column(F.frmReceivingPosted.data, "PCS"))
-        Assert.Equal("320.00", F.frmReceivingPosted.txtTotal.Text)
+        Assert.Equal({"3", "6"}, Column(F.frmReceivingPosted.data, "PCS"))
+        Assert.Equal("330.00", F.frmReceivingPosted.txtTotal.Text)
     End Sub
 
     <Fact>
@@ -175,19 +175,19 @@ Public Class WarehouseTests
             .cboFrom.Text = "WH12A"
             .cboTo.Text = "WH12A"
             AddLine(.data, "PCODE", "P12C", "CASE", 1, "PCS", 6)
-            AddLine(.data, "PCODE", "P12D", "CASE", 0, "PCS", 2)
+            AddLine(.data, "PCODE", "P12D", "CASE", 0, "PCS", 3)
             .Button2.PerformClick()
             Assert.Contains("Unable to transfer to the same location", TestDb.Messages)
             .cboTo.Text = "WH12B"
             .Button2.PerformClick()
             Assert.Contains("Stock transfer saved", TestDb.Messages)
-            Assert.Equal({"18", "2"}, Column(.data, "QTY").Take(2))
+            Assert.Equal({"1.5", "0.25"}, Column(.data, "QTY").Take(2))
             .Button3.PerformClick()
             Assert.Contains("Stock transfer posted", TestDb.Messages)
         End With
-        Assert.Equal(12.0, AtLocation("P12C", "WH12A", "GOOD"))
-        Assert.Equal(18.0, AtLocation("P12C", "WH12B", "GOOD"))
-        Assert.Equal(2.0, AtLocation("P12D", "WH12B", "GOOD"))
+        Assert.Equal(28.5, AtLocation("P12C", "WH12A", "GOOD"))
+        Assert.Equal(1.5, AtLocation("P12C", "WH12B", "GOOD"))
+        Assert.Equal(0.25, AtLocation("P12D", "WH12B", "GOOD"))
         Assert.Equal({30.0, 0.0}, Stock("P12C"))
 
         With F.frmStockTransferPosted
