@@ -23,6 +23,9 @@ Public Class frmSupplierAdjustment
     End Sub
 
     Private Sub frmSupplierAdjustment_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Sizing stays off: Mono's grid sizes each new column over the new-row line before that line
+        ' has the column's cell, and throws, each time it binds.
+        Data.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         source = "ADJUSTMENTS"
         Me.MdiParent = frmMain
         initUI()

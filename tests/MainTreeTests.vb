@@ -1,0 +1,82 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' Every leaf node of every tree of the main window, clicked as a user clicks it, with the seeded
+''' user: afterwards the screen its Case names is open (or, where the Case refuses, its message).
+''' </summary>
+Public Class MainTreeTests
+
+    ''' <summary>Node text to the screen type its Case names, per tree handler, read from frmMain's pieces.</summary>
+    Private Function CaseScreens() As Dictionary(Of String, Dictionary(Of String, String))
+        Dim forms = GetType(frmMain).Assembly.GetTypes().Where(Function(t) GetType(Form).IsAssignableFrom(t)).ToDictionary(Function(t) t.Name.ToLower, Function(t) t.Name)
+        Dim result As New Dictionary(Of String, Dictionary(Of String, String))
+        For Each file In IO.Directory.GetFiles(IO.Path.Combine(TestDb.RepoRoot(), "src"), "frmMain.?.vb")
+            Dim text = IO.File.ReadAllText(file)
+            For Each handler As Match In Regex.Matches(text, "Handles (\w+)\.NodeMouseClick(.*?)End Sub", RegexOptions.Singleline)
+                Dim cases As New Dictionary(Of String, String)
+                For Each block As Match In Regex.Matches(handler.Groups(2).Value, "Case ""([^""]+)""(.*?)(?=\n\s*Case |\n\s*End Select)", RegexOptions.Singleline)
+                    Dim screen = Regex.Matches(block.Groups(2).Value, "\b(\w+)\b").Cast(Of Match).Select(Function(m) m.Value.ToLower).FirstOrDefault(Function(w) forms.ContainsKey(w) AndAlso w <> "frmmain")
+                    cases(block.Groups(1).Value) = If(screen Is Nothing, "", forms(screen))
+                Next
+                result(handler.Groups(1).Value.ToLower) = cases
+            Next
+        Next
+        Return result
+    End Function
+
+    <Fact>
+    Public Sub EveryLeafNodeOpensTheScreenItsCaseNames()
+        TestDb.Init()
+        Dim main = SyvaNex.My.MyProject.Forms.frmMain
+        main.Show()
+        Application.DoEvents()
+        Dim screens = CaseScreens()
+        Dim missing As New List(Of String)
+        Dim click = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        TestDb.CloseDialogs = True
+        For Each tree In {main.tree1, main.Tree2, main.Tree3, main.Tree4, main.tree5, main.tree6, main.tree7, main.Tree8}
+            Dim cases As Dictionary(Of String, String) = Nothing
+            Dim own = screens.TryGetValue(tree.Name.ToLower, cases)
+            For Each node In Leaves(tree.Nodes)
+                Dim expected As New List(Of String)
+                If Not own Then
+                    ' The Cashier tree hands each node to the Credit and Collection or Accounting handler.
+                    For Each other In {"tree7", "tree1"}
+                        If screens(other).ContainsKey(node.Text) Then expected.Add(screens(other)(node.Text))
+                    Next
+                ElseIf cases.ContainsKey(node.Text) Then
+                    expected.Add(cases(node.Text))
+                End If
+                If expected.Count = 0 Then Continue For
+                TestDb.Messages.Clear()
+                TestDb.Dialogs.Clear()
+                Dim before = main.MdiChildren.Where(Function(c) c.Visible).ToList()
+                If own Then
+                    click.Invoke(tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
+                Else
+                    tree.SelectedNode = Nothing
+                    tree.SelectedNode = node
+                End If
+                Application.DoEvents()
+                Dim opened = main.MdiChildren.Where(Function(c) c.Visible).Select(Function(c) c.GetType().Name).Concat(TestDb.Dialogs)
+                ' A Case that goes through ViewFactory names no screen: its list window is open.
+                Dim ok = expected.Any(Function(x) If(x = "", main.MdiChildren.Any(Function(c) c.Visible AndAlso (TypeOf c Is GenericListView OrElse TypeOf c Is FrmBaseView)), opened.Contains(x)))
+                If Not ok AndAlso TestDb.Messages.Count = 0 Then missing.Add(tree.Name & "/" & node.Text & " -> " & String.Join("|", expected))
+            Next
+        Next
+        TestDb.CloseDialogs = False
+        Assert.True(missing.Count = 0, String.Join("; ", missing))
+    End Sub
+
+    Private Iterator Function Leaves(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        For Each n As TreeNode In nodes
+            If n.Nodes.Count = 0 Then
+                Yield n
+            Else
+                For Each c In Leaves(n.Nodes)
+                    Yield c
+                Next
+            End If
+        Next
+    End Function
+End Class
