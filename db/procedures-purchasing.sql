@@ -1,12 +1,5 @@
 -- Procedures of purchasing: purchase orders, the purchase book and its posting, replenishment plans.
 
-CREATE PROCEDURE selectsiproduct @pcode varchar(20)
-AS
-BEGIN
-    SELECT PCODE, PNAME, M_FL, M_LS, SCHEME1, LSCH1, QTYLOOSE FROM PRODUCT WHERE PCODE = @pcode;
-END
-GO
-
 CREATE PROCEDURE purchase_select @invoice varchar(30)
 AS
 BEGIN
