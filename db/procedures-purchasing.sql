@@ -1,6 +1,5 @@
 -- Procedures of purchasing: purchase orders, the purchase book and its posting, replenishment plans.
 
-
 CREATE PROCEDURE purchase_select @invoice varchar(30)
 AS
 BEGIN
