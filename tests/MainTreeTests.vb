@@ -30,6 +30,10 @@ Public Class MainTreeTests
         Dim main = SyvaNex.My.MyProject.Forms.frmMain
         main.Show()
         Application.DoEvents()
+        ' Dialogs that earlier tests left shown would refuse ShowDialog.
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) Not x.IsMdiChild AndAlso x IsNot main).ToList()
+            f.Hide()
+        Next
         Dim screens = CaseScreens()
         Dim missing As New List(Of String)
         Dim click = GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -51,12 +55,17 @@ Public Class MainTreeTests
                 TestDb.Messages.Clear()
                 TestDb.Dialogs.Clear()
                 Dim before = main.MdiChildren.Where(Function(c) c.Visible).ToList()
-                If own Then
-                    click.Invoke(tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
-                Else
-                    tree.SelectedNode = Nothing
-                    tree.SelectedNode = node
-                End If
+                Try
+                    If own Then
+                        click.Invoke(tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
+                    Else
+                        tree.SelectedNode = Nothing
+                        tree.SelectedNode = node
+                    End If
+                Catch ex As Exception
+                    missing.Add(tree.Name & "/" & node.Text & ": " & If(ex.InnerException, ex).Message)
+                    Continue For
+                End Try
                 Application.DoEvents()
                 Dim opened = main.MdiChildren.Where(Function(c) c.Visible).Select(Function(c) c.GetType().Name).Concat(TestDb.Dialogs)
                 ' A Case that goes through ViewFactory names no screen: its list window is open.
