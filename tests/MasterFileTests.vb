@@ -219,7 +219,7 @@ Public Class MasterFileTests
         timer.Dispose()
     End Sub
 
-    <Fact(Skip:="Open (issue 8): the brand, category and unit search dialogs do not hand their choice back to the product screen")>
+    <Fact>
     Public Sub ProductSearchDialogsHandTheChosenCodeToTheProductScreen()
         For Each statement In {"DELETE FROM BRAND WHERE BCODE LIKE 'T8%'", "DELETE FROM CATEGORY WHERE CCODE LIKE 'T8%'", "DELETE FROM UNIT WHERE UCODE LIKE 'T8%'",
                          "INSERT INTO BRAND (BCODE, BNAME) VALUES ('T8B1', 'ONE'), ('T8B2', 'TWO')",
