@@ -266,6 +266,28 @@ Public Class GenericListTests
     End Sub
 
     <Fact>
+    Public Sub ListButtonOpensOneListAndAClosedListIsBuiltAgain()
+        TestDb.Init()
+        Exec("INSERT INTO GL_CHART_ACCOUNT_TYPE (ID, NAME, SORT_INDEX) VALUES ('T7-TY', 'Expense', 1)")
+        Forms.frmMain.Show()
+        Dim f As frmChartAccountType = Forms.frmChartAccountType
+        f.Visible = True
+        f.Button4.PerformClick()
+        Dim list As GenericListView = ViewFactory.getChartAccountTypeView()
+        Assert.True(list.Visible)
+        Assert.Equal("Chart of account type", list.Text)
+        f.Button4.PerformClick()
+        Assert.Same(list, ViewFactory.getChartAccountTypeView())
+        list.Close()
+        f.Button4.PerformClick()
+        Dim again As GenericListView = ViewFactory.getChartAccountTypeView()
+        Assert.NotSame(list, again)
+        Assert.Equal({"T7-TY"}, Keys(again, "ID"))
+        again.Close()
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub InventoryMonitorIsReadOnlyAndSearchesCodeAndName()
         TestDb.Init()
         Exec("INSERT INTO PRODUCT (PCODE, PNAME, BALANCE, BOBALANCE) VALUES ('T7M01', 'T7 Milk 1L', 40, 2), ('T7M02', 'T7 Soap bar', 10, 0)")
