@@ -14,15 +14,15 @@ Public Class OrderTests
         For Each sql As String In {
             "INSERT INTO AGENT (SMCODE, SMNAME) SELECT 'T10A', 'AGENT TEN' WHERE NOT EXISTS (SELECT 1 FROM AGENT WHERE SMCODE = 'T10A')",
             "INSERT INTO AREACODE (AREACODE, CITY, PROVINCE) SELECT 'T10', 'CEBU CITY', 'CEBU' WHERE NOT EXISTS (SELECT 1 FROM AREACODE WHERE AREACODE = 'T10')",
-            "INSERT INTO TERMS (CODE, DESCRIPTION, DAYS) SELECT '30D', 'THIRTY DAYS', 30 WHERE NOT EXISTS (SELECT 1 FROM TERMS WHERE CODE = '30D')",
-            "INSERT INTO LOCATION (CODE, DESCRIPTION) SELECT 'WH1', 'WAREHOUSE ONE' WHERE NOT EXISTS (SELECT 1 FROM LOCATION WHERE CODE = 'WH1')",
+            "INSERT INTO TERMS (CODE, DESCRIPTION, DAYS) SELECT 'T10T', 'THIRTY DAYS', 30 WHERE NOT EXISTS (SELECT 1 FROM TERMS WHERE CODE = 'T10T')",
+            "INSERT INTO LOCATION (CODE, DESCRIPTION) SELECT 'T10W', 'WAREHOUSE ONE' WHERE NOT EXISTS (SELECT 1 FROM LOCATION WHERE CODE = 'T10W')",
             "DELETE FROM CUSTOMER WHERE CUSTCODE LIKE 'T10%'", "DELETE FROM PRODUCT WHERE PCODE LIKE 'T10%'",
             "DELETE FROM SI_HEAD WHERE INVOICE LIKE 'T10-%'", "DELETE FROM SI_ITEM WHERE INVOICE LIKE 'T10-%'",
             "DELETE FROM ACC_MASTER_INVOICE WHERE INVOICE LIKE 'T10-%'",
-            "INSERT INTO CUSTOMER (CUSTCODE, CUSTNAME, ADDRESS1, AREACODE, SMCODE, TERMS, DISC1, DISC2, PS) VALUES ('T10C', 'STORE TEN', 'MAIN ST', 'T10', 'T10A', '30D', 10, 5, 2)",
+            "INSERT INTO CUSTOMER (CUSTCODE, CUSTNAME, ADDRESS1, AREACODE, SMCODE, TERMS, DISC1, DISC2, PS) VALUES ('T10C', 'STORE TEN', 'MAIN ST', 'T10', 'T10A', 'T10T', 10, 5, 2)",
             "INSERT INTO CUSTOMER (CUSTCODE, CUSTNAME, SMCODE, TERMS, BLOCK) VALUES ('T10B', 'BLOCKED STORE', 'T10A', 'COD', 1)",
             "INSERT INTO PRODUCT (PCODE, PNAME, UNIT_USE, QTYCASE, M_FL, M_LS, COST_FL, COST_LS, SCHEME1, LSCH1, SCHEME2, LSCH2, BARCODE, BARCODE_PCS) " &
-                "VALUES ('T10P1', 'SOAP', 'CS', 12, 'CS', 'PC', 100, 9, 120, 11, 110, 10, '4800001', '4800002')",
+                "VALUES ('T10P1', 'SOAP', 'CS', 12, 'CS', 'PC', 100, 9, 120, 11, 110, 10, 'B-T10P1', 'B-T10P1-PC')",
             "INSERT INTO PRODUCT (PCODE, PNAME, UNIT_USE, QTYCASE, M_FL, M_LS, SCHEME1, LSCH1, SCHEME2, LSCH2) " &
                 "VALUES ('T10P2', 'SHAMPOO', 'CS', 24, 'CS', 'PC', 240, 12, 200, 10)"}
             dao.executeRawSql(sql)
@@ -70,7 +70,7 @@ Public Class OrderTests
         Assert.Equal("STORE TEN", f.txtCustomer.Text)
         Assert.Equal("CEBU CITY, CEBU", f.txtCP.Text)
         Assert.Equal("AGENT TEN", f.txtSMName.Text)
-        Assert.Equal("30D", f.cboTerm.Text)
+        Assert.Equal("T10T", f.cboTerm.Text)
         Assert.Equal(2D, f.txtPS.Value)
         Line(f.OrderDataGridView, "PCODE", "T10P1", "CASE", 2, "PCS", 3)
         Line(f.OrderDataGridView, "PCODE", "t10p2", "CASE", 1, "PS_USE", 1, "UDISC1", 10)
@@ -83,13 +83,13 @@ Public Class OrderTests
         Assert.Equal("91.57", f.txtDisc.Text)
         Assert.Equal("398.43", f.txtNet.Text)
         Assert.Equal("2", f.txtCount.Text)
-        f.cboLocation.SelectedValue = "WH1"
+        f.cboLocation.SelectedValue = "T10W"
         f.Button1.PerformClick()
         Assert.Contains("Record Save", TestDb.Messages)
         Assert.False(f.txtInvoiceNo.Enabled)
         Assert.Equal(398.43, CDbl(Value("SELECT NETSALE FROM SI_HEAD WHERE INVOICE = 'T10-1'")))
         Assert.Equal("10/5/0", Value("SELECT DC FROM SI_HEAD WHERE INVOICE = 'T10-1'"))
-        Assert.Equal(2L, CLng(Value("SELECT COUNT(*) FROM SI_ITEM WHERE INVOICE = 'T10-1' AND LOCATION = 'WH1'")))
+        Assert.Equal(2L, CLng(Value("SELECT COUNT(*) FROM SI_ITEM WHERE INVOICE = 'T10-1' AND LOCATION = 'T10W'")))
 
         ' Updated: a quantity and a discount change, the lines stay.
         f.OrderDataGridView("CASE", 0).Value = 3
@@ -106,7 +106,7 @@ Public Class OrderTests
         Key(f.txtInvoiceNo, Keys.Enter)
         Assert.False(f.txtInvoiceNo.Enabled)
         Assert.Equal("T10P1", f.OrderDataGridView("PCODE", 0).Value)
-        Assert.Equal("WH1", f.cboLocation.Text)
+        Assert.Equal("T10W", f.cboLocation.Text)
         Assert.Equal("600.00", f.txtSale.Text)
     End Sub
 
@@ -125,7 +125,7 @@ Public Class OrderTests
         f = NewOrder("T10-2", "T10C")
         Line(f.OrderDataGridView, "PCODE", "T10P1", "CASE", 2)
         f.btnScan.PerformClick()
-        For Each code As String In {"4800001", "4800001"}
+        For Each code As String In {"B-T10P1", "b-t10p1"}
             f.txtBarcodeInput.Text = code
             Key(f.txtBarcodeInput, Keys.Enter)
         Next
@@ -293,7 +293,7 @@ Public Class OrderTests
         summary.date2.Value = Today
         summary.Button1.PerformClick()
         Assert.Contains("T10-7", summary.data.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("INVOICE").Value)))
-        Assert.Equal(Format(CDec(Value("SELECT SUM(NETSALE) FROM SI_HEAD WHERE POSTED = '1' AND INVDATE >= '" & Format(Today, "yyyy-MM-dd") & "'")), "#,##0.00"), summary.txtTotal.Text)
+        Assert.Equal(Format(CDec(Value("SELECT SUM(NETSALE) FROM SI_HEAD WHERE POSTED = '1' AND INVDATE >= '" & Format(Today, "yyyy-MM-dd") & "' AND INVDATE < '" & Format(Today.AddDays(1), "yyyy-MM-dd") & "'")), "#,##0.00"), summary.txtTotal.Text)
         summary.date1.Value = Today.AddDays(1)
         summary.date2.Value = Today.AddDays(1)
         summary.Button1.PerformClick()
@@ -310,7 +310,7 @@ Public Class OrderTests
         Assert.Contains("no record found", TestDb.Messages)
         m.txtno.Text = "t10-7"
         Key(m.txtno, Keys.Enter)
-        Assert.Equal("30D", m.txtTerms.Text)
+        Assert.Equal("T10T", m.txtTerms.Text)
         Assert.Equal(150, Val(m.txtbal.Text))
         m.txtTerms.Text = "COD"
         m.Button1.PerformClick()
