@@ -7,8 +7,10 @@ Public Class frmARperAgent
     Private Sub frmARperAgent_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
         ReportUtil.FormatViewer(CR)
+        ' Cleared first, so a second Load does not list the codes twice.
+        cboAgent.Items.Clear()
         Try
-            For Each row As DataRow In New AgentDao().getAgentList().Rows
+            For Each row As DataRow In New BaseDao().queryRawSql("select smcode, smname from agent order by smcode").Rows
                 cboAgent.Items.Add(row("SMCODE").ToString.Trim)
             Next
         Catch ex As Exception

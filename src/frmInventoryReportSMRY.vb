@@ -7,6 +7,8 @@ Public Class frmInventoryReportSMRY
     Private Sub frmInventoryReportSMRY_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
         ReportUtil.FormatViewer(CR)
+        ' Cleared first, so a second Load does not list the codes twice.
+        cboType.Items.Clear()
         Try
             For Each row As DataRow In New BaseDao().queryRawSql("SELECT TEXT FROM STOCKTYPE ORDER BY IDNO").Rows
                 cboType.Items.Add(row("TEXT").ToString.Trim)

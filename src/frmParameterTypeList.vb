@@ -48,7 +48,7 @@ Public Class frmParameterTypeList
             ' The name goes into whichever report item cell is current, and the id goes into that
             ' row's PARAMETER_TYPE_ID.
             .Data.CurrentCell.Value = Data.Item(Data.Columns("TYPE").Index, l).Value.ToString.ToUpper.Trim
-            .Data.Item(.Data.Columns("PARAMETER_TYPE_ID").Index, .Data.CurrentCell.RowIndex).Value = Data.Item(Data.Columns("id").Index, l).Value.ToString.ToUpper.Trim
+            .Data.Item(.Data.Columns("PARAMETER_TYPE_ID").Index, .Data.CurrentCell.RowIndex).Value = Data.Item(Data.Columns("ID").Index, l).Value.ToString.ToUpper.Trim
         End With
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -23,7 +23,9 @@ Public Class frmReportViewer
         CR.ParameterFieldInfo = Nothing
         reportFileName = ""
         inputs.Clear()
-        panel.Controls.Clear()
+        For Each old As Control In panel.Controls.Cast(Of Control).ToList()
+            old.Dispose()
+        Next
         Me.Text = "Report"
 
         Dim reportId As Integer = dao.getReportId(code)
