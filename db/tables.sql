@@ -294,9 +294,53 @@ CREATE TABLE CIS (
     MULCODE varchar(20) NULL,
     BUSSNAME varchar(150) NULL,
     AREACODE varchar(20) NULL,
-    BUSSTYPEID varchar(20) NULL,
+    BUSSTYPEID varchar(50) NULL,
     ADDRESS varchar(255) NULL,
-    CONTACT varchar(100) NULL
+    CONTACT varchar(100) NULL,
+    BUSSKIND varchar(50) NULL,
+    OWNERNAME varchar(150) NULL,
+    OWNERADD varchar(255) NULL,
+    OWNERTELNO varchar(50) NULL,
+    OWNEREMAIL varchar(100) NULL,
+    OWNER_BDATE datetime NULL,
+    DTINO varchar(50) NULL,
+    SECNO varchar(50) NULL,
+    TIN varchar(50) NULL,
+    DATE_ORG datetime NULL,
+    DATE_APPLY datetime NULL,
+    APPNAME varchar(150) NULL,
+    DESIGNATION varchar(100) NULL,
+    SMCODE varchar(20) NULL,
+    RECCL float NULL,
+    APPCL float NULL,
+    TERMS varchar(20) NULL,
+    REMARKS varchar(255) NULL,
+    DECLARED_ACCOUNT bit NULL,
+    MPERMIT char(1) NULL, DTIREG char(1) NULL, CINVOICE char(1) NULL, BSTATEMENT char(1) NULL,
+    CCORP char(1) NULL, BIR char(1) NULL, BUSSLOCATION char(1) NULL,
+    KNAME1 varchar(150) NULL, KDESIG1 varchar(100) NULL, KADD1 varchar(255) NULL,
+    KNAME2 varchar(150) NULL, KDESIG2 varchar(100) NULL, KADD2 varchar(255) NULL,
+    KNAME3 varchar(150) NULL, KDESIG3 varchar(100) NULL, KADD3 varchar(255) NULL,
+    SNAME1 varchar(150) NULL, SPERSON1 varchar(150) NULL, SCONTACT1 varchar(50) NULL,
+    SNAME2 varchar(150) NULL, SPERSON2 varchar(150) NULL, SCONTACT2 varchar(50) NULL,
+    SNAME3 varchar(150) NULL, SPERSON3 varchar(150) NULL, SCONTACT3 varchar(50) NULL,
+    BANK1 varchar(100) NULL, ACCNO1 varchar(50) NULL, BANK2 varchar(100) NULL, ACCNO2 varchar(50) NULL,
+    PONAME1 varchar(150) NULL, PODESIG1 varchar(100) NULL, POADD1 varchar(255) NULL,
+    PONAME2 varchar(150) NULL, PODESIG2 varchar(100) NULL, POADD2 varchar(255) NULL,
+    RNAME1 varchar(150) NULL, RDESIG1 varchar(100) NULL, RADD1 varchar(255) NULL,
+    RNAME2 varchar(150) NULL, RDESIG2 varchar(100) NULL, RADD2 varchar(255) NULL,
+    -- The pictures and signatures, as base64 text.
+    OWNER_IMAGE text NULL, OWNER_SIGN text NULL, STORE_IMAGE text NULL,
+    MAYOR_PERMIT_IMAGE text NULL, DTI_IMAGE text NULL,
+    KSIGN1 text NULL, KSIGN2 text NULL, KSIGN3 text NULL,
+    BSIGNA1 text NULL, BSIGNA2 text NULL, BSIGNB1 text NULL, BSIGNB2 text NULL,
+    POSIGN1 text NULL, POSIGN2 text NULL, RSIGN1 text NULL, RSIGN2 text NULL,
+    CUSERID varchar(20) NULL,
+    CUSERNAME varchar(100) NULL,
+    CDATE datetime NULL,
+    USERID varchar(20) NULL,
+    USERNAME varchar(100) NULL,
+    LDATEMODI datetime NULL
 )
 GO
 CREATE TABLE SUPPLIER (
@@ -500,6 +544,10 @@ CREATE TABLE SI_HEAD (
     APPROVAL_STATUS varchar(20) NULL,
     APPROVED_BY varchar(20) NULL,
     APPROVED_DATE datetime NULL,
+    CANCEL_REASON varchar(20) NULL,
+    CANCEL_REMARKS varchar(255) NULL,
+    CANCELLED_BY varchar(20) NULL,
+    CANCEL_DATE datetime NULL,
     PICKER1 varchar(20) NULL, PICKER2 varchar(20) NULL, PICKER3 varchar(20) NULL, PICKER4 varchar(20) NULL, PICKER5 varchar(20) NULL,
     PICKER6 varchar(20) NULL, PICKER7 varchar(20) NULL, PICKER8 varchar(20) NULL, PICKER9 varchar(20) NULL, PICKER10 varchar(20) NULL,
     CHECKER1 varchar(20) NULL, CHECKER2 varchar(20) NULL, CHECKER3 varchar(20) NULL, CHECKER4 varchar(20) NULL, CHECKER5 varchar(20) NULL,
@@ -1271,4 +1319,21 @@ CREATE TABLE DEPOSIT_DETAIL (
     AMOUNT decimal(18,2) NULL DEFAULT 0,
     REMARKS varchar(255) NULL
 )
+GO
+-- Sales invoices flattened to one row per item (frmExportData counts it; exportselect reads it).
+CREATE VIEW SALESINVOICE_FLAT AS
+SELECT (SELECT MAX(BRANCHCODE) FROM BRANCH) AS BRANCHCODE, H.INVOICE, H.INVDATE, H.SMCODE, H.CUSTCODE, H.TERM AS TERMS,
+       I.PCODE, I.PNAME, I.[CASE], I.PCS, I.QTYLOOSE, I.COST_FL, I.COST_LS, I.AMT_DISC, I.TOT_PRICE,
+       H.POSTED, H.LOADED, L.LSNO, L.LOADDATE
+FROM SI_HEAD H
+JOIN SI_ITEM I ON I.INVOICE = H.INVOICE
+LEFT JOIN LS_HEAD L ON L.INVOICE = H.INVOICE
+GO
+-- An invoice with its receivable and loading, as the manual update screen reads it (frmManualInvoice).
+CREATE VIEW MANUAL_FLAT AS
+SELECT H.INVOICE, H.SMCODE, H.CUSTCODE, H.TERM, H.INVDATE, COALESCE(L.LOADDATE, M.LOADDATE) AS LOADDATE, M.BALANCE,
+       M.ADJUSTMENT, M.DEDUCTION, M.CASHCOLLECTION, M.CHECKCOLLECTION, H.NETSALE
+FROM SI_HEAD H
+JOIN ACC_MASTER_INVOICE M ON M.INVOICE = H.INVOICE
+LEFT JOIN LS_HEAD L ON L.INVOICE = H.INVOICE
 GO
