@@ -89,8 +89,10 @@ Public Class BarodeProcessor
         gridView.CurrentCell = gridView.Rows(index).Cells(fieldName)
 
         ' A blank cell or a quantity of 0 or less gets "1" typed in; a positive quantity such
-        ' as 3 is kept as it is.
+        ' as 3 is kept as it is. The value goes in before the cell opens, as Mono's grid commits
+        ' the editor's text and takes no SendKeys.
         If IsDBNull(gridView.CurrentCell.Value) Then
+            gridView.CurrentCell.Value = 1
             gridView.BeginEdit(True)
             SendKeys.SendWait("1")
             gridView.EndEdit()
@@ -98,6 +100,7 @@ Public Class BarodeProcessor
             Dim mQty As Object = Val(gridView.CurrentCell.Value)
             If mQty > 0 Then
             Else
+                gridView.CurrentCell.Value = 1
                 gridView.BeginEdit(True)
                 SendKeys.SendWait("1")
                 gridView.EndEdit()
@@ -105,9 +108,9 @@ Public Class BarodeProcessor
         End If
 
         gridView.CurrentCell = gridView.Rows(index).Cells("PCODE")
+        gridView.CurrentCell.Value = productCode
         gridView.BeginEdit(True)
         SendKeys.SendWait("{F2}")
-        gridView.CurrentCell.Value = productCode
         gridView.EndEdit()
     End Sub
 

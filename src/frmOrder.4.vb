@@ -114,7 +114,9 @@ Partial Public Class frmOrder
             ' The columns are sized once, not kept sized: Mono's grid sizes each new column over
             ' the new-row line before that line has the column's cell, and throws.
             OrderDataGridView.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+            OrderDataGridView.AllowUserToAddRows = False
             OrderDataGridView.DataSource = DataSet.Tables("item")
+            EntryLine()
             OrderDataGridView.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
             For Each column As DataGridViewColumn In OrderDataGridView.Columns
                 column.ReadOnly = Array.IndexOf(editable, column.Name) < 0
@@ -126,6 +128,15 @@ Partial Public Class frmOrder
             connection.conn.Close()
         End Try
         Call Total()
+    End Sub
+
+    ''' <summary>
+    ''' Keeps a blank line at the end of the order for the next product, in place of the grid's own
+    ''' new-row line, whose typed and scanned values Mono's grid puts on other lines.
+    ''' </summary>
+    Private Sub EntryLine()
+        Dim t As DataTable = DataSet.Tables("item")
+        If t.Rows.Count = 0 OrElse t.Rows(t.Rows.Count - 1)("PCODE").ToString.Trim <> "" Then t.Rows.Add(t.NewRow)
     End Sub
 
     ''' <summary>Shows the saved order in txtInvoiceNo; the next save updates it.</summary>
@@ -251,6 +262,7 @@ Partial Public Class frmOrder
             Catch ex As Exception
                 MsgBox(ex.Message.ToString)
             End Try
+            EntryLine()
         End If
         Total()
     End Sub
@@ -258,6 +270,9 @@ Partial Public Class frmOrder
     ''' <summary>The checks of a save, as the return screen makes them.</summary>
     Private Function CanSave() As Boolean
         OrderDataGridView.EndEdit()
+        For Each row As DataRow In DataSet.Tables("item").Select("TRIM(ISNULL(PCODE, '')) = ''")
+            row.Delete()
+        Next
         DataSet.Tables("item").AcceptChanges()
         Dim lines As Integer = 0
         For Each row As DataRow In DataSet.Tables("item").Rows
@@ -300,6 +315,7 @@ Partial Public Class frmOrder
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If CanSave() Then SaveHead()
+        EntryLine()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -311,6 +327,7 @@ Partial Public Class frmOrder
             SaveHead()
             PrintOrder()
         End If
+        EntryLine()
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click

@@ -37,17 +37,11 @@ Public Class OrderTests
         Return dao.queryRawSql(sql).Rows(0)(0)
     End Function
 
-    ''' <summary>
-    ''' Adds an empty line to the order grid's table (bound again, for Mono's grid) and types the
-    ''' given cells of it: column, value, column, value...
-    ''' </summary>
+    ''' <summary>Types the given cells of the order's blank last line: column, value, column, value...</summary>
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
-        Dim t As DataTable = grid.DataSource
-        grid.DataSource = Nothing
-        t.Rows.Add(t.NewRow)
-        grid.DataSource = t
+        Dim row As Integer = grid.Rows.Count - 1
         For i As Integer = 0 To values.Length - 1 Step 2
-            grid(values(i), t.Rows.Count - 1).Value = values(i + 1)
+            grid(values(i), row).Value = values(i + 1)
         Next
     End Sub
 
@@ -101,7 +95,7 @@ Public Class OrderTests
 
         ' Opened again from its number.
         f.Button5.PerformClick()
-        Assert.Equal(0, f.OrderDataGridView.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Assert.Equal(1, f.OrderDataGridView.Rows.Count)
         f.txtInvoiceNo.Text = "T10-1"
         Key(f.txtInvoiceNo, Keys.Enter)
         Assert.False(f.txtInvoiceNo.Enabled)
@@ -110,10 +104,7 @@ Public Class OrderTests
         Assert.Equal("600.00", f.txtSale.Text)
     End Sub
 
-    ''' <summary>
-    ''' A scanned case barcode adds a case to its product's line. (A product not yet on the order
-    ''' gets its line through BarodeProcessor's SendKeys typing, which Mono's grid does not take.)
-    ''' </summary>
+    ''' <summary>A scanned case barcode puts its product on the order's blank line, then adds a case to it.</summary>
     <Fact>
     Public Sub AScannedBarcodeAddsToItsProductsLine()
         Dim f = MyProject.Forms.frmOrder
@@ -123,14 +114,14 @@ Public Class OrderTests
         f.btnScan.PerformClick()
         Assert.Contains("Invoice no is required", TestDb.Messages)
         f = NewOrder("T10-2", "T10C")
-        Line(f.OrderDataGridView, "PCODE", "T10P1", "CASE", 2)
         f.btnScan.PerformClick()
         For Each code As String In {"B-T10P1", "b-t10p1"}
             f.txtBarcodeInput.Text = code
             Key(f.txtBarcodeInput, Keys.Enter)
         Next
-        Assert.Equal(4, CInt(f.OrderDataGridView("CASE", 0).Value))
-        Assert.Equal("440.00", f.txtSale.Text)
+        Assert.Equal("SOAP", f.OrderDataGridView("PNAME", 0).Value)
+        Assert.Equal(2, CInt(f.OrderDataGridView("CASE", 0).Value))
+        Assert.Equal("220.00", f.txtSale.Text)
         f.btnScan.PerformClick()
     End Sub
     ''' <summary>Asks for approval in the request dialog when it opens, and keeps its message.</summary>
