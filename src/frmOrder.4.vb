@@ -115,6 +115,8 @@ Partial Public Class frmOrder
             ' the new-row line before that line has the column's cell, and throws.
             OrderDataGridView.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             OrderDataGridView.AllowUserToAddRows = False
+            ' Rows as tall as the grid's large font: Mono's grid draws no text in a shorter row.
+            OrderDataGridView.RowTemplate.Height = OrderDataGridView.DefaultCellStyle.Font.Height + 8
             OrderDataGridView.DataSource = DataSet.Tables("item")
             EntryLine()
             OrderDataGridView.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
