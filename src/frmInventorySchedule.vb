@@ -15,7 +15,7 @@ Public Class frmInventorySchedule
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        If dtTo.Value <= dtFrom.Value Then
+        If Format(dtTo.Value, "yyyy-MM-dd HH:mm") <= Format(dtFrom.Value, "yyyy-MM-dd HH:mm") Then
             MsgBox("Invalid schedule, the end must be later than the start", MsgBoxStyle.Exclamation)
         Else
             Try
