@@ -195,6 +195,9 @@ Public Class frmDeposit
             ' data_CellEndEdit runs loadCheck, which validates the check and fills the rest of the
             ' row.
             Dim rowIndex As Integer = itemTable.Rows.Count
+            ' The new-row line is off meanwhile: as the table grows, Mono's grid moves its current
+            ' cell onto that line and takes it as a row the user began, adding a blank one.
+            data.AllowUserToAddRows = False
             For Each item As String In list
                 Dim row As DataRow = itemTable.NewRow
                 itemTable.Rows.Add(row)
@@ -210,6 +213,7 @@ Public Class frmDeposit
 
                 rowIndex += 1
             Next
+            data.AllowUserToAddRows = True
         End If
     End Sub
 

@@ -41,9 +41,7 @@ Public Class CashierDepositTests
             Assert.Contains("CHK6A", offered)
             Assert.Contains("CHK6B", offered)
             Assert.DoesNotContain("CHK6C", offered)
-            Dim added = CashierTests.Column(.data, "CHECK_NUMBER")
-            Assert.Contains("CHK6A", added)
-            Assert.Contains("CHK6B", added)
+            Assert.Equal({"CHK6A", "CHK6B"}, CashierTests.Column(.data, "CHECK_NUMBER"))
 
             ' Checks already in the deposit are not offered again; an unknown check is refused.
             F.CheckSearch.setMode("DEPOSIT", New Date(2031, 5, 31), New ArrayList({"CHK6A", "CHK6B"}))
@@ -51,9 +49,6 @@ Public Class CashierDepositTests
             .loadFromSearch(New ArrayList({"NOPE6"}))
             Assert.Contains("Check number NOPE6 do not exist", TestDb.Messages)
         End With
-        ' Under Mono the grid keeps stray rows after rows are added to its table in code; the next
-        ' test starts from a new form.
-        MyProject.Forms.frmDeposit = Nothing
     End Sub
 
     <Fact>
