@@ -27,7 +27,8 @@ Public Class GenericListView
         loadList()
     End Sub
 
-    Private Sub GenericListView_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+    ' Under Mono a click on a list behind an entry form raises no Activated; focus still comes to it.
+    Private Sub GenericListView_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated, MyBase.GotFocus, grid.Enter
         loadList()
     End Sub
 
