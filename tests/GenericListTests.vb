@@ -265,6 +265,19 @@ Public Class GenericListTests
         list.Close()
     End Sub
 
+    ''' <summary>Under Mono a click into a list behind another window raises no Activated; focus still reads it again.</summary>
+    <Fact>
+    Public Sub ListIsReadAgainWhenFocusComesBackToItsGrid()
+        TestDb.Init()
+        Dim list As GenericListView = OpenList(New ChartAccountClassList, "CHART_ACCOUNT_CLASS")
+        list.txtFind.Focus()
+        Exec("INSERT INTO GL_CHART_ACCOUNT_CLASS (ID, NAME) VALUES ('T7-CG', 'Equity')")
+        list.grid.Focus()
+        Application.DoEvents()
+        Assert.Contains("T7-CG", list.grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ID").Value.ToString))
+        list.Close()
+    End Sub
+
     <Fact>
     Public Sub ListButtonOpensOneListAndAClosedListIsBuiltAgain()
         TestDb.Init()
