@@ -148,16 +148,17 @@ CREATE TABLE BRANCH (
     BRANCNAME varchar(100) NULL
 )
 GO
+-- Lower case: the search dialogs list SELECT * and read their grid columns in this spelling.
 CREATE TABLE AREACODE (
-    AREACODE varchar(20) NOT NULL PRIMARY KEY,
-    PROVINCE varchar(100) NULL,
-    CITY varchar(100) NULL,
-    ZIPCODE varchar(20) NULL
+    areacode varchar(20) NOT NULL PRIMARY KEY,
+    province varchar(100) NULL,
+    city varchar(100) NULL,
+    zipcode varchar(20) NULL
 )
 GO
 CREATE TABLE CHANNEL (
-    CHNCODE varchar(20) NOT NULL PRIMARY KEY,
-    CHNNAME varchar(100) NULL
+    chncode varchar(20) NOT NULL PRIMARY KEY,
+    chnname varchar(100) NULL
 )
 GO
 CREATE TABLE AGENT (

@@ -31,10 +31,10 @@ Public Class frmAreaCode
     ''' </summary>
     Private Sub Data_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Data.CellClick
         If e.RowIndex < 0 Then Exit Sub
-        txtCode.Text = Data("AREACODE", e.RowIndex).Value.ToString
-        txtCity.Text = Data("CITY", e.RowIndex).Value.ToString
-        txtProvince.Text = Data("PROVINCE", e.RowIndex).Value.ToString
-        txtZipCode.Text = Data("ZIPCODE", e.RowIndex).Value.ToString
+        txtCode.Text = Data("areacode", e.RowIndex).Value.ToString
+        txtCity.Text = Data("city", e.RowIndex).Value.ToString
+        txtProvince.Text = Data("province", e.RowIndex).Value.ToString
+        txtZipCode.Text = Data("zipcode", e.RowIndex).Value.ToString
         updateMode = True
         ' The code is locked while a stored record is shown; New unlocks it.
         txtCode.Enabled = False

@@ -54,6 +54,7 @@ Partial Class frmAreaCodeSearch
         DataGridViewCellStyle1.ForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.CornflowerBlue
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
+        Me.Data.AllowUserToAddRows = False
         Me.Data.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         Me.Data.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft

@@ -31,8 +31,8 @@ Public Class frmChannel
     ''' </summary>
     Private Sub Data_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Data.CellClick
         If e.RowIndex < 0 Then Exit Sub
-        txtCode.Text = Data("CHNCODE", e.RowIndex).Value.ToString
-        txtName.Text = Data("CHNNAME", e.RowIndex).Value.ToString
+        txtCode.Text = Data("chncode", e.RowIndex).Value.ToString
+        txtName.Text = Data("chnname", e.RowIndex).Value.ToString
         updateMode = True
         ' The code is locked while a stored record is shown; New unlocks it.
         txtCode.Enabled = False

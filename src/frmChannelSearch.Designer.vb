@@ -54,6 +54,7 @@ Partial Class frmChannelSearch
         DataGridViewCellStyle5.ForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle5.SelectionBackColor = System.Drawing.Color.CornflowerBlue
         DataGridViewCellStyle5.SelectionForeColor = System.Drawing.Color.Black
+        Me.Data.AllowUserToAddRows = False
         Me.Data.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
         Me.Data.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
