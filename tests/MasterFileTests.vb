@@ -122,11 +122,13 @@ Public Class MasterFileTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM " & table & " WHERE " & key & " LIKE 'T8%'"))
     End Sub
 
-    <Fact(Skip:="Open (issue 8): the bank screen does not show the saved account again when a bank is picked from its list under Mono")>
+    <Fact>
     Public Sub BankAndDiscountKeepTheirOtherFields()
         dao.executeRawSql("DELETE FROM BANK WHERE CODE LIKE 'T8%'")
         dao.executeRawSql("DELETE FROM GL_CHART_ACCOUNT WHERE ID = 'T8-1010'")
         dao.executeRawSql("INSERT INTO GL_CHART_ACCOUNT (ID, NAME, ACTIVE) VALUES ('T8-1010', 'CASH IN BANK T8', 1)")
+        ' A new bank screen, which reads the accounts as it opens.
+        MyProject.Forms.frmBank = Nothing
         Dim bank = MyProject.Forms.frmBank
         bank.setUpdateMode(False)
         bank.Visible = True
@@ -251,5 +253,23 @@ Public Class MasterFileTests
         dao.executeRawSql("INSERT INTO BRAND (BCODE, BNAME) VALUES ('T8B3', 'THREE')")
         Pick(MyProject.Forms.frmBrandSearch, "THREE")
         Assert.Equal("T8B3", product.txtBcode.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AreaAndChannelSearchesHandTheChosenCodeToTheCustomerScreens()
+        For Each statement In {"DELETE FROM AREACODE WHERE AREACODE LIKE 'T8%'", "DELETE FROM CHANNEL WHERE CHNCODE LIKE 'T8%'",
+                         "INSERT INTO AREACODE (AREACODE, CITY, PROVINCE) VALUES ('T8N', 'NAGA', 'CAMARINES SUR'), ('T8L', 'LEGAZPI', 'ALBAY')",
+                         "INSERT INTO CHANNEL (CHNCODE, CHNNAME) VALUES ('T8S', 'SARI-SARI'), ('T8W', 'WHOLESALE')"}
+            dao.executeRawSql(statement)
+        Next
+        ' Each screen is open when its user asks for the search.
+        MyProject.Forms.frmCIS.Visible = True
+        MyProject.Forms.frmCustomer.Visible = True
+        MyProject.Forms.frmAreaCodeSearch.txtmode.Text = "CIS"
+        Pick(MyProject.Forms.frmAreaCodeSearch, "ALBAY")
+        Assert.Equal({"T8L", "LEGAZPI, ALBAY"}, {MyProject.Forms.frmCIS.txtAreaCode.Text, MyProject.Forms.frmCIS.txtCity.Text})
+        MyProject.Forms.frmChannelSearch.txtmode.Text = "CUSTOMER"
+        Pick(MyProject.Forms.frmChannelSearch, "WHOLE")
+        Assert.Equal({"T8W", "WHOLESALE"}, {MyProject.Forms.frmCustomer.txtChannel.Text, MyProject.Forms.frmCustomer.txtChannelName.Text})
     End Sub
 End Class
