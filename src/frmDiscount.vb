@@ -105,7 +105,7 @@ Public Class frmDiscount
         txtName.Text = ""
         txtRate.Text = "0"
         txtAmount.Text = "0"
-        txtCode.Focus()
+        txtCode.Select()
     End Sub
 
 End Class

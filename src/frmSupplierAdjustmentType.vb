@@ -109,7 +109,7 @@ Public Class frmSupplierAdjustmentType
         ' A bound list keeps a chosen item on the first reset; the second one clears it.
         cboCategory.SelectedIndex = -1
         cboCategory.SelectedIndex = -1
-        txtCode.Focus()
+        txtCode.Select()
     End Sub
 
 End Class
