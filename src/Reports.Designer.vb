@@ -35,7 +35,7 @@ Partial Class Reports
         Me.CR.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.CR.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CR.Name = "CR"
-        Me.CR.Size = New System.Drawing.Size(540, 444)
+        Me.CR.Size = New System.Drawing.Size(360, 444)
         Me.CR.TabIndex = 0
         '
         'Data
@@ -47,7 +47,7 @@ Partial Class Reports
         Me.Data.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.Data.Dock = System.Windows.Forms.DockStyle.Left
         Me.Data.Name = "Data"
-        Me.Data.Size = New System.Drawing.Size(260, 444)
+        Me.Data.Size = New System.Drawing.Size(280, 444)
         Me.Data.TabIndex = 1
         '
         'Panel1
@@ -58,7 +58,7 @@ Partial Class Reports
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Panel1.Padding = New System.Windows.Forms.Padding(0, 3, 0, 3)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(800, 36)
+        Me.Panel1.Size = New System.Drawing.Size(640, 36)
         Me.Panel1.TabIndex = 2
         '
         'Button2
@@ -89,7 +89,7 @@ Partial Class Reports
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(800, 480)
+        Me.ClientSize = New System.Drawing.Size(640, 480)
         Me.Controls.Add(Me.CR)
         Me.Controls.Add(Me.Data)
         Me.Controls.Add(Me.Panel1)
