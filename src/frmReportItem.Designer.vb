@@ -99,6 +99,7 @@ Partial Class frmReportItem
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
         Me.Data.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         Me.Data.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.Data.AllowUserToAddRows = False
         Me.Data.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.Data.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Data.GridColor = System.Drawing.Color.Silver

@@ -42,6 +42,11 @@ Public Class frmReportItem
             DA.SelectCommand = SQLCommand
             DA.Fill(DS, "reportItems")
             itemTable = DS.Tables("reportItems")
+            ' Parameters are typed into blank rows (Mono's grid loses its new row after a user adds
+            ' one); blank rows are not checked or saved.
+            For i As Integer = 1 To 10
+                itemTable.Rows.Add(itemTable.NewRow())
+            Next
             Data.DataSource = itemTable
             conn.Close()
         Catch ex As Exception
@@ -154,7 +159,8 @@ Public Class frmReportItem
         ' Stops at the first failing row. count is the row's position, passed to haveDuplicate so
         ' a row is not compared with itself.
         For Each row As DataRow In itemTable.Rows
-            If String.IsNullOrEmpty(row.Item("PARAMETER_NAME").ToString.Trim) Then
+            If row.Item("PARAMETER_NAME").ToString.Trim & row.Item("PARAMETER_LABEL").ToString.Trim & row.Item("PARAMETER_TYPE_ID").ToString.Trim = "" Then
+            ElseIf String.IsNullOrEmpty(row.Item("PARAMETER_NAME").ToString.Trim) Then
                 validateDataGrid = False
                 MsgBox("Parameter name is required", vbExclamation)
                 Exit For
@@ -233,6 +239,7 @@ Public Class frmReportItem
 
 
             For Each rw As DataRow In itemTable.Rows
+                If rw.Item("PARAMETER_NAME").ToString.Trim = "" Then Continue For
                 SQLCommand = New SqlClient.SqlCommand("REPORT_PARAMETER_SAVE", conn)
                 SQLCommand.CommandType = CommandType.StoredProcedure
                 SQLCommand.Parameters.AddWithValue("@REPORT_ID", reportId)

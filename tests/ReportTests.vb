@@ -133,13 +133,10 @@ Public Class ReportTests
         item.txtCode.Text = "T4-R1"
         item.txtLabel.Text = "Test Report"
         item.txtFileName.Text = "T4_REPORT"
+        ' A parameter is typed into the first of the blank rows; the others are not saved.
         Dim t As DataTable = item.Data.DataSource
-        Dim row = t.NewRow
-        row("PARAMETER_NAME") = "DATE1"
-        row("PARAMETER_LABEL") = "Date"
-        item.Data.DataSource = Nothing
-        t.Rows.Add(row)
-        item.Data.DataSource = t
+        t.Rows(0)("PARAMETER_NAME") = "DATE1"
+        t.Rows(0)("PARAMETER_LABEL") = "Date"
         item.Button1.PerformClick()
         Assert.Contains("Parameter type is required", TestDb.Messages)
 
