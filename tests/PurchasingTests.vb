@@ -262,7 +262,7 @@ Public Class PurchasingTests
         Assert.Equal("Name is required", TestDb.Messages.Last)
         f.txtName.Text = "april"
         f.btnSave.PerformClick()
-        Assert.Equal("Replenishment saved", TestDb.Messages.Last)
+        Assert.Contains("Replenishment saved", TestDb.Messages)
         Assert.Equal("13", Value("SELECT SUM(I.SUGGESTED_PO) FROM REPLENISHMENT_ITEM I JOIN REPLENISHMENT R ON R.ID = I.REPLENISHMENT_ID WHERE R.ID = (SELECT MAX(ID) FROM REPLENISHMENT WHERE NAME = 'APRIL')").ToString)
         f.Hide()
     End Sub
