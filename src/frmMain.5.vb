@@ -381,12 +381,17 @@ Partial Public Class frmMain
     End Sub
     Private Sub Tree8_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles Tree8.AfterSelect
         ' A Cashier node does what the node of the same text does in Accounting (tree7) for the
-        ' bank deposit nodes, or in Credit and Collection (tree1) for the others. Texts with a Case
-        ' in neither tree ("Checks On Hand", "Deposited Checks") do nothing.
+        ' bank deposit nodes, or in Credit and Collection (tree1) for the others. The two check
+        ' nodes open the checks list in its On hand or Deposited view.
         Dim args As New TreeNodeMouseClickEventArgs(e.Node, MouseButtons.Left, 1, 0, 0)
         Select Case e.Node.Text
             Case "Deposit", "Checks", "Bank", "Deposit Summary", "Daily Deposit Summary"
                 tree7_NodeMouseClick(sender, args)
+            Case "Checks On Hand", "Deposited Checks"
+                Dim view = ViewFactory.getCheckView()
+                view.Visible = True
+                view.BringToFront()
+                view.loadSubView(If(e.Node.Text = "Checks On Hand", "CASH002-1", "CASH002-2"))
             Case Else
                 tree1_NodeMouseClick(sender, args)
         End Select

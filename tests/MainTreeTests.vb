@@ -77,6 +77,33 @@ Public Class MainTreeTests
         Assert.True(missing.Count = 0, String.Join("; ", missing))
     End Sub
 
+    ''' <summary>The Cashier tree's two check nodes open the checks list, each in its own view.</summary>
+    <Fact>
+    Public Sub CashierCheckNodesOpenTheChecksListInTheirView()
+        TestDb.Init()
+        For Each q As String In {"DELETE FROM RR WHERE RRNO = 'RR-T21'",
+                                 "INSERT INTO RR (RRNO, NUM, BANK_CODE, CHECKNO, CHECKDATE, AMOUNT) VALUES ('RR-T21', 1, 'BK21', 'CHK-T21A', '2031-06-01', 500)",
+                                 "INSERT INTO RR (RRNO, NUM, BANK_CODE, CHECKNO, CHECKDATE, AMOUNT, DEPOSIT_REFERENCE) VALUES ('RR-T21', 2, 'BK21', 'CHK-T21B', '2031-06-01', 700, 'DP-T21')"}
+            Call New BaseDao().executeRawSql(q)
+        Next
+        Dim main = SyvaNex.My.MyProject.Forms.frmMain
+        main.Show()
+        main.Button8.PerformClick()
+        Dim listed = Function(check As String) TypeOf ViewFactory.getCheckView().grid.DataSource Is DataTable AndAlso
+                         CType(ViewFactory.getCheckView().grid.DataSource, DataTable).Select("CHECKNO = '" & check & "'").Length > 0
+        For Each node In {({"Checks On Hand", "On hand", "CHK-T21A", "CHK-T21B"}), ({"Deposited Checks", "Deposited", "CHK-T21B", "CHK-T21A"})}
+            main.Tree8.SelectedNode = Leaves(main.Tree8.Nodes).First(Function(n) n.Text = node(0))
+            Dim until = Now.AddSeconds(10)
+            While Now < until AndAlso Not listed(node(2))
+                Application.DoEvents()
+            End While
+            Assert.True(ViewFactory.getCheckView().Visible)
+            Assert.Equal(node(1), ViewFactory.getCheckView().lblMode.Text)
+            Assert.True(listed(node(2)))
+            Assert.False(listed(node(3)))
+        Next
+    End Sub
+
     Private Iterator Function Leaves(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
         For Each n As TreeNode In nodes
             If n.Nodes.Count = 0 Then
