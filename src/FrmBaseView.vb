@@ -399,8 +399,9 @@ Public Class FrmBaseView
     ''' </summary>
     Private Sub BeginQuery()
         Dim dao As New BaseDao
-        table = dao.querySP(selectQueryOnThread)
-        table.TableName = "table"
+        Dim result As DataTable = dao.querySP(selectQueryOnThread)
+        result.TableName = "table"
+        table = result
         Me.BeginInvoke(CallDataBindToDataGrid)
     End Sub
 
