@@ -1,5 +1,5 @@
 ''' <summary>
-''' Posted purchase book entries; a double-click opens the entry's batch in frmPurchaseAdjustmentSummary in post
+''' Posted purchase book batches, one row each; a double-click opens the batch in frmPurchaseAdjustmentSummary in post
 ''' mode, where it is printed or reopened.
 ''' </summary>
 Public Class frmPurchaseAdjustmentPosted
@@ -11,9 +11,7 @@ Public Class frmPurchaseAdjustmentPosted
     Private Sub frmPurchaseAdjustmentPosted_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Not Me.Visible Then Exit Sub
         Try
-            ' The posted entries with their batch (getPostedPurchaseBookSummary sends its procedure's
-            ' bare name as text, which the SQL Server stand-in does not run).
-            Data.DataSource = New PurchaseBookDao().getPurchaseBookList(True)
+            Data.DataSource = New PurchaseBookDao().getPostedPurchaseBookSummary()
         Catch ex As Exception
             MsgBox("Error loading posted batches. " + ex.Message, MsgBoxStyle.Critical)
         End Try

@@ -231,6 +231,20 @@ Public Class PurchasingTests
         p.Hide() : s.Hide() : f.Hide()
     End Sub
 
+    ''' <summary>The posted purchase book summary lists a batch of two entries as one row.</summary>
+    <Fact>
+    Public Sub PostedPurchaseBookSummaryListsEachBatchOnce()
+        dao.executeRawSql("DELETE FROM PURCHASE_BOOK WHERE POST_BATCH = 'TPBB-21'")
+        For Each ref As String In {"TPB-21A", "TPB-21B"}
+            dao.executeRawSql("INSERT INTO PURCHASE_BOOK (REFERENCE_NO, INVDATE, SPCODE, SPNAME, AMOUNT, PAYABLE, POSTED, POST_BATCH) VALUES ('" & ref & "', '2024-06-03', 'TPO', 'TPO TRADING', 100, 90, 1, 'TPBB-21')")
+        Next
+        Dim p = MyProject.Forms.frmPurchaseAdjustmentPosted
+        p.Show()
+        Dim rows = CType(p.Data.DataSource, DataTable).Select("POST_BATCH = 'TPBB-21'")
+        Assert.Equal({1D, 2D, 180D}, {rows.Length, CDec(rows(0)("ENTRIES")), CDec(rows(0)("PAYABLE"))})
+        p.Hide()
+    End Sub
+
     ''' <summary>
     ''' April's offtake of TPO's two active products (cases invoiced, plus a transfer) less their stock
     ''' on hand gives the suggested order; a May invoice lies outside the range.

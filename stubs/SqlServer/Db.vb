@@ -13,6 +13,8 @@ Public Class Db
     Public Shared File As String
     Shared ReadOnly Procs As New ConcurrentDictionary(Of String, Proc)(StringComparer.OrdinalIgnoreCase)
     Shared ReadOnly Fallback As String() = {"INTEGER", "REAL", "TEXT", "BLOB"}
+    Shared ReadOnly Verbs As String() = {"SELECT", "INSERT", "UPDATE", "DELETE", "TRUNCATE", "DROP", "CREATE", "ALTER", "BEGIN", "COMMIT",
+        "ROLLBACK", "SAVE", "EXEC", "EXECUTE", "DECLARE", "PRINT", "SET", "USE", "RETURN", "GO", "END", "WITH", "IF", "WHILE", "MERGE"}
     Public C As SqliteConnection, FmtOnly As Boolean, BulkTable As String
 
     Sub New()
@@ -62,7 +64,11 @@ Public Class Db
             Procs(p.Name) = p
             Return
         End If
-        For Each st In Split(t)
+        Dim sts = Split(t)
+        ' As SQL Server does, a batch whose first statement starts with a name that is no statement's
+        ' keyword calls that procedure, as EXEC would.
+        If sts.Count > 0 AndAlso (sts(0)(0).K = TK.Ident OrElse (sts(0)(0).K = TK.Word AndAlso Not Verbs.Contains(sts(0)(0).U))) Then sts(0).Insert(0, New Tok(TK.Word, "EXEC"))
+        For Each st In sts
             RunStmt(st, pars, w, inProc)
         Next
     End Sub
