@@ -284,7 +284,7 @@ Public Class OrderTests
         summary.date2.Value = Today
         summary.Button1.PerformClick()
         Assert.Contains("T10-7", summary.data.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("INVOICE").Value)))
-        Assert.Equal(Format(CDec(Value("SELECT SUM(NETSALE) FROM SI_HEAD WHERE POSTED = '1' AND INVDATE >= '" & Format(Today, "yyyy-MM-dd") & "' AND INVDATE < '" & Format(Today.AddDays(1), "yyyy-MM-dd") & "'")), "#,##0.00"), summary.txtTotal.Text)
+        Assert.Equal(Format(CDec(Value("SELECT SUM(NETSALE) FROM SI_HEAD WHERE POSTED = '1' AND ISNULL(STATUS, '') <> 'CANCELLED' AND INVDATE >= '" & Format(Today, "yyyy-MM-dd") & "' AND INVDATE < '" & Format(Today.AddDays(1), "yyyy-MM-dd") & "'")), "#,##0.00"), summary.txtTotal.Text)
         summary.date1.Value = Today.AddDays(1)
         summary.date2.Value = Today.AddDays(1)
         summary.Button1.PerformClick()
@@ -319,6 +319,11 @@ Public Class OrderTests
         m.txtInvoice.Text = "T10-7"
         m.Button4.PerformClick()
         Assert.Contains("Invoice already cancelled", TestDb.Messages)
+        ' A cancelled invoice is no sale: the summary of its date leaves it out.
+        summary.date1.Value = CDate(Value("SELECT INVDATE FROM SI_HEAD WHERE INVOICE = 'T10-7'"))
+        summary.date2.Value = summary.date1.Value
+        summary.Button1.PerformClick()
+        Assert.DoesNotContain("T10-7", summary.data.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("INVOICE").Value)))
     End Sub
 
     <Fact>
