@@ -295,6 +295,8 @@ Partial Public Class frmOrder
             MsgBox("Terms is required.", MsgBoxStyle.Exclamation)
         ElseIf recordIsPosted(txtInvoiceNo.Text.ToString.ToUpper.Trim, "SI_HEAD", "INVOICE", "POSTED", "1") Then
             MsgBox("Unable to save, Invoice already posted.", MsgBoxStyle.Exclamation)
+        ElseIf recordIsPosted(txtInvoiceNo.Text.ToString.ToUpper.Trim, "SI_HEAD", "INVOICE", "STATUS", "CANCELLED") Then
+            MsgBox("Order is cancelled", MsgBoxStyle.Exclamation)
         ElseIf lines = 0 Then
             MsgBox("Unable to save, no item found", MsgBoxStyle.Exclamation)
         Else

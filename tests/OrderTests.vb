@@ -327,6 +327,19 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub ACancelledOrderIsNotSavedAgain()
+        SavedOrder("T10-9", "T10C")
+        dao.executeRawSql("UPDATE SI_HEAD SET STATUS = 'CANCELLED', CANCEL_REASON = 'WRONG' WHERE INVOICE = 'T10-9'")
+        Dim f = MyProject.Forms.frmOrder
+        f.Button5.PerformClick()
+        f.txtInvoiceNo.Text = "T10-9"
+        Key(f.txtInvoiceNo, Keys.Enter)
+        f.Button1.PerformClick()
+        Assert.Contains("Order is cancelled", TestDb.Messages)
+        Assert.Equal("CANCELLED", Value("SELECT STATUS FROM SI_HEAD WHERE INVOICE = 'T10-9'"))
+    End Sub
+
+    <Fact>
     Public Sub AnOrderRefusesWhatItCannotSave()
         Dim f = NewOrder("", "NOPE")
         Assert.Contains("Customer code not found.", TestDb.Messages)
