@@ -70,7 +70,7 @@ Partial Public Class frmOrder
                 For d As Integer = 1 To 3
                     net = net - net * Val(row("UDISC" & d) & "") / 100
                 Next
-                row("PRICE_USE") = casePrice
+                row("PRICE_USE") = If(Val(row("CASE") & "") > 0, casePrice, loosePrice)
                 row("UM_USE") = If(Val(row("CASE") & "") > 0, row("M_FL"), row("M_LS"))
                 row("TOT_PRICE") = amount
                 row("AMT_DISC") = Math.Round(amount - net, 2)
