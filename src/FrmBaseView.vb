@@ -399,8 +399,11 @@ Public Class FrmBaseView
     ''' </summary>
     Private Sub BeginQuery()
         Dim dao As New BaseDao
-        Dim result As DataTable = dao.querySP(selectQueryOnThread)
+        Dim sp As String = selectQueryOnThread
+        Dim result As DataTable = dao.querySP(sp)
         result.TableName = "table"
+        ' A list asked for later (another view picked meanwhile) is the one shown.
+        If sp <> selectQueryOnThread Then Return
         table = result
         Me.BeginInvoke(CallDataBindToDataGrid)
     End Sub
