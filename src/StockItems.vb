@@ -11,6 +11,7 @@ Public Module StockItems
         For Each col As DataGridViewColumn In grid.Columns
             col.ReadOnly = Not {"PCODE", "CASE", "PCS", "LOTNO", "REMARKS"}.Contains(col.Name.ToUpper)
         Next
+        EntryLines.keep(grid)
     End Sub
 
     Public Sub updateLine(grid As DataGridView, rowIndex As Integer, columnName As String)

@@ -65,6 +65,7 @@ Public Class frmSpoilage
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         data.EndEdit()
         BindingContext(items).EndCurrentEdit()
+        EntryLines.drop(data)
         Dim refused As String = StockItems.refusal(items)
         If no() = "" Then
             MsgBox("Spoilage no is required", MsgBoxStyle.Exclamation)
@@ -93,6 +94,7 @@ Public Class frmSpoilage
                 MsgBox(ex.Message.ToString)
             End Try
         End If
+        EntryLines.keep(data)
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

@@ -1,0 +1,41 @@
+''' <summary>
+''' The typed lines of a document's grid bound to its table. The grid keeps no new-row line of its own,
+''' as Mono's grid puts what is typed into that line on other lines: a blank last line of the table
+''' takes the next entry, and a new blank line follows as soon as a value is typed into it.
+''' </summary>
+Public Module EntryLines
+
+    ''' <summary>Call after binding the grid: turns its new-row line off and adds the blank last line.</summary>
+    Public Sub keep(grid As DataGridView)
+        grid.AllowUserToAddRows = False
+        RemoveHandler grid.CellEndEdit, AddressOf lineEdited
+        AddHandler grid.CellEndEdit, AddressOf lineEdited
+        addBlank(grid)
+    End Sub
+
+    ''' <summary>Call before the lines are checked and saved: ends the edit and takes out the blank lines.</summary>
+    Public Sub drop(grid As DataGridView)
+        grid.EndEdit()
+        For Each row As DataRow In table(grid).Select()
+            If isBlank(row) Then row.Delete()
+        Next
+    End Sub
+
+    Private Function table(grid As DataGridView) As DataTable
+        If TypeOf grid.DataSource Is DataView Then Return CType(grid.DataSource, DataView).Table
+        Return CType(grid.DataSource, DataTable)
+    End Function
+
+    Private Function isBlank(row As DataRow) As Boolean
+        Return row.ItemArray.All(Function(value) (value & "").ToString.Trim = "")
+    End Function
+
+    Private Sub addBlank(grid As DataGridView)
+        Dim rows As DataRow() = table(grid).Select()
+        If rows.Length = 0 OrElse Not isBlank(rows(rows.Length - 1)) Then table(grid).Rows.Add(table(grid).NewRow)
+    End Sub
+
+    Private Sub lineEdited(sender As Object, e As DataGridViewCellEventArgs)
+        addBlank(CType(sender, DataGridView))
+    End Sub
+End Module
