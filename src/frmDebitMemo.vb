@@ -88,6 +88,7 @@ Public Class frmDebitMemo
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         data.EndEdit()
         BindingContext(items).EndCurrentEdit()
+        EntryLines.drop(data)
         Dim refused As String = StockItems.refusal(items)
         If no() = "" Then
             MsgBox("Reference no is required", MsgBoxStyle.Exclamation)
@@ -120,6 +121,7 @@ Public Class frmDebitMemo
                 MsgBox(ex.Message.ToString)
             End Try
         End If
+        EntryLines.keep(data)
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
