@@ -26,8 +26,10 @@ Public Module EntryLines
         Return CType(grid.DataSource, DataTable)
     End Function
 
+    ''' <summary>Nothing typed: each value is empty, the column's default or a 0 worked out on the line.</summary>
     Private Function isBlank(row As DataRow) As Boolean
-        Return row.ItemArray.All(Function(value) (value & "").ToString.Trim = "")
+        Return row.Table.Columns.Cast(Of DataColumn).All(Function(col) (row(col) & "").ToString.Trim = "" OrElse
+            Object.Equals(row(col), col.DefaultValue) OrElse (Not TypeOf row(col) Is String AndAlso IsNumeric(row(col)) AndAlso Val(row(col) & "") = 0))
     End Function
 
     Private Sub addBlank(grid As DataGridView)
