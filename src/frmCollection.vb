@@ -31,6 +31,7 @@ Public Class frmCollection
             For Each col As String In {"CUSTCODE", "CUSTNAME", "BALANCE", "DESCRIPT"}
                 dataCS.Columns(col).ReadOnly = True
             Next
+            EntryLines.keep(dataCS)
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try
@@ -124,6 +125,7 @@ Public Class frmCollection
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         dataCS.EndEdit()
+        EntryLines.drop(dataCS)
         If no() = "" Then
             MsgBox("CS no is required", MsgBoxStyle.Exclamation)
             txtNo.Focus()
@@ -141,6 +143,7 @@ Public Class frmCollection
         Else
             save()
         End If
+        EntryLines.keep(dataCS)
     End Sub
 
     ''' <summary>

@@ -52,6 +52,7 @@ Public Class frmInvAdj
             table = dao.querySP("INVADJSELECTITEM", New Dictionary(Of String, Object) From {{"@INVADJNO", no()}})
             datainvadj.DataSource = table
             datainvadj.Columns("DESCRIPT").ReadOnly = True
+            EntryLines.keep(datainvadj)
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try
@@ -103,6 +104,7 @@ Public Class frmInvAdj
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         datainvadj.EndEdit()
+        EntryLines.drop(datainvadj)
         If no() = "" Then
             MsgBox("Adjustment no is required", MsgBoxStyle.Exclamation)
             txtNo.Focus()
@@ -122,6 +124,7 @@ Public Class frmInvAdj
         Else
             save()
         End If
+        EntryLines.keep(datainvadj)
     End Sub
 
     ''' <summary>

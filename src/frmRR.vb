@@ -55,6 +55,7 @@ Public Class frmRR
             For Each col As String In {"NUM", "CUSTCODE", "CUSTNAME"}
                 data.Columns(col).ReadOnly = True
             Next
+            EntryLines.keep(data)
             data.Enabled = True
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
@@ -96,6 +97,7 @@ Public Class frmRR
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         data.EndEdit()
+        EntryLines.drop(data)
         If no() = "" Then
             MsgBox("RR no is required", MsgBoxStyle.Exclamation)
             txtNo.Focus()
@@ -113,6 +115,7 @@ Public Class frmRR
         ElseIf dateAllowed() Then
             save()
         End If
+        EntryLines.keep(data)
     End Sub
 
     ''' <summary>

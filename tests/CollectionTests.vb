@@ -45,19 +45,23 @@ Public Class CollectionTests
     End Sub
 
     ''' <summary>
-    ''' Adds a row to a grid's table: column, value, column, value... Mono's grid loses track of
-    ''' rows added to a bound table, so the table is bound again around the addition.
+    ''' Types a line into an entry grid's blank last line: column, value, column, value... Each value
+    ''' is typed into its cell's editor and the edit ended, as a user does.
     ''' </summary>
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
-        Dim t As DataTable = grid.DataSource
-        Dim r As DataRow = t.NewRow
+        Dim row As Integer = grid.Rows.Count - 1
         For i As Integer = 0 To values.Length - 1 Step 2
-            r(values(i)) = values(i + 1)
+            grid.CurrentCell = grid(values(i), row)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = values(i + 1).ToString
+            grid.EndEdit()
         Next
-        grid.DataSource = Nothing
-        t.Rows.Add(r)
-        grid.DataSource = t
     End Sub
+
+    ''' <summary>The lines of an entry grid, without its blank last line.</summary>
+    Private Shared Function Lines(grid As DataGridView) As Integer
+        Return grid.Rows.Count - 1
+    End Function
 
     ''' <summary>Picks an adjustment code in frmAdjSearch opened in the given mode.</summary>
     Private Shared Sub PickAdjustment(mode As String, code As String)
@@ -179,7 +183,7 @@ Public Class CollectionTests
         adj.Button1.PerformClick()
         f.Button2.PerformClick()
         Assert.Contains("Remittance saved", TestDb.Messages)
-        Assert.Equal(3, Rows(f.data))
+        Assert.Equal(3, Lines(f.data))
         Dim listed = dao.querySP("REMIT001_LIST").Select("RRNO = 'T5-RR1'")
         Assert.Equal(1525D, CDec(listed(0)("AMOUNT")))
         Assert.Equal("CUSTOMER ONE", dao.querySP("REMIT001_DETAIL", New Dictionary(Of String, Object) From {{"@param", "T5-RR1"}}).Rows(1)("CUSTNAME"))
@@ -187,7 +191,7 @@ Public Class CollectionTests
 
         f.data.CurrentCell = f.data("AMOUNT", 0)
         f.Button4.PerformClick()
-        Assert.Equal(2, Rows(f.data))
+        Assert.Equal(2, Lines(f.data))
         Assert.Equal(825D, CDec(Value("SELECT SUM(AMOUNT) FROM RR WHERE RRNO = 'T5-RR1'")))
         f.Button3.PerformClick()
         Assert.Contains("Remittance posted", TestDb.Messages)
@@ -203,7 +207,7 @@ Public Class CollectionTests
         Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM RR WHERE RRNO = 'T5-RR1' AND POSTINGL = '1'")))
         action.actionView("T5-RR1")
         Assert.True(f.data.Enabled)
-        Assert.Equal(2, Rows(f.data))
+        Assert.Equal(2, Lines(f.data))
     End Sub
 
     <Fact>
@@ -329,7 +333,8 @@ Public Class CollectionTests
         f.txtInvoice.Text = "NO-SUCH"
         f.Button2.PerformClick()
         f.txtInvoice.Text = "T5-I6"
-        Line(f.datainvadj, "ADJNO", "NOPE", "AMOUNT", 5)
+        Line(f.datainvadj, "ADJNO", "T5D", "AMOUNT", 5)
+        f.datainvadj("ADJNO", 0).Value = "NOPE"
         f.Button2.PerformClick()
         Assert.Equal({"Invoice not found", "Unable to save, invalid adjustment code found"}, TestDb.Messages)
         f.datainvadj("ADJNO", 0).Value = "T5D"
