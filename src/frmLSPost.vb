@@ -31,6 +31,7 @@ Public Class frmLSPost
         For Each col As DataGridViewColumn In data.Columns
             col.ReadOnly = col.Name <> "INVOICE"
         Next
+        EntryLines.keep(data)
         total()
     End Sub
 
@@ -113,6 +114,7 @@ Public Class frmLSPost
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         data.EndEdit()
         BindingContext(items).EndCurrentEdit()
+        EntryLines.drop(data)
         If no() = "" Then
             MsgBox("LS no is required", MsgBoxStyle.Exclamation)
         ElseIf recordIsPosted(no(), "LS_HEAD", "LSNO", "POSTED", "1") Then
@@ -143,6 +145,7 @@ Public Class frmLSPost
                 MsgBox(ex.Message.ToString)
             End Try
         End If
+        EntryLines.keep(data)
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

@@ -54,6 +54,7 @@ Partial Public Class frmReturn
             col.ReadOnly = {"PNAME", "TOT_PRICE", "TOT_UC"}.Contains(col.Name) Or col.Index > last
             col.Visible = col.Index <= last
         Next
+        EntryLines.keep(ReturnDataGridView)
     End Sub
 
     Private Sub txtInvoiceNo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtInvoiceNo.KeyDown

@@ -25,6 +25,7 @@ Partial Public Class frmReturn
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Commits pending grid edits and drops rows marked deleted from ReturnDataTable.Rows, so
         ' the loop in save never reads a deleted row, which would throw.
+        EntryLines.drop(ReturnDataGridView)
         ReturnDataTable.AcceptChanges()
 
         If txtInvoiceNo.Text = "" Then
@@ -65,7 +66,7 @@ Partial Public Class frmReturn
             MsgBox("Unable to save, invalid product code found", MsgBoxStyle.Exclamation)
             ReturnDataGridView.Focus()
 
-        ElseIf ReturnDataGridView.RowCount = 1 Then
+        ElseIf ReturnDataGridView.RowCount = 0 Then
             MsgBox("Unable to save, no item found")
 
         Else
@@ -92,6 +93,7 @@ Partial Public Class frmReturn
                 TotalCost()
             End If
         End If
+        EntryLines.keep(ReturnDataGridView)
     End Sub
 
     Sub Delete()
@@ -232,6 +234,7 @@ Partial Public Class frmReturn
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        EntryLines.drop(ReturnDataGridView)
         If txtInvoiceNo.Text = "" Then
             MsgBox("Invoice no is required", MsgBoxStyle.Exclamation)
         ElseIf txtCustCode.Text = "" Then
@@ -290,6 +293,7 @@ Partial Public Class frmReturn
                 End If
             End If
         End If
+        EntryLines.keep(ReturnDataGridView)
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click

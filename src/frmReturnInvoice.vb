@@ -62,6 +62,7 @@ Public Class frmReturnInvoice
             DS = New DataSet()
             DA.Fill(DS, "item")
             Data.DataSource = DS.Tables("item")
+            EntryLines.keep(Data)
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString & " :LoadItem")
@@ -385,9 +386,9 @@ Public Class frmReturnInvoice
             For r As Integer = 0 To Data.RowCount - 1
                 If Not r = Data.CurrentCell.RowIndex Then
                     ' Compares against the current cell, so the answer is right only while the
-                    ' invoice cell is the one being edited, as in CellEndEdit. The placeholder row
-                    ' is included in the scan.
-                    If Data(Data.Columns("invoice").Index, r).Value = Data.CurrentCell.Value Then
+                    ' invoice cell is the one being edited, as in CellEndEdit. The blank entry line
+                    ' is included in the scan, its empty invoice read as "".
+                    If Data(Data.Columns("invoice").Index, r).Value.ToString = Data.CurrentCell.Value Then
                         Return True
                     End If
                 End If
@@ -512,12 +513,13 @@ Public Class frmReturnInvoice
 
 #Region "COMMAND BUTTONS"
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        EntryLines.drop(Data)
         If txtNo.Text = "" Then
             MsgBox("Reference no is required", vbExclamation)
         ElseIf recordexist(txtDCode.Text.ToString.ToUpper.Trim, "driver", "drivercode") = False Then
             MsgBox("Invalid drivercode", vbExclamation)
             txtDCode.Focus()
-        ElseIf Data.RowCount = 1 Then
+        ElseIf Data.RowCount = 0 Then
             MsgBox("No record found", vbExclamation)
         ElseIf BlanKfound() = True Then
             MsgBox("Unable to save Black item found", vbExclamation)
@@ -544,12 +546,12 @@ Public Class frmReturnInvoice
                 End If
             End If
         End If
+        EntryLines.keep(Data)
     End Sub
     Private Function BlanKfound() As Boolean
-        ' Rows.Count includes the grid's new-row placeholder, and checking r - 1 for r from 1
-        ' skips that last row. With only the placeholder the loop does not run and the result is
-        ' False.
-        For r As Integer = 1 To Data.Rows.Count - 1
+        ' The grid has no new-row line and Save drops the blank entry lines first, so r - 1 for r
+        ' from 1 reads every row. With no row the loop does not run and the result is False.
+        For r As Integer = 1 To Data.Rows.Count
 
             If Data(Data.Columns("invoice").Index, r - 1).Value.ToString = "" Then
                 BlanKfound = True
@@ -683,12 +685,13 @@ Public Class frmReturnInvoice
     ''' Runs the same checks as Save, then prints after saving.
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        EntryLines.drop(Data)
         If txtNo.Text = "" Then
             MsgBox("Reference no is required", vbExclamation)
         ElseIf recordexist(txtDCode.Text.ToString.ToUpper.Trim, "driver", "drivercode") = False Then
             MsgBox("Invalid drivercode", vbExclamation)
             txtDCode.Focus()
-        ElseIf Data.RowCount = 1 Then
+        ElseIf Data.RowCount = 0 Then
             MsgBox("No record found", vbExclamation)
         ElseIf BlanKfound() = True Then
             MsgBox("Unable to save Black item found", vbExclamation)
@@ -722,6 +725,7 @@ Public Class frmReturnInvoice
                 End If
             End If
         End If
+        EntryLines.keep(Data)
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
@@ -740,6 +744,7 @@ Public Class frmReturnInvoice
     ''' Posting needs a saved, unposted reference whose invoices have no entry in CS or RR.
     ''' </summary>
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        EntryLines.drop(Data)
         If txtNo.Text = "" Then
             MsgBox("Reference no is required", vbExclamation)
         ElseIf recordexist(txtNo.Text.ToString.ToUpper.Trim, "return_invoice", "idno") = False Then
@@ -756,12 +761,14 @@ Public Class frmReturnInvoice
                 ' reference rather than unsaved grid edits. The CS and RR checks above ran against
                 ' the table as it was before this reload.
                 Loaditem()
+                EntryLines.drop(Data)
                 With frmPostPrint
                     .txtMode.Text = "RETURNINVOICE"
                     .ShowDialog()
                 End With
             End If
         End If
+        EntryLines.keep(Data)
     End Sub
     Sub Post()
         Dim trans As SqlClient.SqlTransaction = Nothing
@@ -921,7 +928,7 @@ Public Class frmReturnInvoice
     Private Function BlanKReason() As Boolean
         ' Counts rows the same way as BlanKfound. It tests the reason text, which only LoadReason
         ' fills, so a code whose text was never looked up counts as blank.
-        For r As Integer = 1 To Data.Rows.Count - 1
+        For r As Integer = 1 To Data.Rows.Count
 
             If Data(Data.Columns("reason").Index, r - 1).Value.ToString = "" Then
                 BlanKReason = True

@@ -42,33 +42,33 @@ Public Class ReturnTests
         Return dao.queryRawSql(sql).Rows(0)(0)
     End Function
 
+    ''' <summary>The rows of a query, a row's values joined by spaces, the rows by "|".</summary>
+    Private Function Saved(sql As String) As String
+        Return String.Join("|", dao.queryRawSql(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
+    End Function
+
     Private Function Stock(pcode As String, column As String) As Double
         Return CDbl(Value("SELECT " & column & " FROM PRODUCT WHERE PCODE = '" & pcode & "'"))
     End Function
 
     ''' <summary>
-    ''' Types a line into an entry grid: the values go into a new row of its table (bound anew, as
-    ''' Mono's grid loses rows added to a bound table), then the grid ends the edit of each typed column.
+    ''' Types a line into an entry grid's blank last line: column, value, column, value... Each value
+    ''' is typed into its cell's editor and the edit ended, as a user does.
     ''' </summary>
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
-        Dim t As DataTable = grid.DataSource
-        Dim r As DataRow = t.NewRow
+        Dim row As Integer = grid.Rows.Count - 1
         For i As Integer = 0 To values.Length - 1 Step 2
-            r(values(i)) = values(i + 1)
-        Next
-        grid.DataSource = Nothing
-        t.Rows.Add(r)
-        grid.DataSource = t
-        For i As Integer = 0 To values.Length - 1 Step 2
-            EndEdit(grid, t.Rows.Count - 1, values(i))
+            grid.CurrentCell = grid(values(i), row)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = values(i + 1).ToString
+            grid.EndEdit()
         Next
     End Sub
 
-    Private Shared Sub EndEdit(grid As DataGridView, row As Integer, column As String)
-        Dim col As Integer = grid.Columns(column).Index
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
-    End Sub
+    ''' <summary>The lines of an entry grid, without its blank last line.</summary>
+    Private Shared Function Lines(grid As DataGridView) As Integer
+        Return grid.Rows.Count - 1
+    End Function
 
     ''' <summary>Runs the action once the form shows, as a user answers a dialog that ShowDialog waits for.</summary>
     Private Shared Sub WhenShown(form As Form, action As Action)
@@ -99,9 +99,11 @@ Public Class ReturnTests
         Line(f.data, "PCODE", "T11P2", "PCS", 5)
         Assert.Equal("SOAP BAR", f.data.Rows(0).Cells("PNAME").Value)
         Assert.Equal("190.00", f.txtTotal.Text)
+        Assert.Equal(2, Lines(f.data))
         f.Button1.PerformClick()
         Assert.Contains("Record Save", TestDb.Messages)
         Assert.False(f.txtNo.Enabled)
+        Assert.Equal("1 T11P1 1 2|2 T11P2 0 5", Saved("SELECT NUM, PCODE, [CASE], PCS FROM SPOILAGE_ITEM WHERE INVOICE = 'T11-SP1' ORDER BY NUM"))
         Assert.Equal(190D, CDbl(Value("SELECT SUM(TOT_COST) FROM SPOILAGE_ITEM WHERE INVOICE = 'T11-SP1'")))
 
         ' Saved again with a changed header and one line less.
@@ -170,9 +172,11 @@ Public Class ReturnTests
         f.txtSpName.Text = "SUPPLIER ONE"
         f.cboStockType.Text = "BAD"
         Line(f.data, "PCODE", "T11P1", "CASE", 2)
+        Line(f.data, "PCODE", "T11P2", "PCS", 3)
         f.Button1.PerformClick()
         Assert.Contains("Record Save", TestDb.Messages)
         Assert.Equal("BAD", Value("SELECT STOCK_TYPE FROM DM WHERE INVOICE = 'T11-DM1'"))
+        Assert.Equal("1 T11P1 2 0|2 T11P2 0 3", Saved("SELECT NUM, PCODE, [CASE], PCS FROM DM_ITEM WHERE INVOICE = 'T11-DM1' ORDER BY NUM"))
 
         ' A posting rolled back leaves the memo and the stock as they were.
         OpenConn()
@@ -215,7 +219,7 @@ Public Class ReturnTests
         open.Button1.PerformClick()
         Assert.False(f.txtNo.Enabled)
         Assert.Equal("DM-9", f.txtDMNo.Text)
-        Assert.Equal(1, Rows(f.data))
+        Assert.Equal(2, Lines(f.data))
         f.txtSpCode.Text = "NOPE"
         f.Button1.PerformClick()
         Assert.Contains("Supplier code not found", TestDb.Messages)
@@ -246,6 +250,7 @@ Public Class ReturnTests
         f.Button1.PerformClick()
         Assert.Contains("Record Save", TestDb.Messages)
         Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM LS_HEAD WHERE LSNO = 'T11-LS1' AND DRIVERCODE = 'T11D' AND POSTED = '0'")))
+        Assert.Equal("1 T11-I1|2 T11-I2", Saved("SELECT NUM, INVOICE FROM LS_HEAD WHERE LSNO = 'T11-LS1' ORDER BY NUM"))
         Assert.Equal(1, dao.querySP("LS001_LIST").Select("LSNO = 'T11-LS1' AND INVOICES = 2").Length)
         Assert.Equal(2, dao.querySP("LS001_DETAIL", New Dictionary(Of String, Object) From {{"@param", "T11-LS1"}}).Rows.Count)
         Assert.Equal(1, dao.querySP("LS001_SEARCH", New Dictionary(Of String, Object) From {{"@param", "i2"}}).Select("LSNO = 'T11-LS1'").Length)
@@ -270,7 +275,7 @@ Public Class ReturnTests
         Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM ACC_MASTER_INVOICE WHERE INVOICE IN ('T11-I1', 'T11-I2')")))
         action.actionView("T11-LS1")
         Assert.False(f.txtNo.Enabled)
-        Assert.Equal(2, Rows(f.data))
+        Assert.Equal(2, Lines(f.data))
         TestDb.Confirm = False
         Assert.False(action.actionDelete("T11-LS1"))
         TestDb.Confirm = True
@@ -280,7 +285,7 @@ Public Class ReturnTests
         Assert.Equal("Unable to find record for loading summary number T11-LS1", TestDb.Messages.Last)
         action.actionNew()
         Assert.True(f.txtNo.Enabled)
-        Assert.Equal(0, Rows(f.data))
+        Assert.Equal(0, Lines(f.data))
     End Sub
 
     <Fact>
@@ -290,9 +295,9 @@ Public Class ReturnTests
         TestDb.Messages.Clear()
         LoadingSummary("T11-LS3", "T11-I3", "T11-I5", "NONE", "T11-I4", "T11-I4")
         Assert.Equal({"Invoice already in loading summary # T11-LS2", "Invoice not yet posted", "Invoice not found", "Invoice already in the list"}, TestDb.Messages)
+        ' A refused invoice leaves its line blank, and a blank line is not saved.
         f.Button1.PerformClick()
-        Assert.Contains("Unable to save, blank row found", TestDb.Messages)
-        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM LS_HEAD WHERE LSNO = 'T11-LS3'")))
+        Assert.Equal("T11-I4", Value("SELECT MAX(INVOICE) FROM LS_HEAD WHERE LSNO = 'T11-LS3' HAVING COUNT(*) = 1"))
     End Sub
 
     <Fact>
@@ -346,6 +351,7 @@ Public Class ReturnTests
         f.Button1.PerformClick()
         Assert.Contains("Record Save", TestDb.Messages)
         Assert.False(f.txtInvoiceNo.Enabled)
+        Assert.Equal("1 T11P1 GOOD 1 2|2 T11P2 BAD 1 0", Saved("SELECT NUM, PCODE, TYPE, [CASE], PCS FROM RETURNS WHERE INVOICE = 'T11-I1' ORDER BY NUM"))
 
         ' A scanned case barcode adds a case to the line of its product; saved again, the lines are replaced.
         f.btnScan.PerformClick()
@@ -429,7 +435,7 @@ Public Class ReturnTests
         Assert.Equal("T11-I2", f.txtInvoiceNo.Text)
         Assert.False(f.txtInvoiceNo.Enabled)
         Assert.Equal("RMS-2", f.txtRMSNo.Text)
-        Assert.Equal(2, Rows(f.ReturnDataGridView))
+        Assert.Equal(2, Lines(f.ReturnDataGridView))
     End Sub
 
     Private Function NewReturnInvoice(no As String) As frmReturnInvoice
@@ -464,7 +470,7 @@ Public Class ReturnTests
         Assert.Equal("STORE CLOSED", f.Data.Rows(1).Cells("reason").Value)
         f.Button1.PerformClick()
         Assert.Contains("Record save", TestDb.Messages)
-        Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM RETURN_INVOICE WHERE IDNO = 'T11-RI1' AND REASON = 'T11R' AND DRIVERCODE = 'T11D'")))
+        Assert.Equal("1 T11-I1 T11R T11D|2 T11-I2 T11R T11D", Saved("SELECT NUM, INVOICE, REASON, DRIVERCODE FROM RETURN_INVOICE WHERE IDNO = 'T11-RI1' ORDER BY NUM"))
 
         f.Button5.PerformClick()
         f.Button6.PerformClick()
@@ -475,7 +481,7 @@ Public Class ReturnTests
         list.Button1.PerformClick()
         Assert.False(f.txtNo.Enabled)
         Assert.Equal("JUN", f.txtHelper.Text)
-        Assert.Equal(2, Rows(f.Data))
+        Assert.Equal(2, Lines(f.Data))
         f.Button2.PerformClick()
         Assert.Contains("IDNO = T11-RI1", MyProject.Forms.frmReturnInvoicePrint.CR.ReportText)
 
