@@ -22,6 +22,7 @@ Public Class frmDeposit
             .Columns("BANK_CODE").ReadOnly = True
             .Columns("AMOUNT").ReadOnly = True
         End With
+        EntryLines.keep(data)
         total()
     End Sub
 
@@ -190,18 +191,11 @@ Public Class frmDeposit
 
     Public Sub loadFromSearch(list As ArrayList)
         If list.Count > 0 Then
-            ' Rows are appended to itemTable and also reached by grid index, so this assumes grid
-            ' row order matches table order. Each value goes in through BeginEdit/EndEdit so that
-            ' data_CellEndEdit runs loadCheck, which validates the check and fills the rest of the
-            ' row.
-            Dim rowIndex As Integer = itemTable.Rows.Count
-            ' The new-row line is off meanwhile: as the table grows, Mono's grid moves its current
-            ' cell onto that line and takes it as a row the user began, adding a blank one.
-            data.AllowUserToAddRows = False
+            ' Each check goes into the grid's blank last line. Each value goes in through
+            ' BeginEdit/EndEdit so that data_CellEndEdit runs loadCheck, which validates the check and
+            ' fills the rest of the row, and the next blank line follows.
+            Dim rowIndex As Integer = data.Rows.Count - 1
             For Each item As String In list
-                Dim row As DataRow = itemTable.NewRow
-                itemTable.Rows.Add(row)
-                itemTable.AcceptChanges()
                 data.CurrentCell = data.Rows(rowIndex).Cells("CHECK_NUMBER")
 
                 ' The value goes in before BeginEdit, so the editor starts with it: Mono's grid does
@@ -213,7 +207,6 @@ Public Class frmDeposit
 
                 rowIndex += 1
             Next
-            data.AllowUserToAddRows = True
         End If
     End Sub
 
@@ -229,9 +222,10 @@ Public Class frmDeposit
 
         Next
 
-        ' txtTotal holds the row count (labelled "Count") and txtReceived the sum (labelled
-        ' "Total"). For example, two rows of 1500 and 250.5 show 2 and "1,750.50".
-        txtTotal.Text = itemTable.Rows.Count
+        ' txtTotal holds the count of checks (labelled "Count"), the blank entry line left out, and
+        ' txtReceived the sum (labelled "Total"). For example, two rows of 1500 and 250.5 show 2
+        ' and "1,750.50".
+        txtTotal.Text = itemTable.Select("CHECK_NUMBER <> ''").Length
         txtReceived.Text = Format(totalAmount, "#,##0.00")
     End Sub
 
@@ -241,7 +235,8 @@ Public Class frmDeposit
 
     Private Sub prepareSave()
         ' AcceptChanges commits pending grid edits and drops rows deleted in the grid, so the save
-        ' receives only the rows still shown.
+        ' receives only the rows still shown; the blank entry lines go first.
+        EntryLines.drop(data)
         itemTable.AcceptChanges()
 
         If String.IsNullOrEmpty(txtRef.Text.Trim) Then
@@ -259,6 +254,7 @@ Public Class frmDeposit
                 MsgBox("Record saved", MsgBoxStyle.Information)
             End If
         End If
+        EntryLines.keep(data)
     End Sub
 
     Private Function saveDeposit() As Boolean

@@ -41,7 +41,14 @@ Public Class CashierDepositTests
             Assert.Contains("CHK6A", offered)
             Assert.Contains("CHK6B", offered)
             Assert.DoesNotContain("CHK6C", offered)
-            Assert.Equal({"CHK6A", "CHK6B"}, CashierTests.Column(.data, "CHECK_NUMBER"))
+            Assert.Equal({"CHK6A", "CHK6B", ""}, CashierTests.Column(.data, "CHECK_NUMBER"))
+            Assert.Equal("2", .txtTotal.Text)
+
+            ' Saved, the deposit holds the two checks and not the blank entry line after them.
+            .cboBank.SelectedValue = "BDO6"
+            .btnSave.PerformClick()
+            Assert.Contains("Record saved", TestDb.Messages)
+            Assert.Equal({"CHK6A", "CHK6B"}, New DepositDao().getDepositItems("DP6101").Rows.Cast(Of DataRow).Select(Function(r) r("CHECK_NUMBER").ToString))
 
             ' Checks already in the deposit are not offered again; an unknown check is refused.
             F.CheckSearch.setMode("DEPOSIT", New Date(2031, 5, 31), New ArrayList({"CHK6A", "CHK6B"}))
@@ -60,7 +67,7 @@ Public Class CashierDepositTests
         With F.frmDeposit
             Assert.Equal("DP6101", .txtRef.Text)
             Assert.Equal("OPEN", .txtStatus.Text)
-            Assert.Equal({"CHK6A", "CHK6B"}, CashierTests.Column(.data, "CHECK_NUMBER"))
+            Assert.Equal({"CHK6A", "CHK6B", ""}, CashierTests.Column(.data, "CHECK_NUMBER"))
             Assert.Equal("1,750.50", .txtReceived.Text)
 
             .btnPost.PerformClick()
