@@ -69,6 +69,7 @@ Public Class frmPurchase
             ' This replaces the bound table, so any unsaved line edits are lost.
             table = dao.getPurchaseItems(txtNo.Text.ToUpper.Trim)
             Data.DataSource = table
+            EntryLines.keep(Data)
         Catch ex As Exception
             MsgBox(ex.Message.ToString + " :LoadItem", MsgBoxStyle.Exclamation)
         End Try
@@ -741,33 +742,28 @@ Public Class frmPurchase
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        EntryLines.drop(Data)
         If String.IsNullOrEmpty(txtNo.Text.Trim) Then
             MsgBox("Reference number is required", MsgBoxStyle.Exclamation)
 
             If txtNo.Enabled Then
                 txtNo.Focus
             End If
-            Return
         ElseIf Not recordexist(txtSpcode.Text.Trim, "SUPPLIER", "SPCODE") Then
             MsgBox("Invalid Supplier", MsgBoxStyle.Exclamation)
             txtSpcode.Focus
-            Return
         ElseIf Not recordexist(cboTerms.Text.Trim, "TERMS", "CODE") Then
             MsgBox("Invalid Terms", MsgBoxStyle.Exclamation)
             cboTerms.Focus
-            Return
         ElseIf Not recordexist(cboCompany.Text.Trim, "COMPANY", "IDNO") Then
             MsgBox("Invalid Deliver To value", MsgBoxStyle.Exclamation)
             cboCompany.Focus
-            Return
         ElseIf haveBlankItem Then
             MsgBox("Incomplete data found on item", MsgBoxStyle.Exclamation)
             Data.Focus
-            Return
-        ELSEIf Not Data.RowCount > 1 Then
+        ELSEIf Not Data.RowCount > 0 Then
             MsgBox("No purchase item found.", MsgBoxStyle.Exclamation)
             Data.Focus
-            Return
         ElseIf recordIsPosted(txtNo.Text.ToString.ToUpper.Trim,"PURCHASES","INVOICE","POSTED","1") Then
             MsgBox("Unable to save, Purchase Order already posted.",MsgBoxStyle.Exclamation)
         Else
@@ -782,15 +778,16 @@ Public Class frmPurchase
                 MsgBox("Error saving header",MsgbOxStyle.Exclamation)
             End If
         End if
+        EntryLines.keep(Data)
 
     End Sub
 
     Private Function haveBlankItem() As Boolean
         table.AcceptChanges
-        ' The loop covers grid rows 0 to Count-2, which leaves out the last row, the grid's
-        ' new-row placeholder. With no data rows the loop never runs and the result stays False,
-        ' so the row-count check that follows catches the empty order.
-        For x = 1 To Data.Rows.Count - 1
+        ' The loop covers every grid row: the blank entry line is dropped before the checks. With
+        ' no data rows the loop never runs and the result stays False, so the row-count check that
+        ' follows catches the empty order.
+        For x = 1 To Data.Rows.Count
             If not recordexist(Data.Item(Data.Columns("PCODE").Index, x - 1).Value.ToString.ToUpper.Trim,"product","pcode") then
                 haveBlankItem=true : Exit For
             ElseIf Data.Item(Data.Columns("DESCRIPTION").Index, x - 1).Value.ToString = "" then
@@ -884,6 +881,8 @@ Public Class frmPurchase
             nnet = 0
 
             For Each row As DataRow In table.Rows
+                ' The blank entry line holds no amounts (Val takes no DBNull).
+                If row("PCODE").ToString.Trim = "" Then Continue For
                 Dim total as Double = 0.0
                 total = Val(row("TOTAL"))
                 ntotal = ntotal + Val(total)
@@ -903,8 +902,8 @@ Public Class frmPurchase
             txtTotal.Text = Format(ntotal,"#,##0.00")
             txtDiscount.Text = Format(ndiscount ,"#,##0.00")
             txtNet.Text = Format(nnet ,"#,##0.00")
-            ' Minus one leaves out the grid's new-row placeholder.
-            txtCount.Text = Data.RowCount - 1
+            ' Lines with a product: the blank entry line is there except while saving.
+            txtCount.Text = table.Select("ISNULL(PCODE, '') <> ''").Length
 
         Catch ex As Exception
             MsgBox("Error displaying total. "+ex.Message.ToString)
@@ -1020,14 +1019,16 @@ Public Class frmPurchase
                     table.Rows.Add()
                     ' Rows without a positive suggested quantity are skipped.
                     Data.CurrentCell = Data.Rows(Rx).Cells("CASE")
-                    Data.BeginEdit(true)
+                    ' Each value goes in before the cell opens, as Mono's grid commits the editor's
+                    ' text on EndEdit.
                     Data.CurrentCell.Value=Row("SUGGESTED PO")
+                    Data.BeginEdit(true)
                     Data.EndEdit
 
 
                     Data.CurrentCell = Data.Rows(Rx).Cells("PCODE")
-                    Data.BeginEdit(true)
                     Data.CurrentCell.Value=Row("CODE")
+                    Data.BeginEdit(true)
                     Data.EndEdit
 
                     ' Rx counts only the rows added here. It lines up with grid rows only while
@@ -1040,33 +1041,28 @@ Public Class frmPurchase
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        EntryLines.drop(Data)
         if String.IsNullOrEmpty(txtNo.Text.Trim) Then
             MsgBox("Reference number is required", MsgBoxStyle.Exclamation)
 
             If txtNo.Enabled Then
                 txtNo.Focus
             End If
-            Return
         ElseIf Not recordexist(txtSpcode.Text.Trim, "SUPPLIER", "SPCODE") Then
             MsgBox("Invalid Supplier", MsgBoxStyle.Exclamation)
             txtSpcode.Focus
-            Return
         ElseIf Not recordexist(cboTerms.Text.Trim, "TERMS", "CODE") Then
             MsgBox("Invalid Terms", MsgBoxStyle.Exclamation)
             cboTerms.Focus
-            Return
         ElseIf Not recordexist(cboCompany.Text.Trim, "COMPANY", "IDNO") Then
             MsgBox("Invalid Deliver To value", MsgBoxStyle.Exclamation)
             cboCompany.Focus
-            Return
         ElseIf haveBlankItem Then
             MsgBox("Incomplete data found on item", MsgBoxStyle.Exclamation)
             Data.Focus
-            Return
-        ELSEIf not Data.RowCount > 1 Then
+        ELSEIf not Data.RowCount > 0 Then
             MsgBox("No purchase item found.", MsgBoxStyle.Exclamation)
             Data.Focus
-            Return
         ElseIf recordIsPosted(txtNo.Text.ToString.ToUpper.Trim,"PURCHASES","INVOICE","POSTED","1") Then
             ' The checks and save steps are the same as Button1_Click. Printing runs only after
             ' both the header and the lines have been saved.
@@ -1085,6 +1081,7 @@ Public Class frmPurchase
                 MsgBox("Error saving header",MsgbOxStyle.Exclamation)
             End If
         End if
+        EntryLines.keep(Data)
 
     End Sub
 
@@ -1136,7 +1133,7 @@ Public Class frmPurchase
         Else
             Dim Rx As integer = 0
             For each Row as DataRow in table.Rows
-                if Row("PCODE")<> "" then
+                if Row("PCODE").ToString <> "" then
                     ' Each cell goes through BeginEdit and EndEdit so that CellEndEdit applies the
                     ' discount cap and recomputes TOTAL and NET for that line.
                     Data.CurrentCell = Data.Rows(Rx).Cells("DISCOUNT1")

@@ -86,6 +86,7 @@ Public Class PurchasingTests
         Assert.Equal("921.69", f.txtNet.Text)
         Assert.Equal("2", f.txtCount.Text)
         Assert.Equal(921.69, CDbl(Value("SELECT SUM(NET) FROM PURCHASES_ITEM WHERE INVOICE = '" & no & "'")), 2)
+        Assert.Equal({"1:TPO001:10:0", "2:TPO002:0:4"}, dao.queryRawSql("SELECT NUM, PCODE, [CASE], PCS FROM PURCHASES_ITEM WHERE INVOICE = '" & no & "' ORDER BY NUM").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)))
 
         ' The open list holds it; picking it reloads the order.
         f.newPurchases()
@@ -264,7 +265,14 @@ Public Class PurchasingTests
         f.btnSave.PerformClick()
         Assert.Contains("Replenishment saved", TestDb.Messages)
         Assert.Equal("13", Value("SELECT SUM(I.SUGGESTED_PO) FROM REPLENISHMENT_ITEM I JOIN REPLENISHMENT R ON R.ID = I.REPLENISHMENT_ID WHERE R.ID = (SELECT MAX(ID) FROM REPLENISHMENT WHERE NAME = 'APRIL')").ToString)
-        f.Hide()
+
+        ' Create PO fills a new purchase order with the suggested cases, priced, and a blank line.
+        TestDb.Messages.Clear()
+        f.btnCreatePO.PerformClick()
+        Dim po = MyProject.Forms.frmPurchase
+        Assert.Empty(TestDb.Messages)
+        Assert.Equal({"TPO001:7:0:CS:700", "TPO002:6:0:CS:1440", "::::"}, po.Data.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(":", r.Cells("PCODE").Value, r.Cells("CASE").Value, r.Cells("PCS").Value, r.Cells("UNIT").Value, r.Cells("TOTAL").Value)))
+        f.Hide() : po.Hide()
     End Sub
 
     ''' <summary>The purchase summary and detail reports for a date range, previewed and printed.</summary>
