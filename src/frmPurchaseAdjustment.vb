@@ -51,6 +51,7 @@ Public Class frmPurchaseAdjustment
             Dim PB As New PurchaseBookDao
             table = PB.getPurhaseBookDiscounts(txtRef.Text.ToUpper().Trim)
             data.DataSource = table
+            EntryLines.keep(data)
         Catch ex As Exception
             MsgBox(ex.Message.ToString + " :LoadItem", MsgBoxStyle.Exclamation)
         End Try
@@ -138,7 +139,7 @@ Public Class frmPurchaseAdjustment
             If Not objResult.Rows(0).IsNull("SP_INVOICE_DATE") Then
                 dtSpInvDate.Value = objResult.Rows(0)("SP_INVOICE_DATE")
             End If
-            cboTerm.SelectedItem = objResult.Rows(0)("TERMS").ToString.Trim
+            cboTerm.SelectedValue = objResult.Rows(0)("TERMS").ToString.Trim
             txtPO.Text = objResult.Rows(0)("PONO").ToString.Trim
             If Not objResult.Rows(0).IsNull("PODATE") Then
                 dtPODate.Value = objResult.Rows(0)("PODATE")
@@ -147,7 +148,7 @@ Public Class frmPurchaseAdjustment
             If Not objResult.Rows(0).IsNull("DUE_DATE") Then
                 dtDueDate.Value = objResult.Rows(0)("DUE_DATE")
             End If
-            cboDelTo.SelectedItem = objResult.Rows(0)("DELIVER_TO").ToString.Trim
+            cboDelTo.SelectedValue = objResult.Rows(0)("DELIVER_TO").ToString.Trim
             txtTotal.Text = Format(objResult.Rows(0)("AMOUNT"), "#,##0.00")
             txtDiscount.Text = Format(objResult.Rows(0)("DISCOUNT_TOTAL"), "#,##0.00")
             txtPayable.Text = Format(objResult.Rows(0)("PAYABLE"), "#,##0.00")
@@ -235,7 +236,7 @@ Public Class frmPurchaseAdjustment
                 dtReceive.Value = objResult.Rows(0)("INVDATE")
             End If
             txtTotal.Text = Format(objResult.Rows(0)("TOTAL_AMOUNT"), "#,##0.00")
-            cboTerm.SelectedItem = objResult.Rows(0)("TERM").ToString.Trim
+            cboTerm.SelectedValue = objResult.Rows(0)("TERM").ToString.Trim
             cboTerm.Focus()
         End If
         ' Runs after dtReceive is set from the receiving record, so the due date counts from that
@@ -308,6 +309,7 @@ Public Class frmPurchaseAdjustment
                 Return
             End If
             ' Totals are refreshed from the grid before the header reads Discount and Payable.
+            EntryLines.drop(data)
             total()
             update1()
         Else
@@ -316,9 +318,11 @@ Public Class frmPurchaseAdjustment
                 MsgBox("Reference number already exist", MsgBoxStyle.Exclamation)
                 Return
             End If
+            EntryLines.drop(data)
             total()
             save()
         End If
+        EntryLines.keep(data)
     End Sub
 
     Private Sub cboTerm_KeyDown(sender As Object, e As KeyEventArgs) Handles cboTerm.KeyDown
@@ -559,7 +563,7 @@ Public Class frmPurchaseAdjustment
                 lineAmount = 0
                 ' Val returns 0 for text it cannot read as a number, so a blank amount adds
                 ' nothing.
-                lineAmount = Val(r("AMOUNT"))
+                lineAmount = Val(r("AMOUNT").ToString)
                 total = total + lineAmount
             Next
             Dim total_amount As Double = Double.Parse(txtTotal.Text.Trim)

@@ -164,16 +164,19 @@ Public Class PurchasingTests
     End Sub
 
     ''' <summary>
-    ''' A purchase book entry from a posted receiving with a 5% discount line, posted with its
-    ''' supplier and date group: once; a batch already posted for the group is refused.
+    ''' A purchase book entry from a posted receiving on 30-day terms with two typed discount lines
+    ''' (5% and 100.00), posted with its supplier and date group: once; a batch already posted for
+    ''' the group is refused; the posted entry opens from its list with its terms, amounts and lines.
     ''' </summary>
     <Fact>
     Public Sub PurchaseBookPostsOnce()
         For Each q As String In {"DELETE FROM RECEIVING WHERE INVOICE LIKE 'TRC-%'", "DELETE FROM PURCHASE_BOOK WHERE SPCODE = 'TPO'",
-                         "DELETE FROM DISCOUNT WHERE CODE = 'TDS'",
+                         "DELETE FROM DISCOUNT WHERE CODE IN ('TDS', 'TDA')", "DELETE FROM TERMS WHERE CODE = 'TP30'",
                          "INSERT INTO DISCOUNT (CODE, DESCRIPTION, DEFAULT_RATE, DEFAULT_AMOUNT) VALUES ('TDS', 'VOLUME', 5, 0)",
-                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED) VALUES ('TRC-1', 1, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO001', 6000, '1')",
-                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED) VALUES ('TRC-1', 2, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO002', 4000, '1')",
+                         "INSERT INTO DISCOUNT (CODE, DESCRIPTION, DEFAULT_RATE, DEFAULT_AMOUNT) VALUES ('TDA', 'DISPLAY', 0, 100)",
+                         "INSERT INTO TERMS (CODE, DESCRIPTION, DAYS) VALUES ('TP30', 'TPO THIRTY DAYS', 30)",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED, TERM) VALUES ('TRC-1', 1, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO001', 6000, '1', 'TP30')",
+                         "INSERT INTO RECEIVING (INVOICE, NUM, INVDATE, SPCODE, SPNAME, SONO, SODATE, PONO, PCODE, TOT_COST, POSTED, TERM) VALUES ('TRC-1', 2, '2024-03-01', 'TPO', 'TPO TRADING', 'TSI-2', '2024-02-28', 'PO-7', 'TPO002', 4000, '1', 'TP30')",
                          "INSERT INTO RECEIVING (INVOICE, NUM, SPCODE, TOT_COST, POSTED) VALUES ('TRC-2', 1, 'TPO', 100, '0')"}
             dao.executeRawSql(q)
         Next
@@ -188,19 +191,16 @@ Public Class PurchasingTests
         Assert.Equal("Receiving number not found. Or record is not posted", TestDb.Messages.Last)
         f.txtReceiving.Text = "TRC-1"
         Key(f.txtReceiving, Keys.Enter)
-        Assert.Equal({"TPO", "TSI-2", "10,000.00"}, {f.txtSupplierCode.Text, f.txtSpInvoice.Text, f.txtTotal.Text})
-        f.cboTerm.SelectedIndex = 0
+        Assert.Equal({"TPO", "TSI-2", "10,000.00", "TP30", "2024-03-31"}, {f.txtSupplierCode.Text, f.txtSpInvoice.Text, f.txtTotal.Text, f.cboTerm.SelectedValue, f.dtDueDate.Value.ToString("yyyy-MM-dd")})
         Edit(f.data, 0, "CODE", "tds")
+        Edit(f.data, 1, "CODE", "tda")
         Assert.Equal("500.00", f.data("AMOUNT", 0).Value.ToString)
-        ' Mono's grid leaves blank rows in the bound table (a user's grid holds only the typed line).
-        For Each r As DataRow In CType(f.data.DataSource, DataTable).Select("CODE IS NULL")
-            r.Delete()
-        Next
         f.btnSave.PerformClick()
         Assert.Equal("Record save", TestDb.Messages.Last)
-        Assert.Equal({"9500.00", "PO-7", "1"}, {Value("SELECT PAYABLE FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString,
-                     Value("SELECT PONO FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString,
-                     Value("SELECT COUNT(*) FROM PURCHASE_BOOK_DISCOUNT WHERE REFERENCE_NO = '" & ref & "'").ToString})
+        Assert.Equal({"9400.00", "PO-7", "TP30"}, {Value("SELECT PAYABLE FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString,
+                     Value("SELECT PONO FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString, Value("SELECT TERMS FROM PURCHASE_BOOK WHERE REFERENCE_NO = '" & ref & "'").ToString})
+        Dim lines = Function() dao.queryRawSql("SELECT NUM, CODE, AMOUNT FROM PURCHASE_BOOK_DISCOUNT WHERE REFERENCE_NO = '" & ref & "' ORDER BY NUM").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & CDec(r(2)).ToString("0"))
+        Assert.Equal({"1:TDS:500", "2:TDA:100"}, lines())
 
         f.btnPost.PerformClick()
         Dim s = MyProject.Forms.frmPurchaseAdjustmentSummary
@@ -227,9 +227,19 @@ Public Class PurchasingTests
         Dim rows = CType(p.Data.DataSource, DataTable).Rows
         Dim row = rows.IndexOf(rows.Cast(Of DataRow).First(Function(r) r("POST_BATCH").ToString = batch))
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.Data, {New DataGridViewCellEventArgs(0, row)})
-        Assert.Equal({batch, "1", "10,000.00", "9,500.00"}, {s.txtBatch.Text, s.Data.Rows.Count.ToString, s.txtTotal.Text, s.txtPayable.Text})
+        Assert.Equal({batch, "1", "10,000.00", "9,400.00"}, {s.txtBatch.Text, s.Data.Rows.Count.ToString, s.txtTotal.Text, s.txtPayable.Text})
         Assert.False(s.Button5.Visible)
-        p.Hide() : s.Hide() : f.Hide()
+
+        ' History\Posted Purchase Book Entry: a double-click opens the entry as saved.
+        Dim list = MyProject.Forms.frmPurchaseAdjustmentList
+        list.setPostMode(True)
+        list.Show()
+        rows = CType(list.Data.DataSource, DataTable).Rows
+        row = rows.IndexOf(rows.Cast(Of DataRow).First(Function(r) r("REFERENCE_NO").ToString = ref))
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list.Data, {New DataGridViewCellEventArgs(0, row)})
+        Assert.Equal({"TP30", "2024-03-31", "10,000.00", "600.00", "9,400.00"}, {f.cboTerm.SelectedValue, f.dtDueDate.Value.ToString("yyyy-MM-dd"), f.txtTotal.Text, f.txtDiscount.Text, f.txtPayable.Text})
+        Assert.Equal({"TDS", "TDA", ""}, f.data.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("CODE").Value.ToString))
+        list.Hide() : p.Hide() : s.Hide() : f.Hide()
     End Sub
 
     ''' <summary>
