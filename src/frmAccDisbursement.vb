@@ -57,6 +57,7 @@ Public Class frmAccDisbursement
         items = dao.getDisbursementItems(txtRef.Text.Trim.ToUpper)
         Data.DataSource = items
         Data.Columns("DESCRIPTION").ReadOnly = True
+        EntryLines.keep(Data)
         total()
     End Sub
 

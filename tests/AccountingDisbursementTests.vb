@@ -41,7 +41,16 @@ Public Class AccountingDisbursementTests
              "DELETE FROM LOGS WHERE REFERENCE LIKE 'DB14%'")
     End Sub
 
-    ''' <summary>As the list's New does: header, two expense lines, Save.</summary>
+    ''' <summary>Types a value into a grid cell as a user does: the cell opens, takes the text and is left.</summary>
+    Private Shared Sub Type(ByVal g As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As Object)
+        Application.DoEvents()
+        g.CurrentCell = g(column, row)
+        g.BeginEdit(True)
+        g.EditingControl.Text = value.ToString
+        g.EndEdit()
+    End Sub
+
+    ''' <summary>As the list's New does: header, two expense lines typed into the grid, Save.</summary>
     Private Shared Sub Enter(ByVal ref As String, ByVal bank As String)
         Call New DisbursementAction().actionNew()
         With MyProject.Forms.frmAccDisbursement
@@ -50,32 +59,42 @@ Public Class AccountingDisbursementTests
             .cboBank.SelectedValue = bank
             .txtCheck.Text = "CHK" & ref
             .dtDate.Value = New Date(2031, 4, 5)
-            .items.Rows.Add("5014", "RENT EXPENSE", 1000, 0, "OR-1", "APRIL")
-            .items.Rows.Add("5015", "POWER EXPENSE", 250, 0, "OR-2", "")
-            .total()
+            For Each line In {({"5014", "1000", "OR-1", "APRIL"}), ({"5015", "250", "OR-2", ""})}
+                Dim row = .Data.Rows.Count - 1
+                Type(.Data, row, "ACCT CODE", line(0))
+                Type(.Data, row, "PAYMENT", line(1))
+                Type(.Data, row, "DOC#", line(2))
+                If line(3) <> "" Then Type(.Data, row, "NOTE", line(3))
+            Next
             .btnSave.PerformClick()
         End With
     End Sub
+
+    Private Shared Function Shown(ByVal g As DataGridView) As IEnumerable(Of String)
+        Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(":", r.Cells("ACCT CODE").Value, r.Cells("DESCRIPTION").Value, r.Cells("PAYMENT").Value))
+    End Function
 
     <Fact>
     Public Sub ADisbursementSavesWithItsLinesSignsReleasesAndLogsItsDeletion()
         Accounts()
         Enter("DB1401", "BK14")
-        Assert.Contains("Record saved", TestDb.Messages)
-        Dim lines = Rows("SELECT SEQ_NUM, ACCOUNT_CODE, DEBIT, CREDIT FROM GL_TRANSACTION WHERE HEADER_ID = 'DB1401' ORDER BY SEQ_NUM")
-        Assert.Equal({"1014", "5014", "5015"}, lines.Rows.Cast(Of DataRow).Select(Function(r) r("ACCOUNT_CODE").ToString))
-        Assert.Equal(1250D, CDec(lines.Rows(0)("CREDIT")))
-        Assert.Equal(1000D, CDec(lines.Rows(1)("DEBIT")))
+        Assert.Equal({"Record saved"}, TestDb.Messages)
+        Dim lines = Rows("SELECT SEQ_NUM, ACCOUNT_CODE, ACCOUNT_DESCRIPTION, DEBIT, DOC_NO, DOC_NOTE FROM GL_TRANSACTION WHERE HEADER_ID = 'DB1401' ORDER BY SEQ_NUM")
+        Assert.Equal({"1014", "5014:RENT EXPENSE:1000:OR-1:APRIL", "5015:POWER EXPENSE:250:OR-2:"}, lines.Rows.Cast(Of DataRow).Select(Function(r) If(r("SEQ_NUM") = 1, r("ACCOUNT_CODE").ToString, String.Join(":", r("ACCOUNT_CODE"), r("ACCOUNT_DESCRIPTION"), CDec(r("DEBIT")).ToString("0"), r("DOC_NO"), r("DOC_NOTE")))))
+        Assert.Equal(1250D, CDec(Rows("SELECT CREDIT FROM GL_TRANSACTION WHERE HEADER_ID = 'DB1401' AND SEQ_NUM = 1").Rows(0)(0)))
+        ' The saved lines show, and a blank line takes the next one.
+        Assert.Equal({"5014:RENT EXPENSE:1000", "5015:POWER EXPENSE:250", "::"}, Shown(MyProject.Forms.frmAccDisbursement.Data).Select(Function(l) l.Replace(".00", "")))
         Assert.Equal(1, Rows("SELECT * FROM LOGS WHERE REFERENCE = 'DB1401' AND MESSAGE = 'Added new disbursement (DB1401)'").Rows.Count)
         Dim list = New BaseDao().querySP("ACCT001_LIST", New Dictionary(Of String, Object))
         Assert.Equal(1250D, CDec(list.Rows.Cast(Of DataRow).First(Function(r) r("REFERENCE").ToString = "DB1401")("AMOUNT")))
         Assert.Equal(3, New BaseDao().querySP("ACCT001_DETAIL", New Dictionary(Of String, Object) From {{"@param", "DB1401"}}).Rows.Count)
         Assert.Equal(1, New BaseDao().querySP("ACCT001_SEARCH", New Dictionary(Of String, Object) From {{"@param", "LANDL"}}).Rows.Count)
 
-        ' A bank without an account title writes nothing.
+        ' New after a Save takes typed lines; a bank without an account title writes nothing.
         TestDb.Messages.Clear()
         Enter("DB1402", "BK14X")
-        Assert.Contains("Error saving. Unable to get bank account title", TestDb.Messages)
+        Assert.Equal({"Error saving. Unable to get bank account title"}, TestDb.Messages)
+        Assert.Equal({"5014:RENT EXPENSE:1000", "5015:POWER EXPENSE:250", "::"}, Shown(MyProject.Forms.frmAccDisbursement.Data).Select(Function(l) l.Replace(".00", "")))
         Assert.Equal(0, Rows("SELECT * FROM GL_TRANSACTION WHERE HEADER_ID = 'DB1402'").Rows.Count)
         Assert.Equal(0, Rows("SELECT * FROM ACT_DISBURSEMENT WHERE REFERENCE = 'DB1402'").Rows.Count)
 
