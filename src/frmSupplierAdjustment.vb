@@ -174,6 +174,7 @@ Public Class frmSupplierAdjustment
         Try
             table = dao.getAdjustmentItems(Me.txtRef.Text.Trim.ToUpper)
             Me.Data.DataSource = table
+            EntryLines.keep(Me.Data)
             ' RECORD_ID and VOUCHER_NO are only hidden outside post mode. They stay in the table,
             ' because itemHasVoucher and the single-line delete read them.
             Me.Data.Columns("RECORD_ID").Visible = postMode
@@ -307,6 +308,7 @@ Public Class frmSupplierAdjustment
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        EntryLines.drop(Me.Data)
         ' AcceptChanges drops rows the grid deleted. Without it, reading a row in Deleted state in
         ' validateData or save would throw.
         Me.table.AcceptChanges()
@@ -342,6 +344,7 @@ Public Class frmSupplierAdjustment
                 End If
             End If
         End If
+        EntryLines.keep(Me.Data)
     End Sub
 
     Private Function save() As Boolean
@@ -370,8 +373,8 @@ Public Class frmSupplierAdjustment
 
     Private Function validateData() As Boolean
         validateData = True
-        ' The grid's blank new-entry row is counted here, so a count of 1 means no real lines.
-        If Me.Data.Rows.Count <= 1 Then
+        ' The blank entry line is dropped before the checks, so a count of 0 means no real lines.
+        If Me.Data.Rows.Count <= 0 Then
             MsgBox("No Entry to saved", MsgBoxStyle.Exclamation)
             validateData = False
         Else 'validate data
@@ -401,12 +404,12 @@ Public Class frmSupplierAdjustment
             For Each currentRow As DataRow In table.Rows
                 ' Debits and credits are added together without regard to TYPE. A debit of 100 and
                 ' a credit of 40 show a total of 140.00.
-                totalAmount += Val(currentRow.Item("AMOUNT"))
+                totalAmount += Val(currentRow.Item("AMOUNT").ToString)
             Next
 
             txtTotal.Text = Format(totalAmount, "#,##0.00")
-            ' The count comes from the table, so the grid's new-entry row is not included.
-            txtCount.Text = table.Rows.Count
+            ' Lines with a code: the blank entry line is there except while saving.
+            txtCount.Text = table.Select("ISNULL(CODE, '') <> ''").Length
 
         Catch ex As Exception
             MsgBox("Error displaying total. " & ex.Message.ToString)
@@ -495,6 +498,7 @@ Public Class frmSupplierAdjustment
     End Sub
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        EntryLines.drop(Me.Data)
         If String.IsNullOrEmpty(Me.txtRef.Text.Trim) Then
             MsgBox("Reference number is required", MsgBoxStyle.Exclamation)
         ElseIf String.IsNullOrEmpty(Me.txtSpcode.Text.Trim) Then
@@ -525,6 +529,7 @@ Public Class frmSupplierAdjustment
                 End If
             End If
         End If
+        EntryLines.keep(Me.Data)
     End Sub
 
     ''' <summary>

@@ -42,7 +42,7 @@ Public Class AccountingDisbursementTests
     End Sub
 
     ''' <summary>Types a value into a grid cell as a user does: the cell opens, takes the text and is left.</summary>
-    Private Shared Sub Type(ByVal g As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As Object)
+    Friend Shared Sub Type(ByVal g As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As Object)
         Application.DoEvents()
         g.CurrentCell = g(column, row)
         g.BeginEdit(True)

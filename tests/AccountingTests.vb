@@ -175,12 +175,27 @@ Public Class AccountingTests
     <Fact>
     Public Sub APostedSupplierAdjustmentCountsInTheSuppliersBalance()
         Supplier("SP16")
+        Exec("DELETE FROM SUPPLIER_ADJUSTMENTS_TYPE WHERE CODE IN ('BO', 'PA')",
+             "INSERT INTO SUPPLIER_ADJUSTMENTS_TYPE (CODE, DESCRIPTION) VALUES ('BO', 'BAD ORDER'), ('PA', 'PRICE ADJ')")
         Dim dao As New SupplierAdjustmentDao
-        ' As frmSupplierAdjustment's Save and Post do.
-        dao.deleteSupplierAdjustment("SA1601")
-        dao.saveSupplierAdjustment("SA1601", 1, "2031-03-05", "ADJUSTMENTS", "SA1601-1", "2031-03-05", "SP16", "DEBIT", "BO", "BAD ORDER", 300, "", "DM-1", "", False)
-        dao.saveSupplierAdjustment("SA1601", 2, "2031-03-05", "ADJUSTMENTS", "SA1601-2", "2031-03-05", "SP16", "CREDIT", "PA", "PRICE ADJ", 50, "", "", "", False)
-        Assert.Equal({"SA1601-1", "SA1601-2"}, Column(dao.getAdjustmentItems("SA1601"), "RECORD_ID"))
+        ' Two lines typed into the supplier adjustment screen: a debit of 300 and a credit of 50.
+        With F.frmSupplierAdjustment
+            .setPosteMode(False)
+            .Visible = True
+            .newSupplierAdjustment()
+            .txtRef.Text = "SA1601"
+            .txtSpcode.Text = "SP16"
+            .invDate.Value = New Date(2031, 3, 5)
+            AccountingDisbursementTests.Type(.Data, 0, "CODE", "bo") : AccountingDisbursementTests.Type(.Data, 0, "AMOUNT", 300)
+            AccountingDisbursementTests.Type(.Data, 0, "DOC_NUMBER", "DM-1")
+            AccountingDisbursementTests.Type(.Data, 1, "CODE", "pa") : AccountingDisbursementTests.Type(.Data, 1, "AMOUNT", 50)
+            AccountingDisbursementTests.Type(.Data, 1, "TYPE", "C")
+            .Button1.PerformClick()
+            Assert.Equal({"Record saved"}, TestDb.Messages)
+            Assert.Equal("2", .txtCount.Text)
+        End With
+        Assert.Equal({"SA1601-1:BO:BAD ORDER:DEBIT:300:DM-1", "SA1601-2:PA:PRICE ADJ:CREDIT:50:"}, dao.getAdjustmentItems("SA1601").Rows.Cast(Of DataRow).Select(
+                     Function(r) String.Join(":", r("RECORD_ID"), r("CODE"), r("DESCRIPTION"), r("TYPE"), CDec(r("AMOUNT")).ToString("0"), r("DOC_NUMBER"))))
         Assert.Contains("SA1601", Column(dao.getAdjustmentList(False), "REFERENCE_NO"))
         F.frmReceivableDetails.Visible = True
         F.frmReceivableDetails.cboSupplier.SelectedValue = "SP16"
