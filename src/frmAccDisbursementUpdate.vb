@@ -8,6 +8,8 @@ Public Class frmAccDisbursementUpdate
 
     Private Sub frmAccDisbursementUpdate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
+        ' Mono runs Load again when MdiParent is set in it, so the list is filled afresh.
+        cboStatus.Items.Clear()
         cboStatus.Items.AddRange({"OPEN", "SIGNED"})
         cboStatus.SelectedIndex = 0
     End Sub

@@ -9,6 +9,8 @@ Public Class frmDebitMemo
 
     Private Sub frmDebitMemo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
+        ' Mono runs Load again when MdiParent is set in it, so the list is filled afresh.
+        cboStockType.Items.Clear()
         For Each row As DataRow In dao.queryRawSql("SELECT TEXT FROM STOCKTYPE ORDER BY IDNO").Rows
             cboStockType.Items.Add(row("TEXT").ToString)
         Next

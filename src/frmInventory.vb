@@ -18,6 +18,8 @@ Public Class frmInventory
 
     Private Sub frmInventory_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
+        ' Mono runs Load again when MdiParent is set in it, so the list is filled afresh.
+        cboLocation.Items.Clear()
         For Each row As DataRow In dao.querySP("WAREHOUSE_LOCATIONS").Rows
             cboLocation.Items.Add(row("CODE").ToString)
         Next

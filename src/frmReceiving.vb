@@ -13,9 +13,12 @@ Public Class frmReceiving
 
     Private Sub frmReceiving_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
+        ' Mono runs Load again when MdiParent is set in it, so the lists are filled afresh.
+        cboLocation.Items.Clear()
         For Each row As DataRow In dao.querySP("WAREHOUSE_LOCATIONS").Rows
             cboLocation.Items.Add(row("CODE").ToString)
         Next
+        cboType.Items.Clear()
         For Each row As DataRow In dao.querySP("WAREHOUSE_STOCKTYPES").Rows
             cboType.Items.Add(row("TEXT").ToString)
         Next
