@@ -214,6 +214,8 @@ Public Class AbstractCrud
         ElseIf TypeOf ctl Is ComboBox Then
             Dim combo As ComboBox = ctl
             If IsDBNull(value) OrElse combo.DataSource Is Nothing Then
+                ' A bound list keeps a chosen item on the first reset; the second one clears it.
+                combo.SelectedIndex = -1
                 combo.SelectedIndex = -1
             Else
                 combo.SelectedValue = value

@@ -180,16 +180,19 @@ Public Class GenericListTests
         Exec("INSERT INTO AREACODE (AREACODE, CITY, PROVINCE) VALUES ('T7A', 'MAKATI', 'METRO MANILA'), ('T7B', 'CEBU CITY', 'CEBU')")
         Exec("INSERT INTO CHANNEL (CHNCODE, CHNNAME) VALUES ('T7G', 'Grocery')")
         Exec("INSERT INTO AGENT (SMCODE, SMNAME) VALUES ('T7S', 'Ben Reyes')")
+        Exec("INSERT INTO TERMS (CODE, DESCRIPTION, DAYS) VALUES ('T7T', 'T7 THIRTY DAYS', 30)")
         Dim list As GenericListView = OpenList(New CutomerPartialList, "CUSTOMER")
         Dim f As frmCustomer = Forms.frmCustomer
         For Each c In {New String() {"T7-CU1", "T7 Alpha Store", "T7B"}, New String() {"T7-CU2", "T7 Beta Mart", "T7A"}}
             list.Button4.PerformClick()
+            ' A new customer has no terms until they are chosen; the second is saved without.
+            Assert.Equal(-1, f.cboTerms.SelectedIndex)
             f.txtCustCode.Text = c(0)
             f.txtCustName.Text = c(1)
             f.txtAreaCode.Text = "T7Z"
             f.txtChannel.Text = "T7G"
             f.cboAgent.SelectedValue = "T7S"
-            f.cboTerms.SelectedValue = "COD"
+            If c(0) = "T7-CU1" Then f.cboTerms.SelectedValue = "T7T"
             f.txtCreditLine.Text = "5000"
             f.Button1.PerformClick()
             f.txtAreaCode.Text = c(2)
@@ -198,8 +201,8 @@ Public Class GenericListTests
         Assert.Equal({"Area code T7Z not found", "Customer T7-CU1 saved.", "Area code T7Z not found", "Customer T7-CU2 saved."}, TestDb.Messages)
         Assert.Equal("MAKATI, METRO MANILA", f.txtCity.Text)
         Assert.Equal("Grocery", f.txtChannelName.Text)
-        Dim row As DataRow = Query("SELECT SMCODE, TERMS, CREDITLINE FROM CUSTOMER WHERE CUSTCODE = 'T7-CU2'").Rows(0)
-        Assert.Equal({"T7S", "COD", "5000"}, {row(0).ToString, row(1).ToString, CDbl(row(2)).ToString})
+        Dim rows = Query("SELECT CUSTCODE, SMCODE, TERMS, CREDITLINE FROM CUSTOMER WHERE CUSTCODE LIKE 'T7-CU%' ORDER BY CUSTCODE").Rows
+        Assert.Equal({"T7-CU1:T7S:T7T:5000", "T7-CU2:T7S::5000"}, rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r(0), r(1), r(2), CDbl(r(3)))))
 
         ' Sorted by area code; the search looks in code, name, area and channel.
         Assert.Equal({"T7-CU2", "T7-CU1"}, Keys(list, "CUSTCODE"))
