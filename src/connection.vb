@@ -8,7 +8,8 @@ Module connection
     Public user As String
     Public LogInType As Integer
 
-    Public conn As SqlConnection
+    ' One per thread: a list screen queries on its worker thread while the screen's thread queries too.
+    <ThreadStatic> Public conn As SqlConnection
     Public dbsConn As OleDbConnection
 
     Public AccessFile As String

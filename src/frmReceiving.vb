@@ -22,7 +22,7 @@ Public Class frmReceiving
         For Each row As DataRow In dao.querySP("WAREHOUSE_STOCKTYPES").Rows
             cboType.Items.Add(row("TEXT").ToString)
         Next
-        barcodeHandler = New BarcodeHandler(Me, txtBarcodeInput, btnScan)
+        If barcodeHandler Is Nothing Then barcodeHandler = New BarcodeHandler(Me, txtBarcodeInput, btnScan)
         barcodeProcessor = New BarodeProcessor
         barcodeProcessor.gridView = data
         blank()

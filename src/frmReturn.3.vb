@@ -11,7 +11,7 @@ Partial Public Class frmReturn
     Private Sub frmReturn_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
         barcodeProcessor = New BarodeProcessor
-        barcodeHandler = New BarcodeHandler(Me, txtBarcodeInput, btnScan)
+        If barcodeHandler Is Nothing Then barcodeHandler = New BarcodeHandler(Me, txtBarcodeInput, btnScan)
         LoadItem()
         blankhead()
     End Sub
