@@ -1135,21 +1135,22 @@ Public Class frmPurchase
             For each Row as DataRow in table.Rows
                 if Row("PCODE").ToString <> "" then
                     ' Each cell goes through BeginEdit and EndEdit so that CellEndEdit applies the
-                    ' discount cap and recomputes TOTAL and NET for that line.
+                    ' discount cap and recomputes TOTAL and NET for that line; the value goes in
+                    ' before the cell opens, as Mono's grid commits the editor's text on EndEdit.
                     Data.CurrentCell = Data.Rows(Rx).Cells("DISCOUNT1")
-                    Data.BeginEdit(true)
                     Data.CurrentCell.Value=disc1
+                    Data.BeginEdit(true)
                     Data.EndEdit
 
 
                     Data.CurrentCell = Data.Rows(Rx).Cells("DISCOUNT2")
-                    Data.BeginEdit(true)
                     Data.CurrentCell.Value=disc2
+                    Data.BeginEdit(true)
                     Data.EndEdit
 
                     Data.CurrentCell = Data.Rows(Rx).Cells("DISCOUNT3")
-                    Data.BeginEdit(true)
                     Data.CurrentCell.Value=disc3
+                    Data.BeginEdit(true)
                     Data.EndEdit
                 End if
 
