@@ -174,11 +174,22 @@ BEGIN
 END
 GO
 
--- Invoicing posts the order.
+-- Invoicing posts the order and takes its lines out of the good stock at their location, counted
+-- in cases as the warehouse counts them ([CASE] + PCS / QTYLOOSE): a SALES ORDER ledger row per
+-- line and PRODUCT.BALANCE down; INVTSTATUS '1' says its goods went out.
 CREATE PROCEDURE si_invoice @INVOICE varchar(30), @USERID varchar(20), @USERNAME varchar(100)
 AS
 BEGIN
-    UPDATE SI_HEAD SET POSTED = '1', PUSERID = @USERID, PUSERNAME = @USERNAME, PDATE = GETDATE()
+    INSERT INTO STOCKLEDGER (PCODE, TRANSDATE, MODULE, REFERENCE, STOCK_TYPE, LOCATION, QTY, USERID)
+    SELECT I.PCODE, H.INVDATE, 'SALES ORDER', H.INVOICE, 'GOOD', I.LOCATION,
+           -(ISNULL(I.[CASE], 0) + ISNULL(I.PCS, 0) / (CASE WHEN I.QTYLOOSE > 0 THEN I.QTYLOOSE ELSE 1 END)), @USERID
+    FROM SI_ITEM I JOIN SI_HEAD H ON H.INVOICE = I.INVOICE
+    WHERE H.INVOICE = @INVOICE AND H.POSTED = '0';
+    UPDATE PRODUCT SET BALANCE = ISNULL(BALANCE, 0) - ISNULL((SELECT SUM(ISNULL(I.[CASE], 0) + ISNULL(I.PCS, 0) /
+            (CASE WHEN I.QTYLOOSE > 0 THEN I.QTYLOOSE ELSE 1 END)) FROM SI_ITEM I WHERE I.INVOICE = @INVOICE AND I.PCODE = PRODUCT.PCODE), 0)
+    WHERE PCODE IN (SELECT I.PCODE FROM SI_ITEM I JOIN SI_HEAD H ON H.INVOICE = I.INVOICE
+                    WHERE H.INVOICE = @INVOICE AND H.POSTED = '0');
+    UPDATE SI_HEAD SET POSTED = '1', INVTSTATUS = '1', PUSERID = @USERID, PUSERNAME = @USERNAME, PDATE = GETDATE()
     WHERE INVOICE = @INVOICE AND POSTED = '0';
 END
 GO
@@ -207,8 +218,10 @@ BEGIN
 END
 GO
 
--- Manual update (frmManualInvoice): cancels an invoice and clears its receivable. The row tells
--- the screen how it went: id 'ERROR' with the reason in TEXTID, else the invoice.
+-- Manual update (frmManualInvoice): cancels an invoice and clears its receivable; an invoice whose
+-- goods went out (INVTSTATUS '1') puts its lines back in stock with SALES ORDER rows of the
+-- opposite sign. The row tells the screen how it went: id 'ERROR' with the reason in TEXTID, else
+-- the invoice.
 CREATE PROCEDURE ManulAdjustment_CancelInvoice @ID int = 1, @Invoice varchar(30)
 AS
 BEGIN
@@ -220,6 +233,15 @@ BEGIN
                 ELSE 'Invoice cancelled' END AS TEXTID;
     UPDATE ACC_MASTER_INVOICE SET BALANCE = 0
     WHERE INVOICE = @Invoice AND EXISTS (SELECT 1 FROM SI_HEAD WHERE INVOICE = @Invoice AND ISNULL(STATUS, '') <> 'CANCELLED');
+    UPDATE PRODUCT SET BALANCE = ISNULL(BALANCE, 0) - ISNULL((SELECT SUM(L.QTY) FROM STOCKLEDGER L
+            WHERE L.PCODE = PRODUCT.PCODE AND L.MODULE = 'SALES ORDER' AND L.REFERENCE = @Invoice), 0)
+    WHERE PCODE IN (SELECT L.PCODE FROM STOCKLEDGER L WHERE L.MODULE = 'SALES ORDER' AND L.REFERENCE = @Invoice)
+      AND EXISTS (SELECT 1 FROM SI_HEAD WHERE INVOICE = @Invoice AND INVTSTATUS = '1' AND ISNULL(STATUS, '') <> 'CANCELLED');
+    INSERT INTO STOCKLEDGER (PCODE, TRANSDATE, MODULE, REFERENCE, STOCK_TYPE, LOCATION, QTY)
+    SELECT L.PCODE, GETDATE(), L.MODULE, L.REFERENCE, L.STOCK_TYPE, L.LOCATION, -L.QTY
+    FROM STOCKLEDGER L JOIN SI_HEAD H ON H.INVOICE = L.REFERENCE
+    WHERE L.MODULE = 'SALES ORDER' AND L.REFERENCE = @Invoice AND H.INVTSTATUS = '1' AND ISNULL(H.STATUS, '') <> 'CANCELLED';
+    UPDATE SI_HEAD SET INVTSTATUS = '0' WHERE INVOICE = @Invoice AND INVTSTATUS = '1' AND ISNULL(STATUS, '') <> 'CANCELLED';
     UPDATE SI_HEAD SET STATUS = 'CANCELLED' WHERE INVOICE = @Invoice;
 END
 GO
