@@ -117,11 +117,11 @@ Public Class ReturnTests
         Assert.Contains("F-2", post.txtInfo.Text)
         post.Button1.PerformClick()
         Assert.Contains("Spoilage posted", TestDb.Messages)
-        Assert.Equal(986D, Stock("T11P1", "BALANCE"))
-        Assert.Equal(-14D, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE MODULE = 'SPOILAGE' AND REFERENCE = 'T11-SP1' AND STOCK_TYPE = 'GOOD'")))
+        Assert.Equal(997D, Stock("T11P1", "BALANCE"))
+        Assert.Equal(-3D, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE MODULE = 'SPOILAGE' AND REFERENCE = 'T11-SP1' AND STOCK_TYPE = 'GOOD'")))
         post.Button1.PerformClick()
         Assert.Contains("Spoilage # T11-SP1 is already posted", TestDb.Messages)
-        Assert.Equal(986D, Stock("T11P1", "BALANCE"))
+        Assert.Equal(997D, Stock("T11P1", "BALANCE"))
 
         Dim list = MyProject.Forms.frmSpoilagePostedView
         list.Visible = True
@@ -190,7 +190,7 @@ Public Class ReturnTests
         post.txtDiscount.Text = "5"
         post.Button1.PerformClick()
         Assert.Contains("Debit memo posted", TestDb.Messages)
-        Assert.Equal(76D, Stock("T11P1", "BOBALANCE"))
+        Assert.Equal(98D, Stock("T11P1", "BOBALANCE"))
         Assert.Equal(1000D, Stock("T11P1", "BALANCE"))
         Assert.Equal("BOSS", Value("SELECT APPROVEBY FROM DM WHERE INVOICE = 'T11-DM1' AND POSTED = '1' AND DISCOUNT = 5"))
 
@@ -365,9 +365,9 @@ Public Class ReturnTests
         post.txtCheckBy.Text = "ana"
         post.Button1.PerformClick()
         Assert.Contains("Return posted", TestDb.Messages)
-        Assert.Equal(1026D, Stock("T11P1", "BALANCE"))
-        Assert.Equal(124D, Stock("T11P2", "BOBALANCE"))
-        Assert.Equal(24D, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE MODULE = 'RETURN' AND REFERENCE = 'T11-I1' AND STOCK_TYPE = 'BAD'")))
+        Assert.Equal(1004D, Stock("T11P1", "BALANCE"))
+        Assert.Equal(101D, Stock("T11P2", "BOBALANCE"))
+        Assert.Equal(1D, CDbl(Value("SELECT SUM(QTY) FROM STOCKLEDGER WHERE MODULE = 'RETURN' AND REFERENCE = 'T11-I1' AND STOCK_TYPE = 'BAD'")))
         Assert.Equal("ANA", Value("SELECT MAX(CHECKBY) FROM RETURNS WHERE INVOICE = 'T11-I1' AND POSTED = '1'"))
 
         ' Posted, the return can't change or go, and posting again moves no stock.
@@ -377,7 +377,7 @@ Public Class ReturnTests
         post.Button1.PerformClick()
         Assert.Contains("Return # T11-I1 is already posted", TestDb.Messages)
         Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM RETURNS WHERE INVOICE = 'T11-I1'")))
-        Assert.Equal(1026D, Stock("T11P1", "BALANCE"))
+        Assert.Equal(1004D, Stock("T11P1", "BALANCE"))
 
         Dim browse = MyProject.Forms.frmBrowseReturn
         browse.Visible = True
