@@ -23,6 +23,7 @@ Partial Public Class frmOrder
             cboLocation.DataSource = New BaseDao().querySP("si_location")
             cboLocation.DisplayMember = "CODE"
             cboLocation.ValueMember = "CODE"
+            allowNegativeInvt = New SetupDao().getBoolean(SetupDao.KEY_NEGATIVE_INVENTORY)
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try
@@ -266,8 +267,31 @@ Partial Public Class frmOrder
             End Try
             EntryLine()
         End If
+        If Not allowNegativeInvt AndAlso Array.IndexOf({"PCODE", "CASE", "PCS"}, OrderDataGridView.Columns(e.ColumnIndex).Name) >= 0 AndAlso
+            view("PNAME").ToString.Trim <> "" AndAlso Not InStock(view("PCODE").ToString) Then
+            view("CASE") = 0
+            view("PCS") = 0
+        End If
         Total()
     End Sub
+
+    ''' <summary>
+    ''' Whether the order's lines of the product ask for no more than its good stock, counted in cases
+    ''' as the warehouse counts them ([CASE] + PCS / QTYLOOSE); says so when they ask for more.
+    ''' </summary>
+    Private Function InStock(ByVal pcode As String) As Boolean
+        Dim ordered As Double = 0
+        For Each row As DataRow In DataSet.Tables("item").Rows
+            If row.RowState <> DataRowState.Deleted AndAlso String.Compare(row("PCODE").ToString.Trim, pcode.Trim, True) = 0 Then
+                ordered = ordered + Val(row("CASE") & "") + Val(row("PCS") & "") / If(Val(row("QTYLOOSE") & "") > 0, Val(row("QTYLOOSE") & ""), 1)
+            End If
+        Next
+        Dim product As DataTable = New ProductDao2().getProduct(pcode.ToUpper.Trim)
+        Dim stock As Double = If(product.Rows.Count > 0, Val(product.Rows(0)("GOOD STOCK") & ""), 0)
+        If Math.Round(ordered, 4) <= Math.Round(stock, 4) Then Return True
+        MsgBox("Not enough stock of " & pcode.ToUpper.Trim & ", only " & stock & " in stock", MsgBoxStyle.Exclamation)
+        Return False
+    End Function
 
     ''' <summary>The checks of a save, as the return screen makes them.</summary>
     Private Function CanSave() As Boolean

@@ -6,9 +6,11 @@
 Public Class frmStockTransfer
     Dim dao As New BaseDao
     Dim table As DataTable
+    Dim allowNegativeInvt As Boolean
 
     Private Sub frmStockTransfer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = frmMain
+        allowNegativeInvt = New SetupDao().getBoolean(SetupDao.KEY_NEGATIVE_INVENTORY)
     End Sub
 
     Private Function no() As String
@@ -98,6 +100,25 @@ Public Class frmStockTransfer
         Return table.Rows.Cast(Of DataRow).Where(Function(row) row.RowState <> DataRowState.Deleted AndAlso row("PCODE").ToString.Trim <> "").ToList
     End Function
 
+    ''' <summary>
+    ''' Says so and returns True when the lines of a product ask for more than its stock of the type at
+    ''' the from location, counted in cases ([CASE] + PCS / pieces per case).
+    ''' </summary>
+    Private Function beyondStock() As Boolean
+        For Each pcode As String In lines.Select(Function(row) row("PCODE").ToString.ToUpper.Trim).Distinct.ToList
+            Dim code As String = pcode
+            Dim stock As DataTable = dao.querySP("WAREHOUSE_LOCATION_STOCK", New Dictionary(Of String, Object) From {
+                {"@PCODE", code}, {"@LOCATION", cboFrom.Text}, {"@STOCK_TYPE", cboType.Text}})
+            If stock.Rows.Count = 0 Then Continue For
+            Dim asked As Double = lines.Where(Function(row) row("PCODE").ToString.ToUpper.Trim = code).Sum(Function(row) Val(row("CASE").ToString) + Val(row("PCS").ToString) / CDbl(stock.Rows(0)("QTYLOOSE")))
+            If Math.Round(asked, 4) > Math.Round(CDbl(stock.Rows(0)("QTY")), 4) Then
+                MsgBox("Unable to save, only " & CDbl(stock.Rows(0)("QTY")) & " " & cboType.Text & " of " & code & " in stock at " & cboFrom.Text, MsgBoxStyle.Exclamation)
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         data.EndEdit()
         If no() = "" Then
@@ -114,6 +135,8 @@ Public Class frmStockTransfer
             MsgBox("Unable to save, item without quantity found", MsgBoxStyle.Exclamation)
         ElseIf recordIsPosted(no(), "STOCK_TRANSFER", "REFERENCE", "POSTED", "1") Then
             MsgBox("Unable to save, stock transfer already posted", MsgBoxStyle.Exclamation)
+        ElseIf Not allowNegativeInvt AndAlso beyondStock() Then
+            ' beyondStock has said which product is short.
         Else
             Try
                 dao.executeSP("STOCK_TRANSFER_SAVE", New Dictionary(Of String, Object) From {

@@ -175,10 +175,13 @@ Public Class WarehouseTests
             .cboFrom.Text = "WH12A"
             .cboTo.Text = "WH12A"
             AddLine(.data, "PCODE", "P12C", "CASE", 1, "PCS", 6)
-            AddLine(.data, "PCODE", "P12D", "CASE", 0, "PCS", 3)
+            AddLine(.data, "PCODE", "P12D", "CASE", 8, "PCS", 3)
             .Button2.PerformClick()
             Assert.Contains("Unable to transfer to the same location", TestDb.Messages)
             .cboTo.Text = "WH12B"
+            .Button2.PerformClick()
+            Assert.Contains("Unable to save, only 8 GOOD of P12D in stock at WH12A", TestDb.Messages)
+            CType(.data.DataSource, DataTable).Rows(1)("CASE") = 0
             .Button2.PerformClick()
             Assert.Contains("Stock transfer saved", TestDb.Messages)
             Assert.Equal({"1.5", "0.25"}, Column(.data, "QTY").Take(2))
