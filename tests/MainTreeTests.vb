@@ -77,6 +77,23 @@ Public Class MainTreeTests
         Assert.True(missing.Count = 0, String.Join("; ", missing))
     End Sub
 
+    <Fact>
+    Public Sub CloseAllClosesTheScreensAndToolbarHidesTheToolStrip()
+        TestDb.Init()
+        Dim main = SyvaNex.My.MyProject.Forms.frmMain
+        main.Show()
+        SyvaNex.My.MyProject.Forms.frmBank.Visible = True
+        SyvaNex.My.MyProject.Forms.frmAreaCode.Visible = True
+        Assert.True(main.MdiChildren.Length >= 2)
+        main.CloseAllToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+        Assert.Empty(main.MdiChildren)
+        main.ToolBarToolStripMenuItem.PerformClick()
+        Assert.False(main.ToolStrip.Visible Or main.ToolBarToolStripMenuItem.Checked)
+        main.ToolBarToolStripMenuItem.PerformClick()
+        Assert.True(main.ToolStrip.Visible And main.ToolBarToolStripMenuItem.Checked)
+    End Sub
+
     Private Iterator Function Leaves(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
         For Each n As TreeNode In nodes
             If n.Nodes.Count = 0 Then
