@@ -439,6 +439,20 @@ Partial Public Class frmProduct
     End Sub
 
     ''' <summary>
+    ''' The product list (PRODUCT_LIST) in the report window: of the supplier chosen on the Transfer
+    ''' tab, as the export takes it, or ALL products when none is chosen.
+    ''' </summary>
+    Private Sub Button6_Click(sender As System.Object, e As System.EventArgs) Handles Button6.Click
+        Dim params As New Dictionary(Of String, Object)
+        params.Add("SPCODE", If(rbSupplier.Checked And cboSupplier.Text.Trim <> "", cboSupplier.Text.Trim.ToUpper, "ALL"))
+        With Reports
+            .Visible = True
+            .BringToFront()
+            .generateReport("PRODUCT_LIST", params)
+        End With
+    End Sub
+
+    ''' <summary>
     ''' Enter or Down on an existing code loads that product and locks the code into update mode. An
     ''' unknown code is kept as a new product, and focus moves on.
     ''' </summary>

@@ -283,4 +283,16 @@ Public Class ProductTests
         Assert.DoesNotContain("TPR001", codes)
         f.Control.SelectedTab = f.TabPage1
     End Sub
+
+    <Fact>
+    Public Sub PrintListHandsTheReportTheTemplateAndTheChosenSupplier()
+        Supplier("TPR", "TPR001", "TPR002")
+        Dim f = MyProject.Forms.frmProduct
+        f.Show()
+        f.cboSupplier.SelectedValue = "TPR"
+        f.Button6.PerformClick()
+        Dim text = MyProject.Forms.Reports.CR.ReportText
+        Assert.Contains("Report: PRODUCT_LIST.rpt", text)
+        Assert.Contains("SPCODE = TPR", text)
+    End Sub
 End Class
