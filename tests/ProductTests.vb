@@ -294,5 +294,6 @@ Public Class ProductTests
         Dim text = MyProject.Forms.Reports.CR.ReportText
         Assert.Contains("Report: PRODUCT_LIST.rpt", text)
         Assert.Contains("SPCODE = TPR", text)
+        f.Close()
     End Sub
 End Class
