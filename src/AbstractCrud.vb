@@ -54,7 +54,7 @@ Public Class AbstractCrud
         If CrudData.crudArchivedLabel() IsNot Nothing Then CrudData.crudArchivedLabel().Visible = False
         Dim keyCtl As Control = CrudData.crudUIMap()(keyField().Name)
         keyCtl.Enabled = True
-        keyCtl.Focus()
+        keyCtl.Select()
     End Sub
 
     Public Sub loadDataModel(ByVal keyValue As Object)
