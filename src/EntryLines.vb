@@ -33,8 +33,9 @@ Public Module EntryLines
     End Function
 
     Private Sub addBlank(grid As DataGridView)
-        Dim rows As DataRow() = table(grid).Select()
-        If rows.Length = 0 OrElse Not isBlank(rows(rows.Length - 1)) Then table(grid).Rows.Add(table(grid).NewRow)
+        Dim lines As DataTable = table(grid)
+        Dim rows As DataRow() = lines.Select()
+        If rows.Length = 0 OrElse Not isBlank(rows(rows.Length - 1)) Then lines.Rows.Add(lines.NewRow)
     End Sub
 
     Private Sub lineEdited(sender As Object, e As DataGridViewCellEventArgs)
