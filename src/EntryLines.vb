@@ -10,6 +10,10 @@ Public Module EntryLines
         grid.AllowUserToAddRows = False
         RemoveHandler grid.CellEndEdit, AddressOf lineEdited
         AddHandler grid.CellEndEdit, AddressOf lineEdited
+        RemoveHandler grid.PreviewKeyDown, AddressOf tabbed
+        AddHandler grid.PreviewKeyDown, AddressOf tabbed
+        RemoveHandler grid.EditingControlShowing, AddressOf editing
+        AddHandler grid.EditingControlShowing, AddressOf editing
         addBlank(grid)
     End Sub
 
@@ -36,6 +40,24 @@ Public Module EntryLines
         Dim lines As DataTable = table(grid)
         Dim rows As DataRow() = lines.Select()
         If rows.Length = 0 OrElse Not isBlank(rows(rows.Length - 1)) Then lines.Rows.Add(lines.NewRow)
+    End Sub
+
+    Private Sub editing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+        RemoveHandler e.Control.PreviewKeyDown, AddressOf tabbed
+        AddHandler e.Control.PreviewKeyDown, AddressOf tabbed
+    End Sub
+
+    ''' <summary>
+    ''' Tab from a line's last visible cell goes on to the next line's first visible cell. Mono's grid moves
+    ''' to the hidden column after it instead and is left with no current cell.
+    ''' </summary>
+    Private Sub tabbed(sender As Object, e As PreviewKeyDownEventArgs)
+        If e.KeyCode <> Keys.Tab OrElse e.Shift Then Return
+        Dim grid As DataGridView = If(TypeOf sender Is DataGridView, sender, CType(sender, IDataGridViewEditingControl).EditingControlDataGridView)
+        Dim shown = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(col) col.Visible).OrderBy(Function(col) col.DisplayIndex).ToList
+        If grid.CurrentCell Is Nothing OrElse shown.Count = 0 OrElse grid.CurrentCell.OwningColumn IsNot shown.Last Then Return
+        Dim row As Integer = grid.CurrentCell.RowIndex
+        grid.BeginInvoke(New Action(Sub() If row + 1 < grid.RowCount Then grid.CurrentCell = grid(shown.First.Index, row + 1)))
     End Sub
 
     Private Sub lineEdited(sender As Object, e As DataGridViewCellEventArgs)
