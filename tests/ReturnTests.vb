@@ -500,6 +500,24 @@ Public Class ReturnTests
     End Sub
 
     <Fact>
+    Public Sub TabFromAReturnInvoiceLinesLastCellGoesOnToTheNextLinesInvoice()
+        ' A new screen, as the tree opens it: its Load hides the columns after reason.
+        MyProject.Forms.frmReturnInvoice = Nothing
+        Dim f = MyProject.Forms.frmReturnInvoice
+        f.Visible = True
+        f.txtNo.Text = "T11-RI3"
+        Key(f.txtNo, Keys.Enter)
+        Line(f.Data, "remarks", "first")
+        f.Data.CurrentCell = f.Data.Rows(0).Cells("reason")
+        ' Tab as the message loop hands it to the focused grid.
+        Dim tab = Message.Create(f.Data.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)
+        f.Data.PreProcessControlMessage(tab)
+        Application.DoEvents()
+        Assert.Equal(1, f.Data.CurrentCell.RowIndex)
+        Assert.Equal("invoice", f.Data.CurrentCell.OwningColumn.Name)
+    End Sub
+
+    <Fact>
     Public Sub AReturnInvoiceTakesOnlyLoadedInvoicesNotCollected()
         LoadingSummary("T11-LS6", "T11-I3", "T11-I4").Button1.PerformClick()
         MyProject.Forms.frmLSPost.Button2.PerformClick()
