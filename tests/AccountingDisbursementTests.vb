@@ -44,10 +44,7 @@ Public Class AccountingDisbursementTests
     ''' <summary>Types a value into a grid cell as a user does: the cell opens, takes the text and is left.</summary>
     Friend Shared Sub Type(ByVal g As DataGridView, ByVal row As Integer, ByVal column As String, ByVal value As Object)
         Application.DoEvents()
-        g.CurrentCell = g(column, row)
-        g.BeginEdit(True)
-        g.EditingControl.Text = value.ToString
-        g.EndEdit()
+        TypeIn(g, row, column, value)
     End Sub
 
     ''' <summary>As the list's New does: header, two expense lines typed into the grid, Save.</summary>

@@ -19,10 +19,6 @@ Public Class AccountingTests
         Next
     End Sub
 
-    Private Shared Function Value(ByVal sql As String) As Object
-        Return New BaseDao().queryRawSql(sql).Rows(0)(0)
-    End Function
-
     Private Shared Function Column(ByVal t As DataTable, ByVal name As String) As List(Of String)
         Return t.Rows.Cast(Of DataRow).Select(Function(r) r(name).ToString.Trim).ToList()
     End Function

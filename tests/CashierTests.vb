@@ -24,10 +24,6 @@ Public Class CashierTests
         Next
     End Sub
 
-    Friend Shared Function Value(ByVal sql As String) As Object
-        Return New BaseDao().queryRawSql(sql).Rows(0)(0)
-    End Function
-
     Friend Shared Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(name).Value.ToString.Trim).ToList()
     End Function

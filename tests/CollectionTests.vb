@@ -21,14 +21,6 @@ Public Class CollectionTests
         Next
     End Sub
 
-    Private Shared Sub Key(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    Private Function Value(sql As String) As Object
-        Return dao.queryRawSql(sql).Rows(0)(0)
-    End Function
-
     Private Function Receivable(invoice As String, column As String) As Decimal
         Return CDec(Value("SELECT " & column & " FROM ACC_MASTER_INVOICE WHERE INVOICE = '" & invoice & "'"))
     End Function
@@ -51,10 +43,7 @@ Public Class CollectionTests
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
         Dim row As Integer = grid.Rows.Count - 1
         For i As Integer = 0 To values.Length - 1 Step 2
-            grid.CurrentCell = grid(values(i), row)
-            grid.BeginEdit(True)
-            grid.EditingControl.Text = values(i + 1).ToString
-            grid.EndEdit()
+            TypeIn(grid, row, values(i), values(i + 1))
         Next
     End Sub
 

@@ -31,14 +31,6 @@ Public Class OrderTests
         Next
     End Sub
 
-    Private Shared Sub Key(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    Private Function Value(sql As String) As Object
-        Return dao.queryRawSql(sql).Rows(0)(0)
-    End Function
-
     ''' <summary>Types the given cells of the order's blank last line: column, value, column, value...</summary>
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
         Dim row As Integer = grid.Rows.Count - 1

@@ -33,10 +33,6 @@ Public Class ProductTests
         Next
     End Sub
 
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        c.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     <Fact>
     Public Sub PasswordChangeChecksOldPasswordAndConfirmation()
         Dim current As String = New ProductDao2().getProductPassword()

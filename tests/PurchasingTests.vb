@@ -21,10 +21,6 @@ Public Class PurchasingTests
         Next
     End Sub
 
-    Private Shared Sub Key(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
     ''' <summary>
     ''' Types a value into a grid cell as a user would: edit, then leave the cell. A missing line is
     ''' added to the bound table and the grid bound again (Mono's grid adds blank rows for a row added
@@ -38,15 +34,8 @@ Public Class PurchasingTests
             g.DataSource = t
         End If
         Application.DoEvents()
-        g.CurrentCell = g(column, row)
-        g.BeginEdit(True)
-        g.EditingControl.Text = value.ToString
-        g.EndEdit()
+        TypeIn(g, row, column, value)
     End Sub
-
-    Private Function Value(q As String) As Object
-        Return dao.queryRawSql(q).Rows(0)(0)
-    End Function
 
     ''' <summary>A new order for TPO: its number, supplier, deliver-to and order discounts 10/5/2.</summary>
     Private Function NewOrder() As frmPurchase

@@ -148,7 +148,7 @@ Public Class ReportTests
                       types.Data.CurrentCell = types.Data.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("TYPE").Value = "TYPE_DATE").Cells("TYPE")
                       types.Button3.PerformClick()
                   End Sub)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item.Data, {New KeyEventArgs(Keys.F1)})
+        Key(item.Data, Keys.F1)
         Assert.Equal("TYPE_DATE", item.Data("TYPE", 0).Value)
         Assert.Equal(3, CInt(item.Data("PARAMETER_TYPE_ID", 0).Value))
         item.Button1.PerformClick()

@@ -34,14 +34,6 @@ Public Class ReturnTests
         Next
     End Sub
 
-    Private Shared Sub Key(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    Private Function Value(sql As String) As Object
-        Return dao.queryRawSql(sql).Rows(0)(0)
-    End Function
-
     ''' <summary>The rows of a query, a row's values joined by spaces, the rows by "|".</summary>
     Private Function Saved(sql As String) As String
         Return String.Join("|", dao.queryRawSql(sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
@@ -58,10 +50,7 @@ Public Class ReturnTests
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
         Dim row As Integer = grid.Rows.Count - 1
         For i As Integer = 0 To values.Length - 1 Step 2
-            grid.CurrentCell = grid(values(i), row)
-            grid.BeginEdit(True)
-            grid.EditingControl.Text = values(i + 1).ToString
-            grid.EndEdit()
+            TypeIn(grid, row, values(i), values(i + 1))
         Next
     End Sub
 

@@ -30,14 +30,6 @@ Public Class StockTests
         Next
     End Sub
 
-    Private Shared Sub Key(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-    End Sub
-
-    Private Function Value(sql As String) As Object
-        Return dao.queryRawSql(sql).Rows(0)(0)
-    End Function
-
     ''' <summary>PRODUCT.BALANCE of a product, checked against the sum of its good ledger rows.</summary>
     Private Function Balance(pcode As String) As Double
         Dim good As Double = CDbl(Value("SELECT BALANCE FROM PRODUCT WHERE PCODE = '" & pcode & "'"))

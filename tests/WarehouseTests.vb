@@ -22,10 +22,6 @@ Public Class WarehouseTests
         Next
     End Sub
 
-    Private Shared Function Value(ByVal sql As String) As Object
-        Return New BaseDao().queryRawSql(sql).Rows(0)(0)
-    End Function
-
     Private Shared Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(name).Value.ToString.Trim).ToList()
     End Function
@@ -68,18 +64,6 @@ Public Class WarehouseTests
             .dtTo.Value = Now.AddDays(If(open, 1, -2))
             .Button1.PerformClick()
         End With
-    End Sub
-
-    ''' <summary>Types a value into a grid cell and leaves it, as a user does.</summary>
-    Private Shared Sub TypeIn(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As String, ByVal text As String)
-        grid.CurrentCell = grid(col, row)
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = text
-        grid.EndEdit()
-    End Sub
-
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        c.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
     <Fact>
