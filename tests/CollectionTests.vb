@@ -36,22 +36,6 @@ Public Class CollectionTests
                                         "VALUES ('{0}', DATEADD(day, {1}, GETDATE()), 'T5A', 1, 'T5-I9', 100, '{2}')", no, days, posted))
     End Sub
 
-    ''' <summary>
-    ''' Types a line into an entry grid's blank last line: column, value, column, value... Each value
-    ''' is typed into its cell's editor and the edit ended, as a user does.
-    ''' </summary>
-    Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
-        Dim row As Integer = grid.Rows.Count - 1
-        For i As Integer = 0 To values.Length - 1 Step 2
-            TypeIn(grid, row, values(i), values(i + 1))
-        Next
-    End Sub
-
-    ''' <summary>The lines of an entry grid, without its blank last line.</summary>
-    Private Shared Function Lines(grid As DataGridView) As Integer
-        Return grid.Rows.Count - 1
-    End Function
-
     ''' <summary>Picks an adjustment code in frmAdjSearch opened in the given mode.</summary>
     Private Shared Sub PickAdjustment(mode As String, code As String)
         Dim s = MyProject.Forms.frmAdjSearch
@@ -75,8 +59,8 @@ Public Class CollectionTests
         f.txtNo.Text = "T5-CS1"
         Key(f.txtNo, Keys.Enter)
         f.txtSMCode.Text = "T5A"
-        Line(f.dataCS, "INVOICE", "t5-i1", "CASH", 300, "CHECK_AMOUNT", 200)
-        Line(f.dataCS, "INVOICE", "T5-I2", "CASH", 400, "ADJUSTMENT", 50)
+        TypeLine(f.dataCS, "INVOICE", "t5-i1", "CASH", 300, "CHECK_AMOUNT", 200)
+        TypeLine(f.dataCS, "INVOICE", "T5-I2", "CASH", 400, "ADJUSTMENT", 50)
         f.dataCS.CurrentCell = f.dataCS("INVOICE", 0)
         f.LoadInvoice()
         Assert.Equal("CUSTOMER ONE", f.dataCS("CUSTNAME", 0).Value)
@@ -130,7 +114,7 @@ Public Class CollectionTests
         Assert.Contains("CS no is required", TestDb.Messages)
         f.txtNo.Text = "T5-CS2"
         f.txtSMCode.Text = "T5A"
-        Line(f.dataCS, "INVOICE", "NO-SUCH", "CASH", 10)
+        TypeLine(f.dataCS, "INVOICE", "NO-SUCH", "CASH", 10)
         f.dataCS.CurrentCell = f.dataCS("INVOICE", 0)
         f.LoadInvoice()
         Assert.Contains("Invoice not found", TestDb.Messages)
@@ -159,8 +143,8 @@ Public Class CollectionTests
         Key(f.txtNo, Keys.Enter)
         Assert.True(f.data.Enabled)
         f.txtSMCode.Text = "T5A"
-        Line(f.data, "INVOICE", "T5-I3", "MPNO", "CASH", "AMOUNT", 700)
-        Line(f.data, "INVOICE", "T5-I3", "MPNO", "CHECK", "CHECKNO", "CHK-1", "BANK_CODE", "BNK", "CHECKDATE", Today, "AMOUNT", 800)
+        TypeLine(f.data, "INVOICE", "T5-I3", "MPNO", "CASH", "AMOUNT", 700)
+        TypeLine(f.data, "INVOICE", "T5-I3", "MPNO", "CHECK", "CHECKNO", "CHK-1", "BANK_CODE", "BNK", "CHECKDATE", Today, "AMOUNT", 800)
         f.data.CurrentCell = f.data("INVOICE", 1)
         f.LoadInvoice()
         Dim adj = MyProject.Forms.frmRRAdj
@@ -254,7 +238,7 @@ Public Class CollectionTests
         f.txtInvoice.Text = "t5-i4"
         Key(f.txtInvoice, Keys.Enter)
         Assert.Equal("CUSTOMER ONE", f.txtCustName.Text)
-        Line(f.datainvadj, "ADJNO", "", "AMOUNT", 120)
+        TypeLine(f.datainvadj, "ADJNO", "", "AMOUNT", 120)
         f.datainvadj.CurrentCell = f.datainvadj("ADJNO", 0)
         PickAdjustment("ADJ", "T5D")
         Assert.Equal("PROMPT PAYMENT", f.datainvadj("DESCRIPT", 0).Value)
@@ -270,7 +254,7 @@ Public Class CollectionTests
         f.txtType.Text = "DEBIT"
         f.txtNo.Text = "T5-DM1"
         f.txtInvoice.Text = "T5-I4"
-        Line(f.datainvadj, "ADJNO", "T5D", "AMOUNT", 30)
+        TypeLine(f.datainvadj, "ADJNO", "T5D", "AMOUNT", 30)
         f.Button2.PerformClick()
         f.Button3.PerformClick()
         Assert.Equal(910D, Receivable("T5-I4", "BALANCE"))
@@ -322,7 +306,7 @@ Public Class CollectionTests
         f.txtInvoice.Text = "NO-SUCH"
         f.Button2.PerformClick()
         f.txtInvoice.Text = "T5-I6"
-        Line(f.datainvadj, "ADJNO", "T5D", "AMOUNT", 5)
+        TypeLine(f.datainvadj, "ADJNO", "T5D", "AMOUNT", 5)
         f.datainvadj("ADJNO", 0).Value = "NOPE"
         f.Button2.PerformClick()
         Assert.Equal({"Invoice not found", "Unable to save, invalid adjustment code found"}, TestDb.Messages)

@@ -31,14 +31,6 @@ Public Class OrderTests
         Next
     End Sub
 
-    ''' <summary>Types the given cells of the order's blank last line: column, value, column, value...</summary>
-    Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
-        Dim row As Integer = grid.Rows.Count - 1
-        For i As Integer = 0 To values.Length - 1 Step 2
-            grid(values(i), row).Value = values(i + 1)
-        Next
-    End Sub
-
     ''' <summary>A new order on the order screen as the Order node opens it.</summary>
     Private Function NewOrder(no As String, customer As String) As frmOrder
         Dim f = MyProject.Forms.frmOrder
@@ -60,8 +52,8 @@ Public Class OrderTests
         Assert.Equal("AGENT TEN", f.txtSMName.Text)
         Assert.Equal("T10T", f.cboTerm.Text)
         Assert.Equal(2D, f.txtPS.Value)
-        Line(f.OrderDataGridView, "PCODE", "T10P1", "CASE", 2, "PCS", 3)
-        Line(f.OrderDataGridView, "PCODE", "t10p2", "CASE", 1, "PS_USE", 1, "UDISC1", 10)
+        OrderLine(f.OrderDataGridView, "PCODE", "T10P1", "CASE", 2, "PCS", 3)
+        OrderLine(f.OrderDataGridView, "PCODE", "t10p2", "CASE", 1, "PS_USE", 1, "UDISC1", 10)
         Assert.Equal("SOAP", f.OrderDataGridView("PNAME", 0).Value)
         ' 2 x 110 + 3 x 10 at scheme 2 = 250; 240 at scheme 1 less 10% = 216 (24 off).
         Assert.Equal(250D, CDec(f.OrderDataGridView("TOT_PRICE", 0).Value))
@@ -135,7 +127,7 @@ Public Class OrderTests
     ''' <summary>A saved order with one line.</summary>
     Private Sub SavedOrder(no As String, customer As String)
         Dim f = NewOrder(no, customer)
-        Line(f.OrderDataGridView, "PCODE", "T10P2", "CASE", 1)
+        OrderLine(f.OrderDataGridView, "PCODE", "T10P2", "CASE", 1)
         f.Button1.PerformClick()
     End Sub
 
@@ -351,7 +343,7 @@ Public Class OrderTests
         f.txtSMCode.Text = "T10A"
         f.Button1.PerformClick()
         Assert.Contains("Unable to save, no item found", TestDb.Messages)
-        Line(f.OrderDataGridView, "PCODE", "NOPE", "CASE", 1)
+        OrderLine(f.OrderDataGridView, "PCODE", "NOPE", "CASE", 1)
         Assert.Contains("Product code not found.", TestDb.Messages)
         f.Button3.PerformClick()
         Assert.Contains("Unable to save, invalid product code found", TestDb.Messages)

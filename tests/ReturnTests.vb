@@ -43,22 +43,6 @@ Public Class ReturnTests
         Return CDbl(Value("SELECT " & column & " FROM PRODUCT WHERE PCODE = '" & pcode & "'"))
     End Function
 
-    ''' <summary>
-    ''' Types a line into an entry grid's blank last line: column, value, column, value... Each value
-    ''' is typed into its cell's editor and the edit ended, as a user does.
-    ''' </summary>
-    Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
-        Dim row As Integer = grid.Rows.Count - 1
-        For i As Integer = 0 To values.Length - 1 Step 2
-            TypeIn(grid, row, values(i), values(i + 1))
-        Next
-    End Sub
-
-    ''' <summary>The lines of an entry grid, without its blank last line.</summary>
-    Private Shared Function Lines(grid As DataGridView) As Integer
-        Return grid.Rows.Count - 1
-    End Function
-
     ''' <summary>Runs the action once the form shows, as a user answers a dialog that ShowDialog waits for.</summary>
     Private Shared Sub WhenShown(form As Form, action As Action)
         Dim t As New Timer With {.Interval = 50}
@@ -84,8 +68,8 @@ Public Class ReturnTests
         f.txtFormNo.Text = "F-1"
         f.txtPreparedBy.Text = "ANA"
         f.txtReceiveBy.Text = "BEN"
-        Line(f.data, "PCODE", "t11p1", "CASE", 1, "PCS", 2)
-        Line(f.data, "PCODE", "T11P2", "PCS", 5)
+        TypeLine(f.data, "PCODE", "t11p1", "CASE", 1, "PCS", 2)
+        TypeLine(f.data, "PCODE", "T11P2", "PCS", 5)
         Assert.Equal("SOAP BAR", f.data.Rows(0).Cells("PNAME").Value)
         Assert.Equal("190.00", f.txtTotal.Text)
         Assert.Equal(2, Lines(f.data))
@@ -138,8 +122,8 @@ Public Class ReturnTests
         f.Button1.PerformClick()
         f.txtNo.Text = "T11-SP2"
         f.Button1.PerformClick()
-        Line(f.data, "PCODE", "NOPE", "CASE", 1)
-        Line(f.data, "PCODE", "T11P1")
+        TypeLine(f.data, "PCODE", "NOPE", "CASE", 1)
+        TypeLine(f.data, "PCODE", "T11P1")
         f.Button1.PerformClick()
         f.data.Rows(0).Cells("PCODE").Value = "T11P2"
         f.Button1.PerformClick()
@@ -160,8 +144,8 @@ Public Class ReturnTests
         f.txtSpCode.Text = "T11S"
         f.txtSpName.Text = "SUPPLIER ONE"
         f.cboStockType.Text = "BAD"
-        Line(f.data, "PCODE", "T11P1", "CASE", 2)
-        Line(f.data, "PCODE", "T11P2", "PCS", 3)
+        TypeLine(f.data, "PCODE", "T11P1", "CASE", 2)
+        TypeLine(f.data, "PCODE", "T11P2", "PCS", 3)
         f.Button1.PerformClick()
         Assert.Contains("Record Save", TestDb.Messages)
         Assert.Equal("BAD", Value("SELECT STOCK_TYPE FROM DM WHERE INVOICE = 'T11-DM1'"))
@@ -224,7 +208,7 @@ Public Class ReturnTests
         Key(f.txtDriverCode, Keys.Enter)
         f.txtPlateNo.Text = "ABC 123"
         For Each invoice In invoices
-            Line(f.data, "INVOICE", invoice)
+            TypeLine(f.data, "INVOICE", invoice)
         Next
         Return f
     End Function
@@ -331,8 +315,8 @@ Public Class ReturnTests
         f.txtDriverCode.Text = "T11D"
         f.txtRSNo.Text = "RS-1"
         f.txtRMSNo.Text = "RMS-1"
-        Line(f.ReturnDataGridView, "PCODE", "t11p1", "CASE", 1, "PCS", 2)
-        Line(f.ReturnDataGridView, "PCODE", "T11P2", "TYPE", "BAD", "CASE", 1)
+        TypeLine(f.ReturnDataGridView, "PCODE", "t11p1", "CASE", 1, "PCS", 2)
+        TypeLine(f.ReturnDataGridView, "PCODE", "T11P2", "TYPE", "BAD", "CASE", 1)
         Assert.Equal("SOAP BAR", f.ReturnDataGridView.Rows(0).Cells("PNAME").Value)
         Assert.Equal(176D, CDbl(f.ReturnDataGridView.Rows(0).Cells("TOT_PRICE").Value))
         Assert.Equal(240D, CDbl(f.ReturnDataGridView.Rows(1).Cells("TOT_UC").Value))
@@ -400,8 +384,8 @@ Public Class ReturnTests
         f.Button1.PerformClick()
         f.txtRMSNo.Text = "RMS-2"
         f.Button1.PerformClick()
-        Line(f.ReturnDataGridView, "PCODE", "NOPE", "CASE", 1)
-        Line(f.ReturnDataGridView, "PCODE", "T11P1", "PS_USE", 7, "PCS", 1)
+        TypeLine(f.ReturnDataGridView, "PCODE", "NOPE", "CASE", 1)
+        TypeLine(f.ReturnDataGridView, "PCODE", "T11P1", "PS_USE", 7, "PCS", 1)
         f.Button1.PerformClick()
         Assert.Equal({"Customer code is Required.", "Return Merchandise slip no. is required.", "Unable to save, no item found",
                       "Product code not found", "Price scheme must be from 1 to 5", "Unable to save Blank row found"}, TestDb.Messages)
@@ -446,8 +430,8 @@ Public Class ReturnTests
         MyProject.Forms.frmLSPost.Button2.PerformClick()
         Dim f = NewReturnInvoice("T11-RI1")
         Assert.Equal("DRIVER ONE", f.txtDName.Text)
-        Line(f.Data, "invoice", "T11-I1", "r_code", "T11R")
-        Line(f.Data, "invoice", "T11-I2")
+        TypeLine(f.Data, "invoice", "T11-I1", "r_code", "T11R")
+        TypeLine(f.Data, "invoice", "T11-I2")
         f.Data.CurrentCell = f.Data.Rows(1).Cells("r_code")
         WhenShown(MyProject.Forms.frmCancelReturnSearch, Sub()
                                                               Dim s = MyProject.Forms.frmCancelReturnSearch
@@ -496,7 +480,7 @@ Public Class ReturnTests
         f.Visible = True
         f.txtNo.Text = "T11-RI3"
         Key(f.txtNo, Keys.Enter)
-        Line(f.Data, "remarks", "first")
+        TypeLine(f.Data, "remarks", "first")
         f.Data.CurrentCell = f.Data.Rows(0).Cells("reason")
         ' Tab as the message loop hands it to the focused grid.
         Dim tab = Message.Create(f.Data.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)
@@ -513,11 +497,11 @@ Public Class ReturnTests
         dao.executeRawSql("INSERT INTO CS (CSNO, NUM, INVOICE, CASH) VALUES ('T11-CS', 1, 'T11-I4', 10)")
         TestDb.Messages.Clear()
         Dim f = NewReturnInvoice("T11-RI2")
-        Line(f.Data, "invoice", "NONE")
-        Line(f.Data, "invoice", "T11-I1")
-        Line(f.Data, "invoice", "T11-I4")
-        Line(f.Data, "invoice", "T11-I3")
-        Line(f.Data, "invoice", "T11-I3")
+        TypeLine(f.Data, "invoice", "NONE")
+        TypeLine(f.Data, "invoice", "T11-I1")
+        TypeLine(f.Data, "invoice", "T11-I4")
+        TypeLine(f.Data, "invoice", "T11-I3")
+        TypeLine(f.Data, "invoice", "T11-I3")
         f.Button1.PerformClick()
         Assert.Equal({"Invoice not found", "Invoice not Loaded or not posted to loading summary", "Invoice already in Collection list",
                       "Invoice already in the list", "Unable to save Black item found"}, TestDb.Messages)

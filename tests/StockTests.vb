@@ -50,14 +50,6 @@ Public Class StockTests
         Return f
     End Function
 
-    ''' <summary>Types the given cells of the order's blank last line: column, value, column, value...</summary>
-    Private Shared Sub OrderLine(grid As DataGridView, ParamArray values() As Object)
-        Dim row As Integer = grid.Rows.Count - 1
-        For i As Integer = 0 To values.Length - 1 Step 2
-            grid(values(i), row).Value = values(i + 1)
-        Next
-    End Sub
-
     ''' <summary>Types a line into a spoilage or receiving grid: a new row of its table, then each typed column's edit ends.</summary>
     Private Shared Sub Line(grid As DataGridView, ParamArray values() As Object)
         Dim t As DataTable = grid.DataSource
