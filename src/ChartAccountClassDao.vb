@@ -4,13 +4,13 @@ Public Class ChartAccountClassDao
 
     Public Function save(code As String, name As String, description As String, sortIndex As Integer) As Boolean
 
-        Return saveUpdate("GL_CHART_ACCOUNT_SAVE", code, name, description, sortIndex)
+        Return saveUpdate("GL_CHART_ACCOUNT_CLASS_SAVE", code, name, description, sortIndex)
 
     End Function
 
     Public Function update(code As String, name As String, description As String, sortIndex As Integer) As Boolean
 
-        Return saveUpdate("GL_CHART_ACCOUNT_UPDATE", code, name, description, sortIndex)
+        Return saveUpdate("GL_CHART_ACCOUNT_CLASS_UPDATE", code, name, description, sortIndex)
 
     End Function
 
@@ -41,7 +41,7 @@ Public Class ChartAccountClassDao
         parameters.Add("ID", code)
         parameters.Add("USER", UserId)
 
-        executeSP("GL_CHART_ACCOUNT_DELETE", parameters)
+        executeSP("GL_CHART_ACCOUNT_CLASS_DELETE", parameters)
 
         Return True
 
@@ -56,12 +56,12 @@ Public Class ChartAccountClassDao
 
         parameters.Add("ID", code)
 
-        Return querySP("GL_CHART_ACCOUNT_SELECT", parameters)
+        Return querySP("GL_CHART_ACCOUNT_CLASS_SELECT", parameters)
 
     End Function
 
     Public Function list() As DataTable
-        Return querySP("GL_CHART_ACCOUNT_LIST")
+        Return querySP("GL_CHART_ACCOUNT_CLASS_LIST")
     End Function
 
 End Class
