@@ -325,6 +325,7 @@ Public Class CustomerDao
             Dim unblockDateFormated As String = unblockDate.ToString("yyyy-MM-dd")
 
             dao.executeRawSql("UPDATE CUSTOMER SET UNBLOCK_DAY = " & unblockInt & ", UNBLOCK_DAY_VALUE = '" & unblockDateFormated & "' WHERE CUSTCODE = '" & Replace(code, "'", "''") & "'")
+            ret = True
 
         Catch ex As Exception
             Throw ex
