@@ -102,7 +102,12 @@ Public Class DepositDao
             Me.addDepositItems(reference, itemTable, connection.conn, tran)
             tran.Commit()
         Catch ex As Exception
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then
+                tran.Rollback()
+            End If
             Throw ex
+        Finally
+            connection.conn.Close()
         End Try
     End Sub
 
