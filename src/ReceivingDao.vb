@@ -42,6 +42,7 @@ Public Class ReceivingDao
                 LOCATION = '" & escapeSql(location) & "' WHERE INVOICE = '" & escapeSql(invoice) & "'"
 
         executeRawSql(query)
+        result = True
 
         Return result
     End Function
