@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 Public Class ReportParameter
-    Dim controlParams As Dictionary(Of String, Object)
+    Dim controlParams As New Dictionary(Of String, Object)
     Dim reportFileName As String = ""
 
     Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles Cancel.Click
@@ -34,6 +34,8 @@ Public Class ReportParameter
             drawParameters(dt_items)
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            conn.Close()
         End Try
     End Sub
 
@@ -169,9 +171,11 @@ Public Class ReportParameter
                     cmb_sp.Items.Add(New DictionaryEntry(DR("spcode").ToString.Trim & " - " & DR("spname").ToString.Trim, DR("spcode").ToString.Trim))
                 Loop
             End If
-            conn.Close()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            conn.Close()
         End Try
 
         cmb_sp.SelectedIndex = 0
@@ -194,10 +198,12 @@ Public Class ReportParameter
                     cmb_p.Items.Add(New DictionaryEntry(DR("pcode").ToString.Trim & " - " & DR("pname").ToString.Trim, DR("pcode").ToString.Trim))
                 Loop
             End If
-            conn.Close()
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            conn.Close()
         End Try
 
         cmb_p.SelectedIndex = 0
@@ -219,9 +225,11 @@ Public Class ReportParameter
                     cmb_ag.Items.Add(New DictionaryEntry(DR("smcode").ToString.Trim & " - " & DR("smname").ToString.Trim, DR("smcode").ToString.Trim))
                 Loop
             End If
-            conn.Close()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            conn.Close()
         End Try
 
         cmb_ag.SelectedIndex = 0
