@@ -62,7 +62,7 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
                 connection.conn.Close()
             End If
         End Try
-        Return result
+        Return logStatus
     End Function
     ''' <summary>
     ''' Takes the same optional connection and transaction as the save, so a save and its post can
@@ -92,7 +92,7 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
                 connection.conn.Close()
             End If
         End Try
-        Return result
+        Return logStatus
     End Function
     ''' <summary>
     ''' Reopen and delete always use the shared connection, so they cannot be part of a caller's
@@ -115,7 +115,7 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
         Finally
             connection.conn.Close()
         End Try
-        Return result
+        Return logStatus
     End Function
     ''' <summary>
     ''' Only the reference number is sent; unlike reopen, no user id goes with it.
@@ -136,7 +136,7 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
         Finally
             connection.conn.Close()
         End Try
-        Return result
+        Return logStatus
     End Function
     ''' <summary>
     ''' Fill adds no rows when the procedure returns none, so on success callers get an empty table,
