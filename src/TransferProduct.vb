@@ -22,8 +22,8 @@ Public Class TransferProduct
     ''' shown and the table is left empty and unnamed.
     ''' </summary>
     Public Sub generateExportDatatable(ByVal id As Integer, ByVal supplierID As String, ByVal companyID As String)
-        Dim spcode As String = quotErr(supplierID.Trim)
-        Dim companyCode As String = quotErr(companyID.Trim)
+        Dim spcode As String = supplierID.Trim
+        Dim companyCode As String = companyID.Trim
 
         ' Empty codes are sent as empty strings rather than Nothing.
         If String.IsNullOrEmpty(companyCode) Then
