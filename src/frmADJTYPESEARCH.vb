@@ -2,6 +2,7 @@ Public Class frmADJTYPESEARCH
     Dim DA As SqlClient.SqlDataAdapter
     Dim DS As DataSet
     Dim SQLCommand As System.Data.SqlClient.SqlCommand
+    Dim skipNextActivate As Boolean
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Me.Close()
@@ -12,6 +13,10 @@ Public Class frmADJTYPESEARCH
     ''' the selection.
     ''' </summary>
     Private Sub frmADJTYPESEARCH_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If skipNextActivate Then
+            skipNextActivate = False
+            Exit Sub
+        End If
         LoadADJTYPE()
         data.Focus()
     End Sub
@@ -34,6 +39,7 @@ Public Class frmADJTYPESEARCH
             data.DataSource = DS.Tables("ADJTYPE")
 
         Catch ex As Exception
+            skipNextActivate = True
             MsgBox(ex.Message.ToString)
         Finally
             conn.Close()
@@ -48,13 +54,14 @@ Public Class frmADJTYPESEARCH
         ' Only the "CS" mode writes a value and closes the window. Any other mode leaves it open.
         Select Case r
             Case "CS"
+                If data.CurrentCell Is Nothing Then Exit Sub
                 With frmCollection
                     .Visible = True
                     .BringToFront()
 
                     ' Reads the ADJTYPENO column of the selected row and writes it into the
-                    ' collection screen's current cell. This fails if the grid has no current
-                    ' cell.
+                    ' collection screen's current cell. Nothing is done if the grid has no
+                    ' current cell.
                     .dataCS.CurrentCell.Value = data.Item(data.Columns.Item("ADJTYPENO").Index, data.CurrentCell.RowIndex).Value.ToString.ToString.ToUpper.Trim
 
                 End With
