@@ -7,9 +7,10 @@ Public Class frmADJpostedView
     Dim DS As DataSet
     Dim DA As SqlDataAdapter
     Dim DV As DataView
+    Dim lastLoadError As String
     ''' <summary>
     ''' Runs on every activation, so returning from another window reloads the grid from the
-    ''' database and drops any search filter. Load errors are swallowed.
+    ''' database and drops any search filter. Load errors are shown once and clear the grid.
     ''' </summary>
     Private Sub frmADJpostedView_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
@@ -43,7 +44,13 @@ Public Class frmADJpostedView
             DS = New DataSet
             DA.Fill(DS, "INVADJ")
             dataADJ.DataSource = DS.Tables("INVADJ")
+            lastLoadError = Nothing
         Catch ex As Exception
+            dataADJ.DataSource = Nothing
+            If ex.Message <> lastLoadError Then
+                lastLoadError = ex.Message
+                MsgBox(ex.Message.ToString.ToUpper)
+            End If
         Finally
             conn.Close()
         End Try
