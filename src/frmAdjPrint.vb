@@ -26,6 +26,12 @@ Public Class frmAdjPrint
         FormatViewer(CRadj)
     End Sub
 
+    Private Sub frmAdjPrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        CRadj.ReportSource = Nothing
+        CDoc.Close()
+        CDoc.Dispose()
+    End Sub
+
     Public Sub Print(ByVal cval As String)
         Try
 
@@ -46,6 +52,7 @@ Public Class frmAdjPrint
             End With
 
             CDoc.Refresh()
+            CDoc.SetParameterValue("INVADJNO", Trim(cval))
             CrTables = CDoc.Database.Tables
             ' Every table in the template gets the same connection, so all report data comes from
             ' the server and database set above.
@@ -59,7 +66,7 @@ Public Class frmAdjPrint
             CRadj.ParameterFieldInfo = CparamS
             CRadj.Refresh()
         Catch ex As Exception
-            ex.Message.ToString()
+            MsgBox(ex.Message, vbExclamation)
         End Try
     End Sub
     Private Sub Panel2_Paint(sender As Object, e As PaintEventArgs) Handles Panel2.Paint
@@ -76,6 +83,7 @@ Public Class frmAdjPrint
             CDoc.PrintToPrinter(1, False, 0, 0)
             MsgBox("Data has been send to printer", vbExclamation)
         Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation)
         End Try
     End Sub
 End Class

@@ -26,6 +26,23 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub PrintToPrinter(Copies As Integer, Collate As Boolean, StartPageN As Integer, EndPageN As Integer)
             _PrintCount += 1
         End Sub
+
+        ''' <summary>Keeps the value under the parameter's name.</summary>
+        Public Sub SetParameterValue(name As String, value As Object)
+            parameterValues(name) = value
+        End Sub
+        Private ReadOnly parameterValues As New Dictionary(Of String, Object)
+
+        ''' <summary>Forgets the template, its tables and its values.</summary>
+        Public Sub Close()
+            _FileName = ""
+            Database.Tables.Clear()
+            parameterValues.Clear()
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
     End Class
 
     Public Class Database
