@@ -60,6 +60,7 @@ Public Class frmAdjSearch
     ''' value passes nothing back and only closes the form.
     ''' </summary>
     Sub LoadADJSEARCH()
+        If Data.CurrentCell Is Nothing Then Exit Sub
         Select Case txtmode.Text.ToString
             Case "CS"
                 With frmCollection
@@ -122,10 +123,10 @@ Public Class frmAdjSearch
             datav.Table = DS.Tables("adj")
             ' The leading and trailing * make this a contains-match on descript. Quotes are
             ' doubled so that typing O'Brien gives 'O''Brien' and does not break the expression.
-            datav.RowFilter = "descript like '*" & txtFind.Text.ToString.Replace("'", "''") & "*'"
+            datav.RowFilter = "descript like '*" & System.Text.RegularExpressions.Regex.Replace(txtFind.Text.ToString, "[*%\[\]]", "[$0]").Replace("'", "''") & "*'"
             Data.DataSource = datav
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
