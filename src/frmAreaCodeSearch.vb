@@ -5,8 +5,13 @@ Public Class frmAreaCodeSearch
     Dim SQLCommand As SqlCommand
     Dim DA As SqlDataAdapter
     Dim DS As DataSet
+    Dim reloadFailed As Boolean
 
     Private Sub frmAreaCodeSearch_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If reloadFailed Then
+            reloadFailed = False
+            Exit Sub
+        End If
         ' Activated also fires whenever the window regains focus, so the table is queried again
         ' and the search cleared; clearing the text also runs Filter.
         LoadItem()
@@ -18,6 +23,7 @@ Public Class frmAreaCodeSearch
         LoadItem()
         txtFind.Text = ""
         txtFind.Focus()
+        Data.ReadOnly = True
         Dim i As Integer
         ' Runs after LoadItem so the bound columns exist.
         For i = 0 To Data.Columns.Count - 1
@@ -35,6 +41,7 @@ Public Class frmAreaCodeSearch
             DA.Fill(DS, "item")
             Data.DataSource = DS.Tables("item")
         Catch ex As Exception
+            reloadFailed = True
             MsgBox(ex.Message.ToString)
         Finally
             conn.Close()
@@ -46,7 +53,7 @@ Public Class frmAreaCodeSearch
         Try
             ' Quotes are doubled so the text stays inside the RowFilter string literal; the
             ' asterisks make an empty search match every row.
-            Dim findText As String = txtFind.Text.ToString.Replace("'", "''")
+            Dim findText As String = System.Text.RegularExpressions.Regex.Replace(txtFind.Text.ToString, "[*%\[\]]", "[$0]").Replace("'", "''")
             ' If LoadItem failed, DS is Nothing and the exception is dropped below, leaving the
             ' grid as it was.
             DV.Table = DS.Tables("item")
