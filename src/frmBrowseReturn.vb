@@ -24,10 +24,10 @@ Public Class frmBrowseReturn
             OpenConn()
             SQLCommand = New SqlCommand("BROWSERETURNHEAD", conn)
             SQLCommand.CommandType = CommandType.StoredProcedure
-            ' The dates are sent as short-date strings, so any time part of the pickers is
+            ' The dates are sent as date values, so any time part of the pickers is
             ' dropped.
-            SQLCommand.Parameters.AddWithValue("date1", FormatDateTime(date1.Value, DateFormat.ShortDate))
-            SQLCommand.Parameters.AddWithValue("date2", FormatDateTime(date2.Value, DateFormat.ShortDate))
+            SQLCommand.Parameters.AddWithValue("date1", date1.Value.Date)
+            SQLCommand.Parameters.AddWithValue("date2", date2.Value.Date)
 
 
             DA = New SqlDataAdapter
@@ -163,7 +163,7 @@ Public Class frmBrowseReturn
                         .TotalCost()
                     End With
                 Catch ex As Exception
-                    ex.Message.ToString()
+                    MsgBox(ex.Message.ToString)
                 End Try
             Case "1" 'Posted
                 Try
