@@ -4,7 +4,12 @@ Public Class frmChannelSearch
     Dim SQLCommand As SqlClient.SqlCommand
     Dim DA As SqlClient.SqlDataAdapter
     Dim DS As DataSet
+    Dim reloadFailed As Boolean
     Private Sub frmChannelSearch_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If reloadFailed Then
+            reloadFailed = False
+            Exit Sub
+        End If
 
         ' Each activation reloads from the database and shows the full table, dropping any
         ' filtered view.
@@ -17,6 +22,7 @@ Public Class frmChannelSearch
         txtFind.Text = ""
         txtFind.Focus()
 
+        Data.ReadOnly = True
         For i = 0 To Data.Columns.Count - 1
             Data.Columns(i).ReadOnly = True
         Next
@@ -33,6 +39,7 @@ Public Class frmChannelSearch
             DA.Fill(DS, "item")
             Data.DataSource = DS.Tables("item")
         Catch ex As Exception
+            reloadFailed = True
             MsgBox(ex.Message.ToString)
         Finally
             conn.Close()
@@ -42,7 +49,7 @@ Public Class frmChannelSearch
         Dim dv As New DataView
         Try
             ' Doubling single quotes keeps the typed text inside the quoted RowFilter literal.
-            Dim find As String = txtFind.Text.ToString.Replace("'", "''")
+            Dim find As String = System.Text.RegularExpressions.Regex.Replace(txtFind.Text.ToString, "[*%\[\]]", "[$0]").Replace("'", "''")
             dv.Table = DS.Tables("item")
             ' Names are searched only when no channel code matches, so the two fields are never
             ' matched together.
