@@ -142,11 +142,23 @@ Public Class frmDeposit
             MsgBox("Check number " & check & " is not yet posted on Remittance", MsgBoxStyle.Exclamation)
         ElseIf recordInUsed(check, "DEPOSIT_DETAIL", "CHECK_NUMBER", txtRef.Text.Trim, "REFERENCE") Then
             MsgBox("Check number " & check & " is already included in other deposit entry", MsgBoxStyle.Exclamation)
+        ElseIf isCheckInOtherRow(check) Then
+            data.Item(data.Columns("CHECK_NUMBER").Index, data.CurrentCell.RowIndex).Value = DBNull.Value
+            MsgBox("Check number " & check & " is already included in this deposit entry", MsgBoxStyle.Exclamation)
         Else
             doLoadCheck(check)
             total()
         End If
     End Sub
+
+    Private Function isCheckInOtherRow(check As String) As Boolean
+        For Each row As DataGridViewRow In data.Rows
+            If row.Index <> data.CurrentCell.RowIndex AndAlso row.Cells("CHECK_NUMBER").Value IsNot Nothing AndAlso row.Cells("CHECK_NUMBER").Value.ToString.ToUpper.Trim = check Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     Private Sub doLoadCheck(check As String)
         Try
