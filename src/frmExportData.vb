@@ -29,10 +29,10 @@ Public Class frmExportData
             OpenConn()
             cmdSql = New SqlCommand("exportselect", conn)
             cmdSql.CommandType = CommandType.StoredProcedure
-            ' The dates go as short-date strings in the current culture, without the time part, so
-            ' the procedure has to accept that format.
-            cmdSql.Parameters.AddWithValue("@date1", FormatDateTime(Date1.Value, DateFormat.ShortDate))
-            cmdSql.Parameters.AddWithValue("@date2", FormatDateTime(Date2.Value, DateFormat.ShortDate))
+            ' The dates go as date values without the time part, so the client's culture does not
+            ' affect how the procedure reads them.
+            cmdSql.Parameters.AddWithValue("@date1", Date1.Value.Date)
+            cmdSql.Parameters.AddWithValue("@date2", Date2.Value.Date)
             dataAdapter.SelectCommand = cmdSql
             dataAdapter.Fill(Dt)
             ' WriteXml throws on a table with no name. The name also becomes the element name of
@@ -49,8 +49,8 @@ Public Class frmExportData
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         Finally
-            ' The connection is closed here even when the query fails. The other methods close it
-            ' only on the success path.
+            ' The connection is closed here even when the query fails. GetBranch closes it only
+            ' on the success path.
             conn.Close()
         End Try
     End Sub
@@ -65,12 +65,14 @@ Public Class frmExportData
             OpenConn()
             ' BETWEEN includes both end dates, and only posted invoices are counted.
             SQLCommand = New SqlClient.SqlCommand("select count(invoice) from salesinvoice_flat where invdate between @date1 and @date2 and posted = '1'", conn)
-            SQLCommand.Parameters.AddWithValue("@date1", FormatDateTime(Date1.Value, DateFormat.ShortDate))
-            SQLCommand.Parameters.AddWithValue("@date2", FormatDateTime(Date2.Value, DateFormat.ShortDate))
+            SQLCommand.Parameters.AddWithValue("@date1", Date1.Value.Date)
+            SQLCommand.Parameters.AddWithValue("@date2", Date2.Value.Date)
             Rows = CLng(SQLCommand.ExecuteScalar())
             conn.Close()
         Catch ex As Exception
             MsgBox(ex.Message.ToString.ToUpper.Trim)
+        Finally
+            conn.Close()
         End Try
     End Sub
 
@@ -152,6 +154,9 @@ Public Class frmExportData
             conn.Close()
         Catch ex As Exception
             MsgBox(ex.Message.ToString.ToUpper.Trim)
+        Finally
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
+            conn.Close()
         End Try
     End Sub
 
