@@ -280,11 +280,12 @@ Public Class frmImportData
             SQLCommand.Parameters.AddWithValue("@date1", Date1.Value.Date)
             SQLCommand.Parameters.AddWithValue("@date2", Date2.Value.Date)
             SQLCommand.ExecuteNonQuery()
-            conn.Close()
             MsgBox("Record Deleted", MsgBoxStyle.Exclamation)
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            conn.Close()
         End Try
 
     End Sub
