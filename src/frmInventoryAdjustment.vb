@@ -8,6 +8,11 @@ Public Class frmInventoryAdjustment
     ''' </summary>
     Dim spcode As String = ""
 
+    ''' <summary>
+    ''' Product code of the product last loaded; blank() empties it.
+    ''' </summary>
+    Dim loadedPcode As String = ""
+
     Private Sub frmInventoryAdjustment_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
@@ -35,6 +40,7 @@ Public Class frmInventoryAdjustment
         txtNewGood.Text = Format(0, "#,##0.00")
         txtNewBad.Text = Format(0, "#,##0.00")
         spcode = ""
+        loadedPcode = ""
         txtJustification.Text = ""
     End Sub
 
@@ -53,6 +59,7 @@ Public Class frmInventoryAdjustment
             txtNewGood.Text = Format(0, "#,##0.00")
             txtNewBad.Text = Format(0, "#,##0.00")
             spcode = dt.Rows(0)("SPCODE")
+            loadedPcode = txtPcode.Text.Trim
         End If
     End Sub
 
@@ -155,6 +162,8 @@ Public Class frmInventoryAdjustment
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If Not recordexist(txtPcode.Text.Trim, "PRODUCT", "PCODE") Then
             MsgBox("Invalid product code", vbExclamation)
+        ElseIf txtPcode.Text.Trim.ToUpper <> loadedPcode.ToUpper Then
+            MsgBox("Press Enter to load the product code first", vbExclamation)
         ElseIf Val(txtAdjGood.Text.Trim) = 0 And Val(txtAdjBad.Text.Trim) = 0 Then
             MsgBox("Invalid adjustment quantity", vbExclamation)
         ElseIf String.IsNullOrEmpty(txtJustification.Text.Trim) Then
