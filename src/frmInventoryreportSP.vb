@@ -57,7 +57,9 @@ Public Class frmInventoryreportSP
                 ' check.
                 .Value = cboSup.Text.ToString.ToUpper.Trim
             End With
+            CParam.CurrentValues.Clear()
             CParam.CurrentValues.Add(CVal)
+            CParams.Clear()
             CParams.Add(CParam)
             ' crfile is appended directly to the startup path, so it must begin with a backslash,
             ' e.g. "\CR_Template\INVENTORY_GOOD_PERSP.rpt".
@@ -100,9 +102,9 @@ Public Class frmInventoryreportSP
         ElseIf recordexist(cboType.Text.ToString.ToUpper.Trim, "STOCKTYPE", "TEXT") = False Then
             MsgBox("Supplier code not found", MsgBoxStyle.Exclamation)
         Else
-            ' Only the exact text "GOOD" picks the good template; every other stock type gets the
-            ' bad one.
-            If cboType.Text = "GOOD" Then
+            ' Only "GOOD", in the same upper-cased and trimmed form as the existence check, picks
+            ' the good template; every other stock type gets the bad one.
+            If cboType.Text.ToString.ToUpper.Trim = "GOOD" Then
                 rptfile = "\CR_Template\INVENTORY_GOOD_PERSP.rpt"
             Else
                 rptfile = "\CR_Template\INVENTORY_BAD_PERSP.rpt"
