@@ -25,10 +25,15 @@ Public Class frmInvoiceAdjPrint
       CDoc.PrintToPrinter(1, False, 0, 0)
       MsgBox("Data has been send to printer", 48)
     Catch ex As Exception
+      MsgBox(ex.Message, 48)
     End Try
   End Sub
   Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
     Me.Close()
+  End Sub
+  Private Sub frmInvoiceAdjPrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    CDoc.Close()
+    CDoc.Dispose()
   End Sub
   Sub Print(cval As String)
     Try
@@ -46,6 +51,7 @@ Public Class frmInvoiceAdjPrint
         .Password = connection.pass.ToString.Trim
       End With
       CDoc.Refresh()
+      CDoc.SetParameterValue("referenceNo", Trim(cval))
       CrTables = CDoc.Database.Tables
       ' Crystal holds a login per table, so each table gets the current server, database and user,
       ' or it keeps the login saved in the template.
@@ -58,7 +64,7 @@ Public Class frmInvoiceAdjPrint
       CRadj.ParameterFieldInfo = CparamS
       CRadj.Refresh()
     Catch ex As Exception
-      ex.Message.ToString()
+      MsgBox(ex.Message, 48)
     End Try
   End Sub
 End Class
