@@ -46,7 +46,7 @@ Public Class frmMPview
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If Access(UserId.ToString, "20018", "ERASE") = True Then
-            If recordexist(dataMP.Item(dataMP.Columns.Item("MPNO").Index, dataMP.CurrentCell.RowIndex).Value.ToString, "PAYMENT_MODE", "MPNO") = True Then
+            If dataMP.CurrentCell IsNot Nothing AndAlso recordexist(dataMP.Item(dataMP.Columns.Item("MPNO").Index, dataMP.CurrentCell.RowIndex).Value.ToString, "PAYMENT_MODE", "MPNO") = True Then
                 If MsgBox("Confirm delete", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then Delete()
             Else
                 MsgBox("Unable to delete, no record found. Data maybe change since it was last read", MsgBoxStyle.Exclamation)
@@ -64,7 +64,7 @@ Public Class frmMPview
             SQLCommand.ExecuteNonQuery()
             MsgBox("Record Deleted")
         Catch ex As Exception
-            ex.Message.ToString()
+            MsgBox(ex.Message.ToString)
         Finally
             conn.Close()
         End Try
@@ -84,7 +84,7 @@ Public Class frmMPview
                 .txtcdate.Text = dataMP.Item(dataMP.Columns.Item("cdate").Index, dataMP.CurrentCell.RowIndex).Value
                 .txtCuserID.Text = dataMP.Item(dataMP.Columns.Item("cuserid").Index, dataMP.CurrentCell.RowIndex).Value.ToString
                 .txtCuserName.Text = dataMP.Item(dataMP.Columns.Item("cusername").Index, dataMP.CurrentCell.RowIndex).Value.ToString
-                .txtLdatemodi.Text = dataMP.Item(dataMP.Columns.Item("ldatemodi").Index, dataMP.CurrentCell.RowIndex).Value
+                .txtLdatemodi.Text = dataMP.Item(dataMP.Columns.Item("ldatemodi").Index, dataMP.CurrentCell.RowIndex).Value.ToString
                 .txtUserID.Text = dataMP.Item(dataMP.Columns.Item("userid").Index, dataMP.CurrentCell.RowIndex).Value.ToString
                 .txtUsername.Text = dataMP.Item(dataMP.Columns.Item("username").Index, dataMP.CurrentCell.RowIndex).Value.ToString
             End With
