@@ -43,7 +43,7 @@ Partial Public Class frmMain
             ' Code 20005 gates this screen.
             Case "Posted Collection Summary" : If Access(UserId.ToString, "20005", "list") = True Then
                     frmcsposted.Visible = True
-                    FrmPostedCS.BringToFront()
+                    frmcsposted.BringToFront()
                 End If
             Case "Posted Remittance Summary" : If Access(UserId.ToString, "20006", "list") = True Then
                     frmRRPosted.Visible = True
