@@ -193,6 +193,7 @@ Partial Public Class frmOrder
     ''' </summary>
     Public Sub SaveItem()
         Dim num As Long
+        Dim tran As SqlTransaction = Nothing
         Try
             Dim dr As DataRow
             num = 0
@@ -201,13 +202,16 @@ Partial Public Class frmOrder
             ' invoice is deleted, then the grid rows are re-added with num renumbered from 1 in
             ' DataSet order. An empty item table leaves the invoice with no lines but still shows
             ' "Record Save".
+            tran = connection.conn.BeginTransaction()
             SQLCommand = New SqlCommand("delete from SI_ITEM where invoice = @invoice", connection.conn)
-            SQLCommand.Parameters.AddWithValue("@invoice", txtInvoiceNo.Text)
+            SQLCommand.Transaction = tran
+            SQLCommand.Parameters.AddWithValue("@invoice", txtInvoiceNo.Text.ToString.ToUpper.Trim)
             SQLCommand.ExecuteNonQuery()
 
             For Each dr In DataSet.Tables("item").Rows
                 num = num + 1
                 SQLCommand = New SqlCommand("si_itemadd", connection.conn)
+                SQLCommand.Transaction = tran
                 SQLCommand.CommandType = CommandType.StoredProcedure
                 SQLCommand.Parameters.AddWithValue("@invoice", txtInvoiceNo.Text.ToString.ToUpper.Trim)
                 SQLCommand.Parameters.AddWithValue("@num", num)
@@ -248,10 +252,14 @@ Partial Public Class frmOrder
                 SQLCommand.Parameters.AddWithValue("@LOCATION", cboLocation.Text.ToString.ToUpper.Trim)
                 SQLCommand.ExecuteNonQuery()
             Next
+            tran.Commit()
 
             MsgBox("Record Save", MsgBoxStyle.OkOnly)
 
         Catch ex As Exception
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then
+                tran.Rollback()
+            End If
             MsgBox(ex.Message)
         Finally
             connection.conn.Close()
