@@ -78,7 +78,9 @@ Partial Public Class frmProduct
             ' string order matches number order here (ABC009 sorts before ABC010).
             SQLCommand = New SqlCommand("SELECT  max(pcode) from product where spcode = @spcode", conn)
             SQLCommand.Parameters.AddWithValue("@spcode", txtSPCode.Text.ToString.ToUpper.Trim)
-            PCODEGET = SQLCommand.ExecuteScalar
+            Dim maxResult As Object = SQLCommand.ExecuteScalar
+            If maxResult Is Nothing OrElse IsDBNull(maxResult) Then Exit Sub
+            PCODEGET = maxResult.ToString
             ' Assumes the highest code has a 3-character prefix followed by at least 3 characters.
             ' A shorter code makes Substring throw, which lands in the catch, and no code is
             ' suggested. Val reads only leading digits, so a non-numeric tail counts as 0 and
@@ -155,20 +157,21 @@ Partial Public Class frmProduct
 
         ' The ElseIf chain reports only the first markup above 100. A markup of exactly 100 is
         ' allowed.
-        If Convert.ToDecimal(txtSM1.Text) > 100 Then
+        Dim markup As Decimal
+        If Decimal.TryParse(txtSM1.Text, markup) AndAlso markup > 100 Then
             MsgBox("Unable to save, markup 1 is too high", MsgBoxStyle.Exclamation)
             txtSM1.Focus()
             Exit Sub
-        ElseIf Convert.ToDecimal(txtSM2.Text) > 100 Then
+        ElseIf Decimal.TryParse(txtSM2.Text, markup) AndAlso markup > 100 Then
             MsgBox("Unable to save, markup 2 is too high", MsgBoxStyle.Exclamation)
             txtSM2.Focus()
             Exit Sub
 
-        ElseIf Convert.ToDecimal(txtSM3.Text) > 100 Then
+        ElseIf Decimal.TryParse(txtSM3.Text, markup) AndAlso markup > 100 Then
             MsgBox("Unable to save, markup 3 is too high", MsgBoxStyle.Exclamation)
             txtSM3.Focus()
             Exit Sub
-        ElseIf Convert.ToDecimal(txtSM4.Text) > 100 Then
+        ElseIf Decimal.TryParse(txtSM4.Text, markup) AndAlso markup > 100 Then
             MsgBox("Unable to save, markup 4 is too high", MsgBoxStyle.Exclamation)
             txtSM4.Focus()
             Exit Sub
