@@ -53,19 +53,19 @@ Partial Public Class frmProduct
 
                     cboActivate.Checked = DR.Item("lockna")
 
-                    ' These columns are assigned without ToString. A null in any of them raises an
-                    ' exception, which ends the load and leaves the fields below it unchanged.
-                    txtCreateUserID.Text = DR.Item("CreateUserID")
-                    txtCreateUserName.Text = DR.Item("CreateUserName")
-                    txtCreateDate.Text = DR.Item("CreateDate")
-                    txtUpdateuserID.Text = DR.Item("UpdateUserID")
-                    txtUpdateUserName.Text = DR.Item("UpdateUserName")
-                    txtUpdateDate.Text = DR.Item("UpdateDate")
+                    ' These columns are read with ToString, so a null in any of them shows as an
+                    ' empty box.
+                    txtCreateUserID.Text = DR.Item("CreateUserID").ToString
+                    txtCreateUserName.Text = DR.Item("CreateUserName").ToString
+                    txtCreateDate.Text = DR.Item("CreateDate").ToString
+                    txtUpdateuserID.Text = DR.Item("UpdateUserID").ToString
+                    txtUpdateUserName.Text = DR.Item("UpdateUserName").ToString
+                    txtUpdateDate.Text = DR.Item("UpdateDate").ToString
 
-                    txtBarcode.Text = DR.Item("BARCODE")
-                    txtBarcodePcs.Text = DR.Item("BARCODE_PCS")
-                    txtSupplierPcode.Text = DR.Item("SUPPLIER_PCODE")
-                    txtSupplierPname.Text = DR.Item("SUPPLIER_PNAME")
+                    txtBarcode.Text = DR.Item("BARCODE").ToString
+                    txtBarcodePcs.Text = DR.Item("BARCODE_PCS").ToString
+                    txtSupplierPcode.Text = DR.Item("SUPPLIER_PCODE").ToString
+                    txtSupplierPname.Text = DR.Item("SUPPLIER_PNAME").ToString
                     txtBuffer.Text = Format(DR.Item("BUFFER_CASE"), "#,##0.00")
                     txtGood.Text = Format(DR.Item("GOOD STOCK"), "#,##0.00")
                     txtBad.Text = Format(DR.Item("BAD STOCK"), "#,##0.00")
