@@ -2,13 +2,15 @@ Public Class frmRRCollectionDaily
     Dim rptUtil As New ReportUtil
     Dim logDao As New LogsDao
     Dim userDao As New UserDao
+    Dim generatedDate As Date?
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Me.Close()
     End Sub
     Sub Generate()
 
         Dim params As New Dictionary(Of String, Object)
-        params.Add("date1", Date1.Value)
+        generatedDate = Date1.Value
+        params.Add("date1", generatedDate.Value)
 
         rptUtil.Generate("DAILY_RR_COLLECTION", params, CR)
     End Sub
@@ -40,8 +42,8 @@ Public Class frmRRCollectionDaily
         logDao.addLog("REMITTANCE", idl, "Print daily collection remittance")
     End Sub
     Private Function getLogid() As String
-        ' The id depends only on the picked day, so all prints for that day share one log key;
+        ' The id depends only on the generated report's day, so all prints for that day share one log key;
         ' changing this format stops older logs from matching.
-        Return "RR-PRNT-COLL-" & Format(Date1.Value, "MMddyyy")
+        Return "RR-PRNT-COLL-" & Format(If(generatedDate, Date1.Value), "MMddyyy")
     End Function
 End Class
