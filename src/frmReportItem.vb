@@ -48,9 +48,10 @@ Public Class frmReportItem
                 itemTable.Rows.Add(itemTable.NewRow())
             Next
             Data.DataSource = itemTable
-            conn.Close()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            conn.Close()
         End Try
 
         ' These lookups need the columns returned by GET_REPORT_PARAMETERS. If the fill above
@@ -217,22 +218,24 @@ Public Class frmReportItem
     End Function
 
     ''' <summary>
-    ''' Errors are shown here and not rethrown, so save and update1 still go on to their success
-    ''' message.
+    ''' Errors roll back the changes and are rethrown, so save and update1 show them instead of
+    ''' their success message.
     ''' </summary>
     Private Sub saveItem()
+        Dim tx As SqlTransaction = Nothing
         Try
             OpenConn()
+            tx = conn.BeginTransaction()
             ' Parameters are replaced wholesale. Every row for this report id, and for this code
             ' when one is given, is removed and the grid rows are inserted again, so rows taken
             ' out of the grid disappear from the database too.
-            SQLCommand = New SqlClient.SqlCommand("DELETE FROM REPORT_PARAMETER WHERE REPORT_ID = '" & reportId & "'", conn)
+            SQLCommand = New SqlClient.SqlCommand("DELETE FROM REPORT_PARAMETER WHERE REPORT_ID = '" & reportId & "'", conn, tx)
             SQLCommand.ExecuteNonQuery()
 
             'DELETE BY CODE
             If String.IsNullOrEmpty(txtCode.Text.Trim) Then
             Else
-                SQLCommand = New SqlClient.SqlCommand("DELETE FROM REPORT_PARAMETER WHERE REPORT_CODE = @REPORT_CODE", conn)
+                SQLCommand = New SqlClient.SqlCommand("DELETE FROM REPORT_PARAMETER WHERE REPORT_CODE = @REPORT_CODE", conn, tx)
                 SQLCommand.Parameters.AddWithValue("@REPORT_CODE", txtCode.Text.Trim)
                 SQLCommand.ExecuteNonQuery()
             End If
@@ -240,7 +243,7 @@ Public Class frmReportItem
 
             For Each rw As DataRow In itemTable.Rows
                 If rw.Item("PARAMETER_NAME").ToString.Trim = "" Then Continue For
-                SQLCommand = New SqlClient.SqlCommand("REPORT_PARAMETER_SAVE", conn)
+                SQLCommand = New SqlClient.SqlCommand("REPORT_PARAMETER_SAVE", conn, tx)
                 SQLCommand.CommandType = CommandType.StoredProcedure
                 SQLCommand.Parameters.AddWithValue("@REPORT_ID", reportId)
                 SQLCommand.Parameters.AddWithValue("@PARAMETER_TYPE_ID", rw.Item("PARAMETER_TYPE_ID"))
@@ -259,10 +262,12 @@ Public Class frmReportItem
                 SQLCommand.Parameters.AddWithValue("@REPORT_CODE", txtCode.Text.Trim)
                 SQLCommand.ExecuteNonQuery()
             Next
+            tx.Commit()
 
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            If tx IsNot Nothing Then tx.Rollback()
+            Throw
         Finally
             conn.Close()
         End Try
@@ -348,6 +353,7 @@ Public Class frmReportItem
 
     Private Sub Data_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles Data.EditingControlShowing
         Dim tb As Windows.Forms.Control = DirectCast(e.Control, Windows.Forms.Control)
+        RemoveHandler tb.KeyPress, AddressOf DataGrid_Handle_KeyPress
         AddHandler tb.KeyPress, AddressOf DataGrid_Handle_KeyPress
     End Sub
 
@@ -398,11 +404,12 @@ Public Class frmReportItem
             SQLCommand.ExecuteNonQuery()
             SQLCommand = New SqlClient.SqlCommand("delete from report_parameter where report_id = '" & reportId & "'", conn)
             SQLCommand.ExecuteNonQuery()
-            conn.Close()
             MsgBox("Record deleted", vbOKOnly)
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            conn.Close()
         End Try
 
     End Sub
