@@ -117,7 +117,7 @@ Partial Public Class frmReturn
         If [case].Value.ToString = "" And pcs.Value.ToString = "" Then
             Return True ' "Both empty"
         Else
-            If [case].Value.ToString = 0 And pcs.Value.ToString = 0 Then
+            If Val([case].Value.ToString) = 0 And Val(pcs.Value.ToString) = 0 Then
                 Return True ' "Both zero"
             Else
                 Return False 'Not Both Zero
