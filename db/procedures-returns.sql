@@ -56,7 +56,7 @@ BEGIN
         R.RECEIVEBY AS receiveby, R.RSNO AS rsno, R.RSDATE AS rsdate, R.INVDATE AS invdate,
         R.RETURNDATE AS returndate, R.DRIVERCODE AS drivercode, ISNULL(D.DRIVERNAME, '') AS drivername,
         R.HELPER AS helper, R.RMSNO AS rmsno, R.RMSDATE AS rmsdate, R.DOCNO AS docno,
-        R.CUSERID AS cuserid, R.CUSERNAME AS cusername, R.POSTED AS posted
+        R.CUSERID AS cuserid, R.CUSERNAME AS cusername, R.CDATE AS cdate, R.POSTED AS posted
     FROM RETURNS R
     LEFT JOIN CUSTOMER C ON C.CUSTCODE = R.CUSTCODE
     LEFT JOIN AREACODE A ON A.AREACODE = C.AREACODE

@@ -185,7 +185,7 @@ Partial Public Class frmReturn
                 ElseIf txtInvoiceNo.Enabled = False Then
                     SQLCommand.Parameters.AddWithValue("@cuserid", txtCuserId.Text.ToString.ToUpper.Trim)
                     SQLCommand.Parameters.AddWithValue("@cusername", txtCuserName.Text.ToString.ToUpper.Trim)
-                    SQLCommand.Parameters.AddWithValue("@cdate", txtcdate.Text.ToString)
+                    SQLCommand.Parameters.AddWithValue("@cdate", CDate(txtcdate.Text))
                 End If
 
                 ' Every saved line starts unposted. Delete and the posting checks rely on this
@@ -235,6 +235,7 @@ Partial Public Class frmReturn
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         EntryLines.drop(ReturnDataGridView)
+        ReturnDataTable.AcceptChanges()
         If txtInvoiceNo.Text = "" Then
             MsgBox("Invoice no is required", MsgBoxStyle.Exclamation)
         ElseIf txtCustCode.Text = "" Then
@@ -382,7 +383,7 @@ Partial Public Class frmReturn
                     rmsDate.Value = DataReader.Item("rmsdate").ToString
                     txtDocNo.Text = DataReader.Item("docno").ToString.ToUpper.Trim
                     txtStatus.Text = "OPEN"
-                    txtcdate.Text = Date.Now
+                    txtcdate.Text = DataReader.Item("cdate").ToString
                     txtCuserId.Text = DataReader.Item("cuserid").ToString.ToUpper.Trim
                     txtCuserName.Text = DataReader.Item("cusername").ToString.ToUpper.Trim
                     ' Keeps a copy of the invoice number as it was loaded.
