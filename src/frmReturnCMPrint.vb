@@ -25,6 +25,7 @@ Public Class frmReturnCMPrint
         Cparams.Add(Cparam)
         CRSource.Load(Application.StartupPath.ToString & "\CR_Template\RETURNS_CM.rpt")
         CRSource.Refresh()
+        CRSource.SetParameterValue("INVOICE", Trim(valInv))
 
         CR.ReportSource = CRSource
         CR.ParameterFieldInfo = Cparams
@@ -46,6 +47,12 @@ Public Class frmReturnCMPrint
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmReturnCMPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        CR.ReportSource = Nothing
+        CRSource.Close()
+        CRSource.Dispose()
     End Sub
     
 
