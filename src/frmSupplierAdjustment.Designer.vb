@@ -134,7 +134,7 @@ Partial Class frmSupplierAdjustment
         '
         Me.Label28.AutoSize = True
         Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label28.Location = New System.Drawing.Point(2, 13)
+        Me.Label28.Location = New System.Drawing.Point(2, 42)
         Me.Label28.Name = "Label28"
         Me.Label28.Size = New System.Drawing.Size(52, 20)
         Me.Label28.TabIndex = 38
@@ -144,7 +144,7 @@ Partial Class frmSupplierAdjustment
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.Location = New System.Drawing.Point(2, 42)
+        Me.Label8.Location = New System.Drawing.Point(2, 13)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(104, 20)
         Me.Label8.TabIndex = 40
