@@ -31,6 +31,13 @@ Public Class frmVoucherPrint
         FormatViewer(CRCheque)
     End Sub
 
+    Private Sub frmVoucherPrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        CRSource.Close()
+        CRSource.Dispose()
+        CRSource2.Close()
+        CRSource2.Dispose()
+    End Sub
+
     Private Sub loadVoucher()
         Dim crParameterFields As New ParameterFields()
         Dim crParameterField As New ParameterField()
@@ -62,6 +69,7 @@ Public Class frmVoucherPrint
 
         Next
 
+        CRSource.SetParameterValue("VOUCHER", Trim(voucher))
         CR.ReportSource = CRSource
         CR.ParameterFieldInfo = crParameterFields
         CR.Refresh()
@@ -95,6 +103,7 @@ Public Class frmVoucherPrint
 
         Next
 
+        CRSource2.SetParameterValue("VOUCHER", Trim(voucher))
         CRCheque.ReportSource = CRSource2
         CRCheque.ParameterFieldInfo = crParameterFields
         CRCheque.Refresh()
