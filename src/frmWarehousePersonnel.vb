@@ -21,6 +21,7 @@ Public Class frmWarehousePersonnel
         End If
         crudAction.CrudData = Me
         crudAction.initComponents()
+        init = True
 
 
     End Sub
