@@ -125,14 +125,13 @@ Public Class frmManualInvoice
 
 
             SQLCommand = New SqlClient.SqlCommand("update si_head set invdate = @value where invoice = @invoice", conn)
-            ' The date is sent as a short-date string in the current culture, so any time of day
-            ' in the picker is dropped.
-            SQLCommand.Parameters.AddWithValue("@value", FormatDateTime(dateInv.Value, DateFormat.ShortDate))
+            ' The date is sent without its time of day, so any time in the picker is dropped.
+            SQLCommand.Parameters.AddWithValue("@value", dateInv.Value.Date)
             SQLCommand.Parameters.AddWithValue("@invoice", txtno.Text.ToString.ToUpper.Trim)
             SQLCommand.ExecuteNonQuery()
 
             SQLCommand = New SqlClient.SqlCommand("update ls_head set loaddate = @value where invoice = @invoice", conn)
-            SQLCommand.Parameters.AddWithValue("@value", FormatDateTime(dateDel.Value, DateFormat.ShortDate))
+            SQLCommand.Parameters.AddWithValue("@value", dateDel.Value.Date)
             SQLCommand.Parameters.AddWithValue("@invoice", txtno.Text.ToString.ToUpper.Trim)
             SQLCommand.ExecuteNonQuery()
 
@@ -153,7 +152,7 @@ Public Class frmManualInvoice
             SQLCommand.ExecuteNonQuery()
 
             SQLCommand = New SqlClient.SqlCommand("update ls_head set invdate = @value where invoice = @invoice", conn)
-            SQLCommand.Parameters.AddWithValue("@value", FormatDateTime(dateInv.Value, DateFormat.ShortDate))
+            SQLCommand.Parameters.AddWithValue("@value", dateInv.Value.Date)
             SQLCommand.Parameters.AddWithValue("@invoice", txtno.Text.ToString.ToUpper.Trim)
             SQLCommand.ExecuteNonQuery()
 
@@ -161,6 +160,8 @@ Public Class frmManualInvoice
             MsgBox("Invoice Updated", vbExclamation)
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            conn.Close()
         End Try
     End Sub
 
@@ -221,6 +222,8 @@ Public Class frmManualInvoice
             MsgBox("Invoice Updated", vbExclamation)
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
+        Finally
+            conn.Close()
         End Try
     End Sub
 
