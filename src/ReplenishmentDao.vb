@@ -67,10 +67,10 @@ Public Class ReplenishmentDao
             Dim sqlCommand = New SqlCommand("REPLENISHMENT_BUFFER_PRODUCT_OFFTAKE", conn)
             sqlCommand.CommandType = CommandType.StoredProcedure
             sqlCommand.Parameters.AddWithValue("@spcode", spcode)
-            ' Dates are sent as short date strings, so their format follows the current culture
-            ' and must be one the server can read.
-            sqlCommand.Parameters.AddWithValue("@date1", dateFrom.ToShortDateString)
-            sqlCommand.Parameters.AddWithValue("@date2", dateto.ToShortDateString)
+            ' Dates are sent as date values, so the current culture does not change how the
+            ' server reads them.
+            sqlCommand.Parameters.AddWithValue("@date1", dateFrom.Date)
+            sqlCommand.Parameters.AddWithValue("@date2", dateto.Date)
             Dim sdr As SqlDataReader = sqlCommand.ExecuteReader
             If sdr.HasRows Then
                 While sdr.Read
@@ -98,8 +98,8 @@ Public Class ReplenishmentDao
             Dim sqlCommand = New SqlCommand("REPLENISHMENT_BUFFER_PRODUCT_OFFTAKE", conn)
             sqlCommand.CommandType = CommandType.StoredProcedure
             sqlCommand.Parameters.AddWithValue("@spcode", spcode)
-            sqlCommand.Parameters.AddWithValue("@date1", dateFrom.ToShortDateString)
-            sqlCommand.Parameters.AddWithValue("@date2", dateto.ToShortDateString)
+            sqlCommand.Parameters.AddWithValue("@date1", dateFrom.Date)
+            sqlCommand.Parameters.AddWithValue("@date2", dateto.Date)
             Dim sdr As SqlDataReader = sqlCommand.ExecuteReader
             If sdr.HasRows Then
                 While sdr.Read

@@ -603,11 +603,11 @@ Public Class frmReturnInvoice
                 SQLCommand.Parameters.AddWithValue("@IDNO", txtNo.Text.ToString.ToUpper.Trim)
                 ' For a loaded reference, txtdate holds the stored transdate from LoadUpdate, so
                 ' an update keeps the original date.
-                SQLCommand.Parameters.AddWithValue("@transdate", txtdate.Text)
+                SQLCommand.Parameters.AddWithValue("@transdate", CDate(txtdate.Text))
                 SQLCommand.Parameters.AddWithValue("@drivercode", txtDCode.Text.ToString.ToUpper.Trim)
                 SQLCommand.Parameters.AddWithValue("@helper", txtHelper.Text.ToString.ToUpper.Trim)
-                ' Sent as short date text in the current culture's format.
-                SQLCommand.Parameters.AddWithValue("@returndate", FormatDateTime(dateRet.Value, DateFormat.ShortDate))
+                ' Sent as a date without its time of day.
+                SQLCommand.Parameters.AddWithValue("@returndate", dateRet.Value.Date)
                 SQLCommand.Parameters.AddWithValue("@invoice", row("invoice").ToString.ToUpper.Trim)
                 SQLCommand.Parameters.AddWithValue("@num", index)
                 SQLCommand.Parameters.AddWithValue("@invdate", row("invdate").ToString)
