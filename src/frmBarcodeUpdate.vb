@@ -77,7 +77,7 @@ Public Class frmBarcodeUpdate
 
     Private Sub updateProduct()
         Try
-            dao.updateBarcode(quotErr(txtPcode.Text.Trim.ToUpper), quotErr(txtCase.Text.Trim.ToUpper), quotErr(txtPcs.Text.Trim.ToUpper))
+            dao.updateBarcode(txtPcode.Text.Trim.ToUpper, txtCase.Text.Trim.ToUpper, txtPcs.Text.Trim.ToUpper)
             MsgBox("Product updated", MsgBoxStyle.Information)
         Catch ex As Exception
             ' On failure the typed values stay on screen so the save can be retried.
