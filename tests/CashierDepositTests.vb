@@ -50,6 +50,11 @@ Public Class CashierDepositTests
             Assert.Contains("Record saved", TestDb.Messages)
             Assert.Equal({"CHK6A", "CHK6B"}, New DepositDao().getDepositItems("DP6101").Rows.Cast(Of DataRow).Select(Function(r) r("CHECK_NUMBER").ToString))
 
+            ' A check already on the deposit is refused on another line and not counted twice.
+            .loadFromSearch(New ArrayList({"chk6a"}))
+            Assert.Contains("Check number CHK6A is already included in this deposit entry", TestDb.Messages)
+            Assert.Equal("2", .txtTotal.Text)
+
             ' Checks already in the deposit are not offered again; an unknown check is refused.
             F.CheckSearch.setMode("DEPOSIT", New Date(2031, 5, 31), New ArrayList({"CHK6A", "CHK6B"}))
             Assert.Equal({"CHK6C"}, CashierTests.Column(F.CheckSearch.data, "CHECKNO").Where(Function(c) c.StartsWith("CHK6")))

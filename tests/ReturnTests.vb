@@ -404,11 +404,21 @@ Public Class ReturnTests
         Dim list = MyProject.Forms.frmRuturnView
         list.LoadList()
         list.txtFind.Text = "T11-I2"
+        dao.executeRawSql("UPDATE RETURNS SET CDATE = '2026-01-03 08:00' WHERE INVOICE = 'T11-I2'")
         list.Button1.PerformClick()
         Assert.Equal("T11-I2", f.txtInvoiceNo.Text)
         Assert.False(f.txtInvoiceNo.Enabled)
         Assert.Equal("RMS-2", f.txtRMSNo.Text)
         Assert.Equal(2, Lines(f.ReturnDataGridView))
+
+        ' A line deleted there is gone after Save and Print too, and the return keeps its creation date.
+        f.ReturnDataGridView.ClearSelection()
+        f.ReturnDataGridView.Rows(1).Selected = True
+        Key(f.ReturnDataGridView, Keys.Delete)
+        Assert.Equal(1, Lines(f.ReturnDataGridView))
+        f.Button3.PerformClick()
+        Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM RETURNS WHERE INVOICE = 'T11-I2'")))
+        Assert.Equal(New Date(2026, 1, 3, 8, 0, 0), CDate(Value("SELECT MAX(CDATE) FROM RETURNS WHERE INVOICE = 'T11-I2'")))
     End Sub
 
     Private Function NewReturnInvoice(no As String) As frmReturnInvoice
