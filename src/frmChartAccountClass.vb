@@ -18,6 +18,7 @@ Public Class frmChartAccountClass
         Else
             crudAction.CrudData = Me
             crudAction.initComponents()
+            init = True
         End If
     End Sub
 

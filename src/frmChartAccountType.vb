@@ -15,6 +15,7 @@ Public Class frmChartAccountType
         ' The helper gets this form as its data source before its own initComponents runs.
         crudAction.CrudData = Me
         crudAction.initComponents()
+        init = True
 
     End Sub
 
