@@ -316,7 +316,7 @@ Public Class FrmBaseView
     ''' Any key on the first row returns focus to the search box, pairing with Down in txtFind.
     ''' </summary>
     Private Sub grid_KeyDown(sender As Object, e As KeyEventArgs) Handles grid.KeyDown
-        If grid.CurrentCell.RowIndex = 0 Then
+        If grid.CurrentCell IsNot Nothing AndAlso grid.CurrentCell.RowIndex = 0 Then
             txtFind.Focus()
         End If
     End Sub

@@ -166,7 +166,7 @@ Public Class frmADJpostedView
             ITEM()
         ElseIf e.KeyCode = Keys.Up Then
             ' Up on the first row sends focus back to the search box.
-            If dataADJ.CurrentCell.RowIndex = 0 Then
+            If dataADJ.CurrentCell IsNot Nothing AndAlso dataADJ.CurrentCell.RowIndex = 0 Then
                 txtFind.Focus()
             End If
         End If
