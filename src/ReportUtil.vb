@@ -60,6 +60,8 @@ Public Class ReportUtil
             Next
 
             viewer.ReportSource = CDoc
+            RemoveHandler viewer.Disposed, AddressOf closeReport
+            AddHandler viewer.Disposed, AddressOf closeReport
 
             viewer.ParameterFieldInfo = pv
             viewer.Refresh()
@@ -75,6 +77,12 @@ Public Class ReportUtil
             End If
 
         End Try
+    End Sub
+
+    ''' <summary>Releases the report when its viewer goes with its screen.</summary>
+    Private Sub closeReport(sender As Object, e As EventArgs)
+        CDoc.Close()
+        CDoc.Dispose()
     End Sub
 
     Public Function printToPrinter() As Boolean

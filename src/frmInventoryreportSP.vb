@@ -21,6 +21,12 @@ Public Class frmInventoryreportSP
         LoadType()
     End Sub
 
+    Private Sub frmInventoryreportSP_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        CR.ReportSource = Nothing
+        CDoc.Close()
+        CDoc.Dispose()
+    End Sub
+
     Private Sub LoadSP()
         Try
             OpenConn()

@@ -31,6 +31,12 @@ Public Class frmPurchaseAdjustmentSummary
         loadSupplier()
     End Sub
 
+    Private Sub frmPurchaseAdjustmentSummary_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        cr.ReportSource = Nothing
+        CRSource.Close()
+        CRSource.Dispose()
+    End Sub
+
     Private Sub loadSupplier()
         Dim DBO As New SupplierDao
         Dim rec As Object = DBO.getSupplierList
