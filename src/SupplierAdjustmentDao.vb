@@ -10,7 +10,6 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
                                           ByVal recDate As String, ByVal spcode As String, ByVal adjType As String, ByVal adjCode As String, _
                                           ByVal adjName As String, ByVal amount As Double, ByVal remarks As String, ByVal docNo As String, _
                                           ByVal docDate As String, ByVal forceInclude As Boolean, Optional ByVal sqlConnection As SqlConnection = Nothing, Optional ByVal sqltransaction As SqlTransaction = Nothing) As Boolean
-        Dim result As Boolean
         Dim cmd As SqlCommand
         Dim logStatus As Boolean = False
         Try
@@ -69,7 +68,6 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
     ''' run in one transaction.
     ''' </summary>
     Public Function postSupplierAdjustment(ByVal refNo As String, Optional ByVal sqlConnection As SqlConnection = Nothing, Optional ByVal sqltransaction As SqlTransaction = Nothing) As Boolean
-        Dim result As Boolean
         Dim cmd As SqlCommand
         Dim logStatus As Boolean = False
         Try
@@ -99,7 +97,6 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
     ''' transaction.
     ''' </summary>
     Public Function reOpenSupplierAdjustment(ByVal refNo As String) As Boolean
-        Dim result As Boolean
         Dim cmd As SqlCommand
         Dim logStatus As Boolean = False
         Try
@@ -121,7 +118,6 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
     ''' Only the reference number is sent; unlike reopen, no user id goes with it.
     ''' </summary>
     Public Function deleteSupplierAdjustment(ByVal refNo As String) As Boolean
-        Dim result As Boolean
         Dim cmd As SqlCommand
         Dim logStatus As Boolean = False
         Try

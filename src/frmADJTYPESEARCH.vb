@@ -62,7 +62,7 @@ Public Class frmADJTYPESEARCH
                     ' Reads the ADJTYPENO column of the selected row and writes it into the
                     ' collection screen's current cell. Nothing is done if the grid has no
                     ' current cell.
-                    .dataCS.CurrentCell.Value = data.Item(data.Columns.Item("ADJTYPENO").Index, data.CurrentCell.RowIndex).Value.ToString.ToString.ToUpper.Trim
+                    .dataCS.CurrentCell.Value = data.Item(data.Columns.Item("ADJTYPENO").Index, data.CurrentCell.RowIndex).Value.ToString.ToUpper.Trim
 
                 End With
                 Me.Close()

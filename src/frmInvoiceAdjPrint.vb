@@ -23,9 +23,9 @@ Public Class frmInvoiceAdjPrint
     Try
       ' One copy, not collated; start and end page 0 means all pages.
       CDoc.PrintToPrinter(1, False, 0, 0)
-      MsgBox("Data has been send to printer", 48)
+      MsgBox("Data has been send to printer", vbExclamation)
     Catch ex As Exception
-      MsgBox(ex.Message, 48)
+      MsgBox(ex.Message, vbExclamation)
     End Try
   End Sub
   Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -64,7 +64,7 @@ Public Class frmInvoiceAdjPrint
       CRadj.ParameterFieldInfo = CparamS
       CRadj.Refresh()
     Catch ex As Exception
-      MsgBox(ex.Message, 48)
+      MsgBox(ex.Message, vbExclamation)
     End Try
   End Sub
 End Class
