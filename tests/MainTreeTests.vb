@@ -10,7 +10,7 @@ Public Class MainTreeTests
     Private Function CaseScreens() As Dictionary(Of String, Dictionary(Of String, String))
         Dim forms = GetType(frmMain).Assembly.GetTypes().Where(Function(t) GetType(Form).IsAssignableFrom(t)).ToDictionary(Function(t) t.Name.ToLower, Function(t) t.Name)
         Dim result As New Dictionary(Of String, Dictionary(Of String, String))
-        For Each file In IO.Directory.GetFiles(IO.Path.Combine(TestDb.RepoRoot(), "src"), "frmMain.?.vb")
+        For Each file In IO.Directory.GetFiles(IO.Path.Combine(TestDb.RepoRoot(), "src"), "frmMain.*Menu*.vb")
             Dim text = IO.File.ReadAllText(file)
             For Each handler As Match In Regex.Matches(text, "Handles (\w+)\.NodeMouseClick(.*?)End Sub", RegexOptions.Singleline)
                 Dim cases As New Dictionary(Of String, String)
