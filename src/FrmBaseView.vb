@@ -210,7 +210,7 @@ Public Class FrmBaseView
 
             If textColumn.Count > 0 Then
                 For Each column In textColumn
-                    dv.RowFilter = column & " like '*" & System.Text.RegularExpressions.Regex.Replace(txtFind.Text.ToString, "[*%\[\]]", "[$0]").Replace("'", "''") & "*'"
+                    dv.RowFilter = column & " like '*" & escapeLike(txtFind.Text.ToString).Replace("'", "''") & "*'"
                     If dv.Count = 0 Then
                     Else
                         Exit For

@@ -25,7 +25,7 @@ Public Class FrmPostedCS
 
     Sub Filter()
         Dim dv As New DataView(table)
-        dv.RowFilter = "CSNO like '*" & quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]")) & "*' OR SMCODE like '*" & quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]")) & "*'"
+        dv.RowFilter = "CSNO like '*" & quotErr(escapeLike(txtFind.Text.Trim)) & "*' OR SMCODE like '*" & quotErr(escapeLike(txtFind.Text.Trim)) & "*'"
         data.DataSource = dv
     End Sub
 

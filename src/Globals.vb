@@ -72,6 +72,13 @@ Public Module Globals
     End Function
 
     ''' <summary>
+    ''' Puts *, %, [ and ] in brackets, so that a row filter's LIKE matches them as typed.
+    ''' </summary>
+    Public Function escapeLike(ByVal s As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(s, "[*%\[\]]", "[$0]")
+    End Function
+
+    ''' <summary>
     ''' The highest discount allowed for a module at a discount level (MAX_DISCOUNT); none set gives 0.
     ''' </summary>
     Public Function GetMaxDiscount(ByVal moduleNo As Integer, ByVal level As Integer) As Double

@@ -123,7 +123,7 @@ Public Class frmAdjSearch
             datav.Table = DS.Tables("adj")
             ' The leading and trailing * make this a contains-match on descript. Quotes are
             ' doubled so that typing O'Brien gives 'O''Brien' and does not break the expression.
-            datav.RowFilter = "descript like '*" & System.Text.RegularExpressions.Regex.Replace(txtFind.Text.ToString, "[*%\[\]]", "[$0]").Replace("'", "''") & "*'"
+            datav.RowFilter = "descript like '*" & escapeLike(txtFind.Text.ToString).Replace("'", "''") & "*'"
             Data.DataSource = datav
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -53,7 +53,7 @@ Public Class frmAreaCodeSearch
         Try
             ' Quotes are doubled so the text stays inside the RowFilter string literal; the
             ' asterisks make an empty search match every row.
-            Dim findText As String = System.Text.RegularExpressions.Regex.Replace(txtFind.Text.ToString, "[*%\[\]]", "[$0]").Replace("'", "''")
+            Dim findText As String = escapeLike(txtFind.Text.ToString).Replace("'", "''")
             ' If LoadItem failed, DS is Nothing and the exception is dropped below, leaving the
             ' grid as it was.
             DV.Table = DS.Tables("item")

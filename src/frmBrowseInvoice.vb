@@ -53,7 +53,7 @@ Public Class frmBrowseInvoice
         Try
             Dim dv As New DataView(head)
             ' Wildcards and brackets typed by the user are matched as plain characters.
-            Dim find As String = quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]"))
+            Dim find As String = quotErr(escapeLike(txtFind.Text.Trim))
             For Each column As String In {"INVOICE", "CUSTCODE", "CUSTNAME", "SMCODE"}
                 dv.RowFilter = column & " LIKE '*" & find & "*'"
                 If dv.Count > 0 Then Exit For

@@ -15,7 +15,7 @@ Public Class frmCancelReturnSearch
     End Sub
 
     Sub Filter()
-        Dim find As String = quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]"))
+        Dim find As String = quotErr(escapeLike(txtFind.Text.Trim))
         Dim dv As New DataView(table)
         dv.RowFilter = "IDNO like '*" & find & "*' OR TEXT like '*" & find & "*'"
         data.DataSource = dv

@@ -29,7 +29,7 @@ Public Class frmCatSearch
 
     Sub Filter()
         Try
-            Dim find As String = System.Text.RegularExpressions.Regex.Replace(txtFind.Text, "[*%\[\]]", "[$0]").Replace("'", "''")
+            Dim find As String = escapeLike(txtFind.Text).Replace("'", "''")
             Dim dv As New DataView(table)
             dv.RowFilter = "CCODE like '*" & find & "*' or CNAME like '*" & find & "*'"
             Data.DataSource = dv

@@ -49,7 +49,7 @@ Public Class frmChannelSearch
         Dim dv As New DataView
         Try
             ' Doubling single quotes keeps the typed text inside the quoted RowFilter literal.
-            Dim find As String = System.Text.RegularExpressions.Regex.Replace(txtFind.Text.ToString, "[*%\[\]]", "[$0]").Replace("'", "''")
+            Dim find As String = escapeLike(txtFind.Text.ToString).Replace("'", "''")
             dv.Table = DS.Tables("item")
             ' Names are searched only when no channel code matches, so the two fields are never
             ' matched together.

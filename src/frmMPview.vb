@@ -130,7 +130,7 @@ Public Class frmMPview
             ' descript and the text " cash " the filter is descript LIKE '*cash*'. Any error in
             ' building or applying the filter is caught and ignored, and the grid keeps its
             ' previous source.
-            findstr.RowFilter = txtCol.Text.ToString & " LIKE '*" & quotErr(System.Text.RegularExpressions.Regex.Replace(Trim(txtFind.Text.ToString), "[*%\[\]]", "[$0]")) & "*'"
+            findstr.RowFilter = txtCol.Text.ToString & " LIKE '*" & quotErr(escapeLike(Trim(txtFind.Text.ToString))) & "*'"
             dataMP.DataSource = findstr
             If dataMP.RowCount = Nothing Then
                 Exit Sub

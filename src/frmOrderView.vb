@@ -37,7 +37,7 @@ Public Class frmOrderView
 
     Private Sub txtFind_TextChanged(sender As Object, e As EventArgs) Handles txtFind.TextChanged
         Dim dv As New DataView(list)
-        Dim find As String = quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]"))
+        Dim find As String = quotErr(escapeLike(txtFind.Text.Trim))
         dv.RowFilter = String.Format("INVOICE LIKE '*{0}*' OR CUSTCODE LIKE '*{0}*' OR CUSTNAME LIKE '*{0}*'", find)
         data.DataSource = dv
     End Sub

@@ -66,7 +66,7 @@ Public Class frmPostedInv
             ' The column name comes from the header text of the last entered cell, and the typed
             ' text matches anywhere in the value. A filter that cannot be applied throws, and the
             ' grid keeps its previous rows.
-            DV.RowFilter = txtCol.Text.ToString & " LIKE '*" & quotErr(System.Text.RegularExpressions.Regex.Replace(Trim(txtNO.Text.ToString), "[*%\[\]]", "[$0]")) & "*'"
+            DV.RowFilter = txtCol.Text.ToString & " LIKE '*" & quotErr(escapeLike(Trim(txtNO.Text.ToString))) & "*'"
             Data.DataSource = DV
             If Data.RowCount = 0 Then
                 Exit Sub

@@ -30,7 +30,7 @@ Public Class frmProductSearch
 
     Sub Filter()
         Try
-            Dim find As String = System.Text.RegularExpressions.Regex.Replace(txtFind.Text, "[*%\[\]]", "[$0]").Replace("'", "''")
+            Dim find As String = escapeLike(txtFind.Text).Replace("'", "''")
             Dim dv As New DataView(table)
             dv.RowFilter = "PCODE like '*" & find & "*' or PNAME like '*" & find & "*'"
             Data.DataSource = dv

@@ -22,7 +22,7 @@ Public Class frmReturnInvoiceList
     End Sub
 
     Sub Filter()
-        Dim find As String = quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]"))
+        Dim find As String = quotErr(escapeLike(txtFind.Text.Trim))
         Dim dv As New DataView(table)
         dv.RowFilter = "IDNO like '*" & find & "*' OR DRIVERCODE like '*" & find & "*' OR DRIVERNAME like '*" & find & "*' OR STATUS like '*" & find & "*'"
         data.DataSource = dv

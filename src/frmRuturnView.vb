@@ -22,7 +22,7 @@ Public Class frmRuturnView
     End Sub
 
     Sub Filter()
-        Dim find As String = quotErr(System.Text.RegularExpressions.Regex.Replace(txtFind.Text.Trim, "[*%\[\]]", "[$0]"))
+        Dim find As String = quotErr(escapeLike(txtFind.Text.Trim))
         Dim dv As New DataView(table)
         dv.RowFilter = "INVOICE like '*" & find & "*' OR CUSTCODE like '*" & find & "*' OR CUSTNAME like '*" & find & "*' OR SMCODE like '*" & find & "*'"
         data.DataSource = dv
