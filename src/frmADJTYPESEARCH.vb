@@ -2,7 +2,7 @@ Public Class frmADJTYPESEARCH
     Dim DA As SqlClient.SqlDataAdapter
     Dim DS As DataSet
     Dim SQLCommand As System.Data.SqlClient.SqlCommand
-    Dim skipNextActivate As Boolean
+    Dim reloadFailed As Boolean
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Me.Close()
@@ -13,8 +13,8 @@ Public Class frmADJTYPESEARCH
     ''' the selection.
     ''' </summary>
     Private Sub frmADJTYPESEARCH_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        If skipNextActivate Then
-            skipNextActivate = False
+        If reloadFailed Then
+            reloadFailed = False
             Exit Sub
         End If
         LoadADJTYPE()
@@ -39,7 +39,7 @@ Public Class frmADJTYPESEARCH
             data.DataSource = DS.Tables("ADJTYPE")
 
         Catch ex As Exception
-            skipNextActivate = True
+            reloadFailed = True
             MsgBox(ex.Message.ToString)
         Finally
             conn.Close()
