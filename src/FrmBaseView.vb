@@ -15,6 +15,7 @@ Public Class FrmBaseView
     Private keyColumn As String
     Private baseDao As New BaseDao
     Private currentSearchValue As String
+    Private reloadFailed As Boolean
 
     Public Sub setViewDao(ByVal mViewId, ByVal mViewDao)
         viewDao = mViewDao
@@ -28,9 +29,14 @@ Public Class FrmBaseView
 
     ''' <summary>
     ''' Reloads the current sub view on every activation, which also leaves search mode. The load
-    ''' runs in the background, so Filter here still works on the previously loaded table.
+    ''' runs in the background, so Filter here still works on the previously loaded table. The
+    ''' activation that follows a failed load's message is skipped, so the message doesn't repeat.
     ''' </summary>
     Private Sub FrmBaseView_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If reloadFailed Then
+            reloadFailed = False
+            Exit Sub
+        End If
         loadSubView(selectedSubViewId)
         Filter()
     End Sub
@@ -171,6 +177,7 @@ Public Class FrmBaseView
             selectedSubViewId = viewId
             searchMode = False
         Catch ex As Exception
+            reloadFailed = True
             MsgBox("Problem loading list", MsgBoxStyle.Exclamation)
         End Try
     End Sub
@@ -210,6 +217,8 @@ Public Class FrmBaseView
 
             If textColumn.Count > 0 Then
                 For Each column In textColumn
+                    ' The columns are the last bound list's or search's; one this table lacks is skipped.
+                    If Not dv.Table.Columns.Contains(column.Trim("["c, "]"c)) Then Continue For
                     dv.RowFilter = column & " like '*" & escapeLike(txtFind.Text.ToString).Replace("'", "''") & "*'"
                     If dv.Count = 0 Then
                     Else
@@ -277,6 +286,7 @@ Public Class FrmBaseView
                 searchTable = dao.querySP(searchQuery, p)
                 searchTable.TableName = "table"
                 grid.DataSource = searchTable
+                setTextColumn()
                 lblMode.Text = "Search result for '" & txtFind.Text.Trim & "'"
                 searchMode = True
             Catch ex As Exception

@@ -102,6 +102,28 @@ Public Class MainTreeTests
             Assert.True(listed(node(2)))
             Assert.False(listed(node(3)))
         Next
+
+        ' From the on-hand list, a search's deposit reference column takes part in the find box.
+        Dim view = ViewFactory.getCheckView()
+        view.loadSubView("CASH002-1")
+        Dim wait = Now.AddSeconds(10)
+        While Now < wait AndAlso Not (listed("CHK-T21A") AndAlso Not listed("CHK-T21B"))
+            Application.DoEvents()
+        End While
+        view.txtFind.Text = "CHK-T21"
+        TestDb.Key(view.txtFind, Keys.Enter)
+        view.txtFind.Text = "DP-T21"
+        Assert.Equal(1, CType(view.grid.DataSource, DataView).Count)
+
+        ' A view with no lists shows its message once, not again on the activation its closing brings.
+        Call New BaseDao().executeRawSql("INSERT INTO VIEW_MODULE (VIEW_MODULE_ID, NAME, DETAIL_QUERY, KEY_COLUMN) SELECT 'T33', 'No lists', 'CASH002_DETAIL', 'CHECKNO' WHERE NOT EXISTS (SELECT 1 FROM VIEW_MODULE WHERE VIEW_MODULE_ID = 'T33')")
+        Dim empty As New FrmBaseView With {.MdiParent = main}
+        empty.setViewDao("T33", New BaseViewDaoImpl)
+        TestDb.Messages.Clear()
+        empty.Show()
+        Application.DoEvents()
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(empty, {EventArgs.Empty})
+        Assert.Equal({"Problem loading list"}, TestDb.Messages)
     End Sub
 
     <Fact>
