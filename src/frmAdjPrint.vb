@@ -8,8 +8,8 @@ Imports CrystalDecisions.Windows.Forms
 
 Public Class frmAdjPrint
     ''' <summary>
-    ''' These are per-form fields, so Print is meant to run once per instance; a second call adds
-    ''' the parameter to CparamS again.
+    ''' These are per-form fields, so a second Print on the open form clears the value and the
+    ''' parameter it added before.
     ''' </summary>
     Dim Cparam As New ParameterField
     Dim CparamS As New ParameterFields
@@ -38,7 +38,9 @@ Public Class frmAdjPrint
             ' This name must match the parameter defined in ADJ.rpt.
             Cparam.Name = "INVADJNO"
             CparamVal.Value = Trim(cval)
+            Cparam.CurrentValues.Clear()
             Cparam.CurrentValues.Add(CparamVal)
+            CparamS.Clear()
             CparamS.Add(Cparam)
 
             ' The template must sit in CR_Template beside the executable.

@@ -40,7 +40,9 @@ Public Class frmInvoiceAdjPrint
       Cparam.Name = "referenceNo"
       ' The reference is trimmed before it becomes the referenceNo parameter.
       CparamVal.Value = Trim(cval)
+      Cparam.CurrentValues.Clear()
       Cparam.CurrentValues.Add(CparamVal)
+      CparamS.Clear()
       CparamS.Add(Cparam)
 
       CDoc.Load(Application.StartupPath.ToString + "\CR_Template\INVOICE_ADJUSTMENT.rpt")

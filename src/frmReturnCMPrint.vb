@@ -20,8 +20,10 @@ Public Class frmReturnCMPrint
 
         Cparam.Name = "INVOICE"
         CParamVal.Value = Trim(valInv)
+        Cparam.CurrentValues.Clear()
         Cparam.CurrentValues.Add(CParamVal)
 
+        Cparams.Clear()
         Cparams.Add(Cparam)
         CRSource.Load(Application.StartupPath.ToString & "\CR_Template\RETURNS_CM.rpt")
         CRSource.Refresh()

@@ -269,6 +269,10 @@ Public Class CollectionTests
         Assert.Equal(1, Rows(posted.datainvadj))
         posted.Button2.PerformClick()
         Assert.Contains("ADJ.rpt", MyProject.Forms.frmAdjPrint.CRadj.ReportText)
+        ' Another memo printed on the open report screen shows only its own number.
+        action.actionView("T5-DM1")
+        posted.Button2.PerformClick()
+        Assert.Equal({"INVADJNO = T5-DM1"}, MyProject.Forms.frmAdjPrint.CRadj.ReportText.Split({Environment.NewLine}, StringSplitOptions.None).Where(Function(l) l.StartsWith("INVADJNO")))
         Assert.False(action.actionDelete("T5-CM1"))
         Assert.Contains("Unable to delete, Adjustments # T5-CM1 is already posted", TestDb.Messages)
     End Sub
