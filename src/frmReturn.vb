@@ -85,10 +85,8 @@ Partial Public Class frmReturn
 
 
             ElseIf txtInvoiceNo.Enabled = False Then
-                ' Delete removes only lines still marked posted = '0', and save then writes every
-                ' grid row back with num renumbered from 1. The two run on separate connection
-                ' openings.
-                Delete()
+                ' save's Delete removes only lines still marked posted = '0', and save then writes
+                ' every grid row back with num renumbered from 1, in the same transaction.
                 save()
                 TotalCost()
             End If
@@ -96,34 +94,31 @@ Partial Public Class frmReturn
         EntryLines.keep(ReturnDataGridView)
     End Sub
 
-    Sub Delete()
-        Try
-            OpenConn()
-            ' The invoice is uppercased and trimmed to match the form save stores it in. Posted
-            ' lines for the same invoice are left alone.
-            SQLCommand = New SqlClient.SqlCommand("delete from [returns] where invoice = @invoice and posted = '0'", conn)
-            SQLCommand.Parameters.AddWithValue("@invoice", txtInvoiceNo.Text.ToString.ToUpper.Trim)
-            SQLCommand.ExecuteNonQuery()
-
-        Catch ex As Exception
-            MsgBox(ex.Message.ToString)
-        Finally
-            conn.Close()
-        End Try
+    Sub Delete(ByVal tran As SqlClient.SqlTransaction)
+        ' Runs on save's connection and transaction, so the old lines stay if a new one fails.
+        ' The invoice is uppercased and trimmed to match the form save stores it in. Posted
+        ' lines for the same invoice are left alone.
+        SQLCommand = New SqlClient.SqlCommand("delete from [returns] where invoice = @invoice and posted = '0'", conn, tran)
+        SQLCommand.Parameters.AddWithValue("@invoice", txtInvoiceNo.Text.ToString.ToUpper.Trim)
+        SQLCommand.ExecuteNonQuery()
     End Sub
     Sub save()
         Dim i As Long
 
         Dim row As DataRow
+        Dim tran As SqlClient.SqlTransaction = Nothing
 
         Try
             i = 0
             OpenConn()
+            tran = conn.BeginTransaction
+            ' A saved or loaded return (invoice box disabled) has its unposted lines replaced.
+            If txtInvoiceNo.Enabled = False Then Delete(tran)
             For Each row In ReturnDataTable.Rows
                 ' Line number follows the order of ReturnDataTable.Rows, starting at 1 on each
                 ' save.
                 i = i + 1
-                SQLCommand = New SqlClient.SqlCommand("returnadd", conn)
+                SQLCommand = New SqlClient.SqlCommand("returnadd", conn, tran)
                 SQLCommand.CommandType = CommandType.StoredProcedure
                 SQLCommand.Parameters.AddWithValue("@invoice", txtInvoiceNo.Text.ToString.ToUpper.Trim)
                 SQLCommand.Parameters.AddWithValue("@num", i)
@@ -202,12 +197,14 @@ Partial Public Class frmReturn
                 SQLCommand.Parameters.AddWithValue("@DATEEXPIRE", row.Item("DATEEXPIRE").ToString.ToUpper.Trim)
                 SQLCommand.ExecuteNonQuery()
             Next row
+            tran.Commit()
             MsgBox("Record Save")
             ' Reached only after every row inserted without error. Disabling the box switches to
             ' edit mode, so the next Save replaces the lines instead of failing the
             ' duplicate-invoice check.
             txtInvoiceNo.Enabled = False
         Catch ex As Exception
+            If tran IsNot Nothing Then tran.Rollback()
             MsgBox(ex.Message.ToString)
         Finally
             conn.Close()
@@ -278,7 +275,6 @@ Partial Public Class frmReturn
                     End If
                 End If
             ElseIf txtInvoiceNo.Enabled = False Then
-                Delete()
                 save()
                 TotalCost()
                 If txtInvoiceNo.Text = "" Then

@@ -590,15 +590,19 @@ Public Class frmReturnInvoice
 
     End Function
     Sub Save()
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
             ' index is a String, and VB adds the number to it, so the first row is sent as @num 1
             ' and the third as 3, in table order.
             Dim index As String = 0
             Call OpenConn()
+            tran = conn.BeginTransaction
+            ' An update (txtNo disabled) replaces the stored rows in the same transaction.
+            If txtNo.Enabled = False Then Call Delete(tran)
 
             For Each row As DataRow In DS.Tables("item").Rows
                 index += 1
-                SQLCommand = New SqlClient.SqlCommand("return_invoice_add", conn)
+                SQLCommand = New SqlClient.SqlCommand("return_invoice_add", conn, tran)
                 SQLCommand.CommandType = CommandType.StoredProcedure
                 SQLCommand.Parameters.AddWithValue("@IDNO", txtNo.Text.ToString.ToUpper.Trim)
                 ' For a loaded reference, txtdate holds the stored transdate from LoadUpdate, so
@@ -630,6 +634,7 @@ Public Class frmReturnInvoice
                 SQLCommand.ExecuteNonQuery()
 
             Next
+            tran.Commit()
             ' Disabling txtNo here sends the next Save click to the update path.
             If txtNo.Enabled = True Then
                 MsgBox("Record save")
@@ -639,28 +644,20 @@ Public Class frmReturnInvoice
             End If
 
         Catch ex As Exception
+            If tran IsNot Nothing Then tran.Rollback()
             MsgBox(ex.Message.ToString & " :Save")
         Finally
             conn.Close()
         End Try
     End Sub
     Sub SaveUpdate()
-        Call Delete()
+        ' Save deletes the stored rows first (Delete), in its own transaction.
         Call Save()
     End Sub
-    Sub Delete()
-        Try
-            Call OpenConn()
-            SQLCommand = New SqlClient.SqlCommand("delete from return_invoice where idno = @idno", conn)
-            SQLCommand.Parameters.AddWithValue("@idno", txtNo.Text.ToString.ToUpper.Trim)
-            SQLCommand.ExecuteNonQuery()
-            conn.Close()
-
-        Catch ex As Exception
-            MsgBox(ex.Message.ToString & " :Delete")
-        Finally
-            conn.Close()
-        End Try
+    Sub Delete(ByVal tran As SqlClient.SqlTransaction)
+        SQLCommand = New SqlClient.SqlCommand("delete from return_invoice where idno = @idno", conn, tran)
+        SQLCommand.Parameters.AddWithValue("@idno", txtNo.Text.ToString.ToUpper.Trim)
+        SQLCommand.ExecuteNonQuery()
     End Sub
 
     ''' <summary>

@@ -352,7 +352,10 @@ Public Class ReturnTests
         ' Posted, the return can't change or go, and posting again moves no stock.
         f.Button1.PerformClick()
         Assert.Contains("Unable to save, Invoice already posted.", TestDb.Messages)
-        f.Delete()
+        connection.OpenConn()
+        Dim tran = connection.conn.BeginTransaction
+        f.Delete(tran)
+        tran.Commit()
         post.Button1.PerformClick()
         Assert.Contains("Return # T11-I1 is already posted", TestDb.Messages)
         Assert.Equal(2, CInt(Value("SELECT COUNT(*) FROM RETURNS WHERE INVOICE = 'T11-I1'")))
@@ -419,6 +422,11 @@ Public Class ReturnTests
         f.Button3.PerformClick()
         Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM RETURNS WHERE INVOICE = 'T11-I2'")))
         Assert.Equal(New Date(2026, 1, 3, 8, 0, 0), CDate(Value("SELECT MAX(CDATE) FROM RETURNS WHERE INVOICE = 'T11-I2'")))
+
+        ' A line the database refuses leaves the stored line as it was.
+        f.ReturnDataGridView.Rows(0).Cells("DATEEXPIRE").Value = "soon"
+        f.Button1.PerformClick()
+        Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM RETURNS WHERE INVOICE = 'T11-I2'")))
     End Sub
 
     Private Function NewReturnInvoice(no As String) As frmReturnInvoice
