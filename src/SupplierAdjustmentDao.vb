@@ -93,8 +93,7 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
         Return logStatus
     End Function
     ''' <summary>
-    ''' Reopen and delete always use the shared connection, so they cannot be part of a caller's
-    ''' transaction.
+    ''' Reopen always uses the shared connection, so it cannot be part of a caller's transaction.
     ''' </summary>
     Public Function reOpenSupplierAdjustment(ByVal refNo As String) As Boolean
         Dim cmd As SqlCommand
@@ -115,14 +114,19 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
         Return logStatus
     End Function
     ''' <summary>
-    ''' Only the reference number is sent; unlike reopen, no user id goes with it.
+    ''' Only the reference number is sent; unlike reopen, no user id goes with it. Like the save, it
+    ''' can join a caller's connection and transaction.
     ''' </summary>
-    Public Function deleteSupplierAdjustment(ByVal refNo As String) As Boolean
+    Public Function deleteSupplierAdjustment(ByVal refNo As String, Optional ByVal sqlConnection As SqlConnection = Nothing, Optional ByVal sqltransaction As SqlTransaction = Nothing) As Boolean
         Dim cmd As SqlCommand
         Dim logStatus As Boolean = False
         Try
-            connection.OpenConn()
-            cmd = New SqlCommand("SUPPLIER_ADJUSTMENTS_DELETE", connection.conn)
+            If sqlConnection Is Nothing Then
+                connection.OpenConn()
+                cmd = New SqlCommand("SUPPLIER_ADJUSTMENTS_DELETE", connection.conn)
+            Else
+                cmd = New SqlCommand("SUPPLIER_ADJUSTMENTS_DELETE", sqlConnection, sqltransaction)
+            End If
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@REFERENCE_NO", refNo)
             cmd.ExecuteNonQuery()
@@ -130,7 +134,9 @@ Public Class SupplierAdjustmentDao : Inherits BaseDao
         Catch ex As Exception
             Throw ex
         Finally
-            connection.conn.Close()
+            If sqlConnection Is Nothing Then
+                connection.conn.Close()
+            End If
         End Try
         Return logStatus
     End Function

@@ -349,25 +349,35 @@ Public Class frmSupplierAdjustment
 
     Private Function save() As Boolean
         save = False
+        ' The old lines are deleted and the new ones added in one transaction, so a line that fails
+        ' leaves the stored adjustment as it was.
+        Dim conn As SqlClient.SqlConnection = Nothing
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
-            dao.deleteSupplierAdjustment(Me.txtRef.Text.Trim)
+            conn = connection.getOpenConnection()
+            tran = conn.BeginTransaction
+            dao.deleteSupplierAdjustment(Me.txtRef.Text.Trim, conn, tran)
             Dim lineNumber As Integer = 1
 
             For Each currentRow As DataRow In table.Rows
                 dao.saveSupplierAdjustment(txtRef.Text.Trim.ToUpper, lineNumber, Me.invDate.Text, "ADJUSTMENTS", txtRef.Text.Trim.ToUpper & "-" & lineNumber, _
                                            Me.invDate.Text, Me.txtSpcode.Text.Trim, currentRow.Item("TYPE").ToString.Trim.ToUpper, currentRow.Item("CODE").ToString.Trim.ToUpper, _
                                            currentRow.Item("DESCRIPTION").ToString.Trim.ToUpper, CDbl(currentRow.Item("AMOUNT")), currentRow.Item("REMARKS").ToString.Trim.ToUpper, _
-                                           currentRow.Item("DOC_NUMBER").ToString.Trim.ToUpper, currentRow.Item("DOC_DATE").ToString.Trim.ToUpper, False, Nothing, Nothing)
+                                           currentRow.Item("DOC_NUMBER").ToString.Trim.ToUpper, currentRow.Item("DOC_DATE").ToString.Trim.ToUpper, False, conn, tran)
 
                 lineNumber += 1
             Next
+            tran.Commit()
             ' After a successful save the form is in update mode with the reference locked, so the
             ' next save goes through the update checks.
             Me.updateMode = True
             Me.txtRef.Enabled = False
             save = True
         Catch ex As Exception
+            If tran IsNot Nothing Then tran.Rollback()
             MsgBox("Error saving. " & ex.Message.Trim, MsgBoxStyle.Critical)
+        Finally
+            If conn IsNot Nothing Then conn.Close()
         End Try
     End Function
 
@@ -379,17 +389,17 @@ Public Class frmSupplierAdjustment
             validateData = False
         Else 'validate data
             For Each currentRow As DataRow In table.Rows
-                If String.IsNullOrEmpty(currentRow.Item("CODE")) Then
+                If String.IsNullOrEmpty(currentRow.Item("CODE").ToString) Then
                     MsgBox("Some of the item do not have code", MsgBoxStyle.Exclamation)
                     Return False
                 End If
-                If String.IsNullOrEmpty(currentRow.Item("TYPE")) Then
+                If String.IsNullOrEmpty(currentRow.Item("TYPE").ToString) Then
                     MsgBox("Some of the item do not have adjustment type", MsgBoxStyle.Exclamation)
                     Return False
                 End If
                 ' Amounts must be above zero. Whether a line adds or subtracts comes from TYPE,
                 ' not from the sign of the amount.
-                If currentRow.Item("AMOUNT") <= 0 Then
+                If Val(currentRow.Item("AMOUNT").ToString) <= 0 Then
                     MsgBox("Some of the item have zero amount", MsgBoxStyle.Exclamation)
                     Return False
                 End If
@@ -499,6 +509,7 @@ Public Class frmSupplierAdjustment
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         EntryLines.drop(Me.Data)
+        Me.table.AcceptChanges()
         If String.IsNullOrEmpty(Me.txtRef.Text.Trim) Then
             MsgBox("Reference number is required", MsgBoxStyle.Exclamation)
         ElseIf String.IsNullOrEmpty(Me.txtSpcode.Text.Trim) Then
@@ -637,7 +648,8 @@ Public Class frmSupplierAdjustment
             Exit Sub
         End If
 
-        If Me.Data.Rows.Count <= 0 Then
+        ' The blank entry line (no RECORD_ID) is no record either.
+        If Me.Data.Rows.Count <= 0 OrElse String.IsNullOrEmpty(Me.Data.CurrentRow.Cells("RECORD_ID").Value & "") Then
             MsgBox("No record found", MsgBoxStyle.Information)
             Exit Sub
         End If

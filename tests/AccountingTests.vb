@@ -216,6 +216,31 @@ Public Class AccountingTests
         dao.postSupplierAdjustment("SA1601")
         dao.deleteSupplierAdjustment("SA1601")
         Assert.Equal(2, dao.getAdjustmentItems("SA1601").Rows.Count)
+
+        ' Posted, its blank entry line is no line to delete.
+        TestDb.Messages.Clear()
+        With F.frmSupplierAdjustment
+            .setPosteMode(True)
+            .Visible = True
+            .loadFromList("SA1601")
+            .Data.CurrentCell = .Data.Rows(2).Cells("CODE")
+            .BTN_DELETE_SELECTED.PerformClick()
+            Assert.Equal({"No record found"}, TestDb.Messages)
+
+            ' Reopened, a line deleted from the grid is gone after Save And Print, and a line with
+            ' only an amount is refused.
+            dao.reOpenSupplierAdjustment("SA1601")
+            .setPosteMode(False)
+            .loadFromList("SA1601")
+            .Data.ClearSelection()
+            .Data.Rows(1).Selected = True
+            Key(.Data, Keys.Delete)
+            .Button9.PerformClick()
+            Assert.Equal(1, dao.getAdjustmentItems("SA1601").Rows.Count)
+            AccountingDisbursementTests.Type(.Data, 1, "AMOUNT", 20)
+            .Button1.PerformClick()
+            Assert.Contains("Some of the item do not have code", TestDb.Messages)
+        End With
     End Sub
 
     <Fact>
