@@ -514,6 +514,8 @@ Public Class frmReturnInvoice
 #Region "COMMAND BUTTONS"
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         EntryLines.drop(Data)
+        ' Rows the grid deleted go, so Save never reads a deleted row.
+        DS.Tables("item").AcceptChanges()
         If txtNo.Text = "" Then
             MsgBox("Reference no is required", vbExclamation)
         ElseIf recordexist(txtDCode.Text.ToString.ToUpper.Trim, "driver", "drivercode") = False Then
@@ -683,6 +685,7 @@ Public Class frmReturnInvoice
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         EntryLines.drop(Data)
+        DS.Tables("item").AcceptChanges()
         If txtNo.Text = "" Then
             MsgBox("Reference no is required", vbExclamation)
         ElseIf recordexist(txtDCode.Text.ToString.ToUpper.Trim, "driver", "drivercode") = False Then

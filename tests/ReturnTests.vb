@@ -473,6 +473,15 @@ Public Class ReturnTests
         Assert.False(f.txtNo.Enabled)
         Assert.Equal("JUN", f.txtHelper.Text)
         Assert.Equal(2, Lines(f.Data))
+        ' A line deleted there is gone after Save, and a line typed again comes back.
+        f.Data.ClearSelection()
+        f.Data.Rows(1).Selected = True
+        Key(f.Data, Keys.Delete)
+        f.Button1.PerformClick()
+        Assert.Equal("1 T11-I1", Saved("SELECT NUM, INVOICE FROM RETURN_INVOICE WHERE IDNO = 'T11-RI1' ORDER BY NUM"))
+        TypeLine(f.Data, "invoice", "T11-I2", "r_code", "T11R")
+        f.Button1.PerformClick()
+        Assert.Contains("Record Updated", TestDb.Messages)
         f.Button2.PerformClick()
         Assert.Contains("IDNO = T11-RI1", MyProject.Forms.frmReturnInvoicePrint.CR.ReportText)
 
