@@ -90,9 +90,11 @@ Public Class FrmBaseView
             If table.Rows.Count > 0 Then
                 lblTitle.Text = table.Rows(0)("NAME")
                 Me.Text = table.Rows(0)("NAME")
-                searchQuery = table.Rows(0)("SEARCH_QUERY")
+                ' A NULL search query or key column reads as empty, which the checks below and
+                ' runSearch report.
+                searchQuery = table.Rows(0)("SEARCH_QUERY").ToString
                 detailQuery = table.Rows(0)("DETAIL_QUERY")
-                keyColumn = table.Rows(0)("KEY_COLUMN")
+                keyColumn = table.Rows(0)("KEY_COLUMN").ToString
                 ' keyColumn is required, because detail, view and delete all read the key from
                 ' that grid column.
                 If String.IsNullOrEmpty(keyColumn) Then
