@@ -412,7 +412,17 @@ Public Class FrmBaseView
     Private Sub BeginQuery()
         Dim dao As New BaseDao
         Dim sp As String = selectQueryOnThread
-        Dim result As DataTable = dao.querySP(sp)
+        Dim result As DataTable
+        Try
+            result = dao.querySP(sp)
+        Catch ex As Exception
+            ' Thrown on this thread it would end the program, so it is reported on the form's.
+            Me.BeginInvoke(New MethodInvoker(Sub()
+                                                 reloadFailed = True
+                                                 MsgBox("Problem loading list", MsgBoxStyle.Exclamation)
+                                             End Sub))
+            Return
+        End Try
         result.TableName = "table"
         ' A list asked for later (another view picked meanwhile) is the one shown.
         If sp <> selectQueryOnThread Then Return

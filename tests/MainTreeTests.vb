@@ -124,6 +124,19 @@ Public Class MainTreeTests
         Application.DoEvents()
         GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(empty, {EventArgs.Empty})
         Assert.Equal({"Problem loading list"}, TestDb.Messages)
+
+        ' A list whose query fails says so and the program goes on.
+        Call New BaseDao().executeRawSql("INSERT INTO VIEW_MODULE (VIEW_MODULE_ID, NAME, DETAIL_QUERY, KEY_COLUMN) SELECT 'T33F', 'Failing list', 'CASH002_DETAIL', 'CHECKNO' WHERE NOT EXISTS (SELECT 1 FROM VIEW_MODULE WHERE VIEW_MODULE_ID = 'T33F')")
+        Call New BaseDao().executeRawSql("INSERT INTO VIEW_MODULE_QUERY (VIEW_MODULE_QUERY_ID, VIEW_MODULE_ID, NAME, QUERY_TYPE, QUERY_NAME) SELECT 'T33F-1', 'T33F', 'Gone', 'SP', 'T33_GONE' WHERE NOT EXISTS (SELECT 1 FROM VIEW_MODULE_QUERY WHERE VIEW_MODULE_QUERY_ID = 'T33F-1')")
+        TestDb.Messages.Clear()
+        Dim failing As New FrmBaseView With {.MdiParent = main}
+        failing.setViewDao("T33F", New BaseViewDaoImpl)
+        failing.Show()
+        wait = Now.AddSeconds(10)
+        While Now < wait AndAlso TestDb.Messages.Count = 0
+            Application.DoEvents()
+        End While
+        Assert.Equal({"Problem loading list"}, TestDb.Messages)
     End Sub
 
     <Fact>
